@@ -1,0 +1,9 @@
+namespace macrotest1
+{
+    /// <summary>
+    /// Declares no members.
+    /// </summary>
+    class RegistrationInfo
+    {
+    }
+}

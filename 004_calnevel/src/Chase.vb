@@ -1,0 +1,189 @@
+Imports System.Data.SqlServerCe
+
+''' <summary>
+''' Signs in through AllPage1 with the given credentials, writes the balance to tbalances1, stages
+''' transactions in temptr12, runs import rules, then empties temptr12. All of this runs from the
+''' constructor.
+''' </summary>
+Public Class Chase
+    Public username As String
+    Public password As String
+    Public accountNumber As String
+    Public accountType As String
+    Public chase1 As AllPage1
+    Public accounts As String
+    Public id1 As Integer
+    Sub New(ByVal username1 As String, ByVal password1 As String, ByVal accounts1 As String, ByVal accountNumber1 As String, ByVal accountType1 As String)
+        username = username1
+        ' id1 starts one above the highest id in tr1. Each staged row gets the current value as
+        ' its fitid, and the value then goes up by one.
+        id1 = getidcnt1() + 1
+        password = password1
+        accountNumber = accountNumber1
+        accountType = accountType1
+        accounts = accounts1
+        chase1 = New AllPage1(False, 0)
+
+        ' Creating an instance performs the whole sign-in and import, so the constructor blocks
+        ' until it finishes.
+        importChase()
+
+    End Sub
+
+    Sub importChase()
+        chase1.navigateToWebPage("https://chaseonline.chase.com/Logon.aspx?LOB=RBGLogon")
+        chase1.setTextboxTextByName("UserID", username)
+        chase1.setTextboxTextByName("Password", password)
+        chase1.clickelementbyid("logon")
+        chase1.clickLinkBylast4digits(accountNumber, 5)
+        updatebalance1(chase1.parseTable(13))
+        chase1.clickelementbyinnertext("See account activity")
+        chase1.setattributebyid("TimePeriodHead", "value", "4")
+        chase1.clickelementbyid("TimePeriodHeadConfirmButton")
+        ' Any failure while reading or staging activity is dropped. The import rules and the
+        ' temptr12 cleanup still run.
+        Try
+            insert1(chase1.parseTable(14))
+        Catch ex As Exception
+
+        End Try
+
+        ' Rules run on the staged rows before temptr12 is emptied. Swapping these steps would
+        ' leave the rules nothing to work on.
+        Dim ir1 As New importrules1()
+        ir1.updateall()
+        Dim cl1 As New Class1()
+        Dim strsql1 As String = "Delete from temptr12"
+        cl1.insertdata1(strsql1)
+    End Sub
+    Sub updatebalance1(ByVal str1 As String)
+        Using con As New SqlCeConnection
+            con.ConnectionString = My.Settings.Test11ConnectionString
+
+            con.Open()
+
+
+            Dim cmd2 As New SqlCeCommand
+            cmd2.Connection = con
+
+            ' Table text has rows split by "~" and cells split by "^". Only row 1 is read, and its
+            ' fourth cell holds the balance, e.g. "$250.00" becomes "250.00".
+            Dim strarr1() As String = str1.Split("~")
+
+
+            For tmp As Integer = 1 To 1
+                Dim templn1 As String = strarr1(tmp)
+                Dim strarr2() As String = templn1.Split("^")
+                Dim balance1 As String = strarr2(3).Replace("$", "")
+
+                ' Credit account balances are stored as negative numbers: "250.00" becomes -250.
+                If (accountType.Contains("Credit")) Then
+                    balance1 = balance1 * (-1)
+                End If
+
+
+                cmd2.CommandText = "Update tbalances1 set balance=@balance,date1=@date1 where name1=@name1"
+                cmd2.Parameters.Clear()
+                cmd2.Parameters.AddWithValue("@balance", CStr(Convert.ToDouble(balance1)))
+                cmd2.Parameters.AddWithValue("@date1", CStr(Date.Now))
+                ' When accounts is Nothing, the update matches rows whose name1 is empty.
+                cmd2.Parameters.AddWithValue("@name1", If(accounts, ""))
+                Try
+                    cmd2.ExecuteNonQuery()
+
+                Catch es As Exception
+                    MsgBox(cmd2.CommandText + vbNewLine + es.Message.ToString)
+                End Try
+
+            Next tmp
+            con.Close()
+
+        End Using
+    End Sub
+    Sub insert1(ByVal str1 As String)
+        Using con As New SqlCeConnection
+            con.ConnectionString = My.Settings.Test11ConnectionString
+
+            con.Open()
+
+
+            Dim cmd As New SqlCeCommand
+            cmd.Connection = con
+
+            Dim strarr1() As String = str1.Split("~")
+            Dim amount1 As String
+            ' Starts at 1, so the first "~" segment is skipped. An input with no "~" stages
+            ' nothing.
+            For tmp As Integer = 1 To strarr1.Length - 1
+                Dim templn1 As String = strarr1(tmp)
+                Dim strarr2() As String = templn1.Split("^")
+                Dim posteddate1 As String = strarr2(0)
+                Dim payee1 As String = strarr2(3).Replace("'", "").Replace("&nbsp", "").Replace("<BR>", "")
+                Dim category1 As String = strarr2(2)
+
+                ' The amount is the sixth cell with markup and currency text stripped. CDbl below
+                ' throws on anything left that is not numeric.
+                amount1 = strarr2(5).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "").Replace("$", "")
+
+                Dim newid1 As Integer = getidcnt1() + 1
+                ' A positive amount goes to amount with credit1 "0". Zero or negative is
+                ' sign-flipped into credit1 with amount "0", e.g. "-42.10" gives credit1 "42.1".
+                If (CDbl(amount1) > 0) Then
+                    cmd.CommandText = ""
+                    cmd.CommandText = "Delete from tr1 where accounts1='" + accounts + "' and payee='" + payee1 + "' and date='" + CStr(Convert.ToDateTime(posteddate1)) + "' and amount='" + amount1 + "' and credit1='0'"
+
+                    cmd.CommandText = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@payee,@date1,@amount,@credit1,@accounts,@fitid)"
+                    cmd.Parameters.Clear()
+                    cmd.Parameters.AddWithValue("@payee", payee1)
+                    cmd.Parameters.AddWithValue("@date1", CStr(Convert.ToDateTime(posteddate1)))
+                    cmd.Parameters.AddWithValue("@amount", amount1)
+                    cmd.Parameters.AddWithValue("@credit1", "0")
+                    cmd.Parameters.AddWithValue("@accounts", If(accounts, ""))
+                    cmd.Parameters.AddWithValue("@fitid", id1.ToString())
+                Else
+                    amount1 = amount1 * (-1)
+                    cmd.CommandText = "Delete from tr1 where accounts1='" + accounts + "' and payee='" + payee1 + "' and date='" + CStr(Convert.ToDateTime(posteddate1)) + "' and amount='0' and credit1='" + amount1 + "'"
+
+                    cmd.CommandText = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@payee,@date1,@amount,@credit1,@accounts,@fitid)"
+                    cmd.Parameters.Clear()
+                    cmd.Parameters.AddWithValue("@payee", payee1)
+                    cmd.Parameters.AddWithValue("@date1", CStr(Convert.ToDateTime(posteddate1)))
+                    cmd.Parameters.AddWithValue("@amount", "0")
+                    cmd.Parameters.AddWithValue("@credit1", amount1)
+                    cmd.Parameters.AddWithValue("@accounts", If(accounts, ""))
+                    cmd.Parameters.AddWithValue("@fitid", id1.ToString())
+                End If
+                cmd.ExecuteNonQuery()
+                id1 = id1 + 1
+            Next tmp
+            con.Close()
+
+        End Using
+    End Sub
+    ''' <summary>
+    ''' Returns max(id) from tr1. For an empty table the NULL fails conversion, the error is
+    ''' dropped, and 0 is returned.
+    ''' </summary>
+    Function getidcnt1() As Integer
+        Dim con As New SqlCeConnection
+        con.ConnectionString = My.Settings.Test11ConnectionString
+
+        con.Open()
+        Dim cmd As New SqlCeCommand
+        cmd.Connection = con
+        Dim cntid As Integer = 0
+        cmd.CommandText = "Select max(id) from tr1"
+        Dim dr As SqlCeDataReader
+        dr = cmd.ExecuteReader()
+        While dr.Read()
+            Try
+                cntid = Convert.ToInt32(dr.GetValue(0))
+            Catch ex As Exception
+
+            End Try
+        End While
+        dr.Close()
+        con.Close()
+        Return cntid
+    End Function
+End Class

@@ -1,0 +1,458 @@
+Imports calnevel.moneyimport1
+Imports System.Security.Cryptography
+Imports System.Management
+Imports System.Data.SqlServerCe
+Imports Ionic.Zip
+Imports System.Net.Mail
+Imports System.IO
+Imports System.Drawing.Printing
+Imports System.Drawing.Drawing2D
+Imports System.Runtime.InteropServices
+Partial Public Class MDIParent1
+    Inherits System.Windows.Forms.Form
+
+    Private Sub ToolStripMenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem21.Click
+        Try
+            ' Closing first makes the menu reopen the window instead of showing it twice; a close
+            ' that fails is ignored so the window still opens.
+            pv12.Close()
+        Catch ex As Exception
+        End Try
+        pv12.MdiParent = Me
+        pv12.Show()
+    End Sub
+
+    Private Sub ToolStripMenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem23.Click
+        Try
+            pv1.Close()
+        Catch ex As Exception
+        End Try
+        pv1.MdiParent = Me
+        pv1.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the explanation, then opens the same window as ToolStripMenuItem24.
+    ''' </summary>
+    Private Sub WebImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebImportToolStripMenuItem.Click
+        Dim msg1 As String
+        msg1 = "WebImport uses a standard web browser to login to your bank and 'read' transactions from the web page."
+        msg1 = msg1 & vbNewLine & "Your username and password never leaves your computer, so it is extremely secure (as secure as using netbanking otherwise)"
+        msg1 = msg1 & vbNewLine & "WebImport is not available in lite or trial version."
+        MsgBox(msg1, MsgBoxStyle.Information, "Information")
+        Try
+            autoimport1.Close()
+        Catch ex As Exception
+        End Try
+        autoimport1.MdiParent = Me
+        autoimport1.Show()
+    End Sub
+
+    Private Sub ToolStripMenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem24.Click
+        Try
+            autoimport1.Close()
+        Catch ex As Exception
+        End Try
+        autoimport1.MdiParent = Me
+        autoimport1.Show()
+    End Sub
+
+    Private Sub ToolStripMenuItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem25.Click
+        Try
+            justmimici1.Close()
+        Catch ex As Exception
+        End Try
+        justmimici1.MdiParent = Me
+        justmimici1.Show()
+    End Sub
+
+    Private Sub ToolStripMenuItem26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem26.Click
+        Try
+            financial1.Close()
+        Catch ex As Exception
+        End Try
+        financial1.MdiParent = Me
+        financial1.Show()
+    End Sub
+
+
+    Private Sub PayeeRulesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PayeeRulesToolStripMenuItem.Click
+        Try
+            prules1.Close()
+        Catch ex As Exception
+        End Try
+        prules1.MdiParent = Me
+        prules1.Show()
+    End Sub
+
+    Private Sub RunPayeeRulesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RunPayeeRulesToolStripMenuItem.Click
+        Try
+            prules12.Close()
+        Catch ex As Exception
+        End Try
+        prules12.MdiParent = Me
+        prules12.Show()
+    End Sub
+
+    Private Sub ToolStripMenuItem27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem27.Click
+        Try
+            automatic1.Close()
+        Catch ex As Exception
+        End Try
+        automatic1.MdiParent = Me
+        automatic1.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Any failure while refreshing date1 is swallowed, so activating a child window never raises.
+    ''' </summary>
+    Private Sub MDIParent1_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MdiChildActivate
+        Try
+            date1.Refresh()
+            date1.trytodrawpie()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub PayeeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PayeeToolStripMenuItem.Click
+    End Sub
+
+    Private Sub ToolStripMenuItem28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem28.Click
+        Try
+            prules11.Close()
+        Catch ex As Exception
+        End Try
+        prules11.MdiParent = Me
+        prules11.Show()
+    End Sub
+
+    Private Sub ToolStripMenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem29.Click
+        Try
+            bank1.Close()
+        Catch ex As Exception
+        End Try
+        bank1.MdiParent = Me
+        bank1.Show()
+    End Sub
+
+    Private Sub TemporaryRulesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemporaryRulesToolStripMenuItem.Click
+        Try
+            trules1.Close()
+        Catch ex As Exception
+        End Try
+        trules1.MdiParent = Me
+        trules1.Show()
+    End Sub
+
+    Private Sub ResetRulesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetRulesToolStripMenuItem.Click
+        Dim install1 As New Class3
+        install1.install1()
+    End Sub
+
+    ''' <summary>
+    ''' Yes saves the profile, No goes on without saving, and Cancel leaves everything open. A
+    ''' failed save only shows a message; the children are still closed and the profile dialog still
+    ''' opens.
+    ''' </summary>
+    Private Sub ToolStripMenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem30.Click
+        Dim a1 As MsgBoxResult
+        a1 = MsgBox("Press yes to save your current profile and continue.", MsgBoxStyle.YesNoCancel, "Information")
+        If a1 = MsgBoxResult.Yes Then
+            Try
+                saveprofiles1()
+            Catch ex As Exception
+                MsgBox("Profile save error.", MsgBoxStyle.Information, "Information")
+            End Try
+        ElseIf a1 = MsgBoxResult.Cancel Then
+            Exit Sub
+        End If
+        Try
+            For i As Integer = 0 To Me.MdiChildren.Length - 1
+                ' Closing a child removes it from MdiChildren, so index 0 is closed on every pass;
+                ' the loop count is fixed from the length before the first close.
+                Me.MdiChildren(0).Close()
+            Next
+        Catch ex As Exception
+        End Try
+        profilesform1.ShowDialog()
+    End Sub
+
+    Private Sub ToolStripMenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem31.Click
+        Try
+            feedbackall1.Close()
+        Catch ex As Exception
+        End Try
+        feedbackall1.MdiParent = Me
+        feedbackall1.Show()
+    End Sub
+
+    Private Sub ToolStripMenuItem32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem32.Click
+        Try
+            insertsalaryall1.Close()
+        Catch ex As Exception
+        End Try
+        insertsalaryall1.MdiParent = Me
+        insertsalaryall1.Show()
+    End Sub
+
+End Class
+
+Public Class moneyimport1
+    ''' <summary>
+    ''' Adds balance to the stored balance only when the stored date is earlier than date1; a row
+    ''' dated the same or later is left unchanged. Example: stored 500, balance 200 with a newer
+    ''' date gives 700 and the newer date.
+    ''' </summary>
+    Public Sub updatebalance1(ByVal balance As Double, ByVal date1 As String, ByVal accounts1 As String)
+        Using connection1 As New SqlCeConnection
+            connection1.ConnectionString = My.Settings.Test11ConnectionString
+            connection1.Open()
+            Dim cmm1 As New SqlCeCommand
+            cmm1.Connection = connection1
+            Dim i1 As Integer = 0
+            cmm1.CommandText = "Select balance,date1" & " from tbalances1 where name1=@p0"
+            addparams1(cmm1, accounts1)
+            Dim reader1 As SqlCeDataReader
+            reader1 = cmm1.ExecuteReader()
+            Dim strquery1 As String
+            Dim balance1 As Double
+            While reader1.Read()
+                If Convert.ToDateTime(reader1.GetValue(1)) < Convert.ToDateTime(date1) Then
+                    balance1 = Convert.ToDouble(reader1.GetValue(0)) + balance
+                    strquery1 = "Update tbalances1 set balance=@p0, date1=@p1 where name1=@p2"
+                    ' The update runs on its own connection through insertparams1 while this
+                    ' reader is still open.
+                    insertparams1(strquery1, CStr(balance1), CStr(Convert.ToDateTime(date1)), accounts1)
+                End If
+            End While
+            reader1.Close()
+            connection1.Close()
+        End Using
+    End Sub
+    ''' <summary>
+    ''' Tries to create the account row first; any insert failure falls back to adding balance to
+    ''' the existing row. An unparsable date1 throws before the insert and is not caught.
+    ''' </summary>
+    Public Sub checkaccounts1(ByVal accounts1 As String, ByVal balance As Double, ByVal type1 As String, ByVal date1 As String)
+        Using connection1 As New SqlCeConnection
+            connection1.ConnectionString = My.Settings.Test11ConnectionString
+            connection1.Open()
+            Dim cmm1 As New SqlCeCommand
+            cmm1.Connection = connection1
+            Dim i1 As Integer = 0
+            cmm1.CommandText = "Insert into tbalances1(name1,type1,balance,date1)" & " values(@p0,@p1,@p2,@p3)"
+            addparams1(cmm1, accounts1, type1, CStr(balance), CStr(Convert.ToDateTime(date1)))
+            Try
+                cmm1.ExecuteNonQuery()
+            Catch ex As Exception
+                updatebalance1(balance, date1, accounts1)
+            End Try
+            connection1.Close()
+        End Using
+    End Sub
+    ''' <summary>
+    ''' Adds a category with a budget of 1200; an insert failure is swallowed, so an existing
+    ''' category keeps its budget.
+    ''' </summary>
+    Public Sub checkcategory1(ByVal category1 As String)
+        Using connection1 As New SqlCeConnection
+            connection1.ConnectionString = My.Settings.Test11ConnectionString
+            connection1.Open()
+            Dim cmm1 As New SqlCeCommand
+            cmm1.Connection = connection1
+            Dim i1 As Integer = 0
+            cmm1.CommandText = "Select max(id) from tr1"
+            cmm1.CommandText = "Insert into category1(category,budget)" & " values(@p0,'1200')"
+            addparams1(cmm1, category1)
+            Try
+                cmm1.ExecuteNonQuery()
+            Catch ex As Exception
+
+            End Try
+            connection1.Close()
+        End Using
+
+    End Sub
+    ''' <summary>
+    ''' Returns the highest id in tr1, or 0 when the table is empty, because max(id) is then DBNull
+    ''' and the conversion failure is caught.
+    ''' </summary>
+    Public Function getidcnt1() As Integer
+        Dim connection1 As New SqlCeConnection
+        connection1.ConnectionString = My.Settings.Test11ConnectionString
+        connection1.Open()
+        Dim cmm1 As SqlCeCommand
+        cmm1 = New SqlCeCommand
+        cmm1.Connection = connection1
+        Dim reader1 As SqlCeDataReader
+        Dim i1 As Integer
+        i1 = 0
+        cmm1.CommandText = "Select max(id) from tr1"
+        reader1 = cmm1.ExecuteReader()
+        Do While reader1.Read()
+            Try
+                i1 = Convert.ToInt32(reader1.GetValue(0))
+            Catch ex As Exception
+
+            End Try
+        Loop
+        reader1.Close()
+        connection1.Close()
+        getidcnt1 = i1
+
+    End Function
+    ''' <summary>
+    ''' Reads a file line by line, keyed on each line's first character: ! type, D date, T amount,
+    ''' N, P payee, M memo, L category, C, and ^ to end a record.
+    ''' </summary>
+    Public Sub readfile1(ByVal str1 As String, ByVal bank1 As String, ByVal accounts1 As String)
+        Dim lines_end1 As String, accounts11 As String
+        Dim category11 As String
+        lines_end1 = ""
+        Dim reader1 As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(str1)
+        Dim s As String
+        Dim v_end1 As Boolean = False
+        Dim type1 As String
+        Dim payee1 As String
+        Dim amount1 As Double
+        Dim accounts1_end1 As String
+        Dim payee11 As String
+        Dim date11 As String
+        Dim insstr1 As String
+        Dim ignorestr1 As String
+        Dim insparams1() As Object
+        Dim ignoreparams1() As Object
+        accounts11 = ""
+        payee11 = ""
+        amount1 = 0
+        Dim id1 As Integer
+        ' Transaction ids continue after the current maximum and are stored as fitid, one per
+        ' inserted record.
+        id1 = getidcnt1() + 1
+        Do While reader1.Peek <> -1
+            s = reader1.ReadLine
+            If s.StartsWith("C") Then
+                accounts11 = s.Replace("C", "")
+            End If
+            If s.StartsWith("!") Then
+                type1 = s.Replace("!Type:", "")
+            End If
+            If s.StartsWith("N") Then
+                payee1 = s.Replace("N", "")
+            End If
+            If s.StartsWith("L") Then
+                category11 = s.Replace("L", "")
+                checkcategory1(category11)
+            End If
+            If s.StartsWith("T") Then
+                amount1 = Convert.ToDouble(s.Replace("T", ""))
+            End If
+            If s.StartsWith("P") Then
+                ' Payee and memo text are appended into one payee string, with apostrophes
+                ' removed.
+                payee11 = payee11 + Mid(s, 2)
+                If payee11.Contains("'") Then
+                    payee11 = payee11.Replace("'", "")
+                End If
+
+            End If
+            If s.StartsWith("M") Then
+                payee11 = payee11 + Mid(s, 2)
+                If payee11.Contains("'") Then
+                    payee11 = payee11.Replace("'", "")
+                End If
+            End If
+            If s.StartsWith("D") Then
+                ' An apostrophe in the date becomes a slash, e.g. "1/15'24" becomes "1/15/24".
+                date11 = s.Replace("D", "").Replace("'", "/")
+            End If
+            If s.StartsWith("^") Then
+                If bank1 = "India" Then
+                End If
+                ' An Opening Balance record sets the account, with square brackets removed from
+                ' its category, that later records are stored under.
+                If payee11 = "Opening Balance" Then
+                    checkaccounts1(category11.Replace("[", "").Replace("]", ""), amount1, type1, date11)
+                    accounts1_end1 = category11.Replace("[", "").Replace("]", "")
+                    ' Only the payee is reset after a record; amount, category and date carry into
+                    ' the next record when it has no line of that kind.
+                    payee11 = ""
+                Else
+                    ' A positive amount goes into credit1 with amount 0; anything else is negated
+                    ' into amount with credit1 0. Example: T-250.00 stores amount 250, credit1 0.
+                    If amount1 > 0 Then
+                        ' Deleting a matching row first keeps a re-imported transaction from being
+                        ' stored twice.
+                        ignorestr1 = "delete from tr1 where payee=@p0 and date=@p1 and amount='0'" & " and credit1=@p2"
+                        ignoreparams1 = New Object() {payee11, date11, CStr(amount1)}
+                        insstr1 = "insert into tr1 (payee,date,amount,credit1,accounts1,fitid,category) values(@p0,@p1,'0',@p2,@p3,@p4,@p5)"
+                        insparams1 = New Object() {payee11, CStr(Convert.ToDateTime(date11)), CStr(amount1), accounts1_end1, id1.ToString, category11}
+                    Else
+                        amount1 = -amount1
+                        ignorestr1 = "delete from tr1 where payee=@p0 and date=@p1 and amount=@p2" & " and credit1='0'"
+                        ignoreparams1 = New Object() {payee11, date11, CStr(amount1)}
+                        insstr1 = "insert into tr1 (payee,date,amount,credit1,accounts1,fitid,category) values(@p0,@p1,@p2,'0',@p3,@p4,@p5)"
+                        insparams1 = New Object() {payee11, CStr(Convert.ToDateTime(date11)), CStr(amount1), accounts1_end1, id1.ToString, category11}
+                    End If
+                    Try
+                        ' A failed delete is ignored, but a failed insert below is not caught and
+                        ' stops the import, leaving earlier records in place.
+                        insertparams1(ignorestr1, ignoreparams1)
+                    Catch ex As Exception
+                    End Try
+                    Try
+                    Catch ex As Exception
+                    End Try
+                    insertparams1(insstr1, insparams1)
+                    id1 = id1 + 1
+                    payee11 = ""
+                End If
+            End If
+            If v_end1 = True Then
+
+            End If
+        Loop
+        reader1.Close()
+    End Sub
+    ''' <summary>
+    ''' Runs the text exactly as given, with no parameters.
+    ''' </summary>
+    Public Sub insertdata111(ByVal str1 As String)
+        Using connection1 As New SqlCeConnection
+            connection1.ConnectionString = My.Settings.Test11ConnectionString
+            connection1.Open()
+            Dim cmm1 As New SqlCeCommand
+            cmm1.Connection = connection1
+            cmm1.CommandText = str1
+            cmm1.ExecuteNonQuery()
+            connection1.Close()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Each statement opens and closes its own connection.
+    ''' </summary>
+    Private Sub insertparams1(ByVal str1 As String, ByVal ParamArray values1() As Object)
+        Using connection1 As New SqlCeConnection
+            connection1.ConnectionString = My.Settings.Test11ConnectionString
+            connection1.Open()
+            Dim cmm1 As New SqlCeCommand
+            cmm1.Connection = connection1
+            cmm1.CommandText = str1
+            addparams1(cmm1, values1)
+            cmm1.ExecuteNonQuery()
+            connection1.Close()
+        End Using
+    End Sub
+
+    Private Sub addparams1(ByVal cmm1 As SqlCeCommand, ByVal ParamArray values1() As Object)
+        For i1 As Integer = 0 To values1.Length - 1
+            If values1(i1) Is Nothing Then
+                cmm1.Parameters.AddWithValue("@p" & i1.ToString, "")
+            Else
+                cmm1.Parameters.AddWithValue("@p" & i1.ToString, values1(i1))
+            End If
+        Next
+    End Sub
+
+End Class

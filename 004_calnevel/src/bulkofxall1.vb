@@ -1,0 +1,438 @@
+Imports System
+Imports System.IO
+Imports System.Text
+Imports System.Data
+Imports System.Data.SqlServerCe
+Imports System.Threading
+''' <summary>
+''' Form that runs the statement import on a worker thread; Timer1 closes the form once that thread
+''' has finished.
+''' </summary>
+Public Class bulkofxall1
+    Public ar1() As Date
+    Public t1 As Thread
+    Public _currentdt1 As Date
+    Public _err1 As String
+    Public con11 As New SqlCeConnection
+
+    ''' <summary>
+    ''' The worker starts before the timer, so the first tick always has a thread to test.
+    ''' </summary>
+    Private Sub bulkofxall1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        con11.ConnectionString = My.Settings.Test11ConnectionString()
+        t1 = New Thread(AddressOf processofx1)
+        t1.Start()
+        Timer1.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Runs on the worker thread. temptr12 is emptied first so it holds only rows staged in this
+    ''' run. con11 stays open for the whole run because both insertdata overloads use it.
+    ''' </summary>
+    Sub processofx1()
+        Dim cls1 As New Class1
+        cls1.insertdata1("Delete from temptr12")
+
+        con11.Open()
+        _err1 = ""
+        ' The executable's folder is the default; importdir1 is used only when it is non-empty and
+        ' exists.
+        Dim imppath1 As String = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath)
+        If My.Settings.importdir1.Length > 0 Then
+            If My.Computer.FileSystem.DirectoryExists(My.Settings.importdir1) = True Then
+                imppath1 = My.Settings.importdir1
+            End If
+        End If
+
+        For Each foundFile As String In My.Computer.FileSystem.GetFiles(imppath1)
+
+            ' The test is a substring of the full upper-cased path. OFX is checked first, so a
+            ' path containing both goes to the OFX branch.
+            If foundFile.ToUpper.Contains("OFX") Then
+                Try
+                    loadbal1(foundFile)
+                    ' The file is deleted only if loadbal1 returns without throwing; otherwise it
+                    ' stays and a message is added.
+                    My.Computer.FileSystem.DeleteFile(foundFile)
+                Catch ex As Exception
+                    _err1 += "Could not process " & foundFile & ". Invalid format." & vbCrLf
+                End Try
+            ElseIf foundFile.ToUpper.Contains("QIF") Then
+                ' readfile1 replaces "Test" with the account name taken from the file name.
+                readfile1(foundFile, "US", "Test")
+                My.Computer.FileSystem.DeleteFile(foundFile)
+            End If
+        Next
+        Dim a1 As New Class1
+        Dim ir1 As New importrules1
+        ir1.updateall()
+        ' All messages from every file are collected and shown once, at the end.
+        If _err1.Length > 0 Then MsgBox(_err1)
+        con11.Close()
+
+    End Sub
+
+    ''' <summary>
+    ''' Reads OFX by tag positions, not by a parser. Tags inside each STMTTRN must come in the order
+    ''' TRNTYPE, DTPOSTED, TRNAMT, FITID, NAME.
+    ''' </summary>
+    Public Sub loadbal1(ByVal filename1 As String)
+        Dim op1 As New OpenFileDialog
+        Dim acctid1 As String = ""
+        Dim str1 As String, str4 As String, str2 As String
+        Dim ldgerbal As Decimal
+        Dim pt2 As Integer, pt3 As Integer
+
+        Dim content As String = My.Computer.FileSystem.ReadAllText(filename1)
+        ' 8 is the length of "<ACCTID>".
+        pt2 = content.IndexOf("<ACCTID>") + 8
+        pt3 = 0
+        ' The account id ends at </CCACCTFROM> or, failing that, at <ACCTTYPE>;
+        ' "<ACCTID>12345<ACCTTYPE>" gives "12345".
+        pt3 = content.IndexOf("</CCACCTFROM>", pt2)
+        If pt3 = -1 Then pt3 = content.IndexOf("<ACCTTYPE>", pt2)
+
+        If pt3 > 0 Then
+            str2 = content.Substring(pt2, pt3 - pt2)
+            acctid1 = getaccount(str2)
+        Else
+            str2 = ""
+        End If
+        If str2 = "" Then
+            _err1 += "Account not found for " & filename1 & "." & vbCrLf
+        Else
+            ' For an unknown id, name1 and acctid are both set to the id. _currentdt1 is not set
+            ' in this branch and keeps the value from the previous file.
+            If acctid1 = "" Then
+                _err1 += "New account created for " & str2 & "." & vbCrLf
+                Dim sql1 As String
+                acctid1 = str2
+                Dim balance As Double = 1200
+                sql1 = "insert into tbalances1 (name1,acctid,type1,date1,balance) values(@p0,@p1,'" & "Savings" & "','" & Now.Date.AddYears(-10) & "','" & balance & "')"
+                insertdata(sql1, acctid1, str2)
+            Else
+                ' getdate returns its fixed default when the account has no row.
+                _currentdt1 = getdate(str2)
+            End If
+
+            Dim pos1 As Integer = InStr(content, "<DTSTART>")
+            str4 = ""
+            str4 = content.Substring(content.IndexOf("<DTSTART>"), 17).Replace("<DTSTART>", "")
+            Dim str6 As String
+            str6 = content.Substring(content.IndexOf("<DTEND>"), 17).Replace("<DTEND>", "")
+            Dim str7 As String
+            ' The search starts at index 1 and the loop runs while pos1 > 1, so it ends when
+            ' IndexOf returns -1.
+            pos1 = content.IndexOf("<STMTTRN>", 1)
+
+            Dim rpt1 As String = ""
+            Dim amt1 As Decimal
+
+            Dim i1 As Integer = 1
+            Dim id1 As Integer
+            While pos1 > 1
+                id1 = content.IndexOf("</STMTTRN>", pos1)
+                ' The + 10 keeps the whole "</STMTTRN>" inside mystr.
+                Dim mystr As String = content.Substring(pos1, id1 - pos1 + 10)
+                Dim id2 As Integer = mystr.IndexOf("<DTPOSTED>")
+                ' 18 is the length of "<STMTTRN>" plus "<TRNTYPE>", so str21 is the TRNTYPE value
+                ' when it follows directly.
+                Dim id3 As Integer = 18
+                Dim str21 As String = Trim(mystr.Substring(id3, id2 - id3))
+
+                id3 = id2
+                id2 = mystr.IndexOf("<TRNAMT>")
+                id3 = id3 + 10
+                Dim str9 As String = Trim(mystr.Substring(id3, id2 - id3 - 4))
+                id3 = id2
+                id2 = mystr.IndexOf("<FITID>")
+                id3 = id3 + 8
+                Dim str8 As String = Trim(mystr.Substring(id3, id2 - id3))
+                str8 = str8.Replace(vbCr, "")
+                id3 = id2
+                id2 = mystr.IndexOf("<", id3 + 7)
+                id3 = id3 + 7
+                Dim str20 As String = Trim(mystr.Substring(id3, id2 - id3))
+                str20 = str20.Replace(vbCr, "")
+                id3 = mystr.IndexOf("<NAME>")
+                id2 = mystr.IndexOf("</STMTTRN>")
+
+                id3 = id3 + 6
+                Dim payee1 As String = Trim(mystr.Substring(id3, id2 - id3))
+                payee1 = payee1.Replace("'", "")
+                payee1 = payee1.Replace(vbCr, "")
+                id3 = id2
+                ' Only the first eight characters (yyyymmdd) are used; they are rearranged to
+                ' mm/dd/yyyy for Convert.ToDateTime.
+                Dim date2 As String = str9.Substring(4, 2) & "/" & str9.Substring(6, 2) & "/" & str9.Substring(0, 4)
+
+                Dim date1 As Date = Convert.ToDateTime(date2)
+                Dim sql2 As String
+                ' The sign picks the column: -25.50 is stored as amount 25.50 with credit1 0, and
+                ' 40 is stored as amount 0 with credit1 40.
+                If Convert.ToDouble(str8) < 0 Then
+                    amt1 = Convert.ToDecimal(str8) * -1
+                    sql2 = "Insert into temptr12(date1,payee,amount,credit1,accounts,fitid) values('" & date1 & "',@p0,'" & amt1 & "','" & "0" & "',@p1,@p2)"
+                Else
+                    sql2 = "Insert into temptr12(date1,payee,amount,credit1,accounts,fitid) values('" & date1 & "',@p0,'0','" & Convert.ToDecimal(str8) & "',@p1,@p2)"
+                End If
+
+                ' acctid1 is the account name here, not the OFX id.
+                insertdata(sql2, payee1, acctid1, str20)
+                rpt1 += sql2 & vbCrLf
+                ' Searching from the closing tag finds the next transaction.
+                pos1 = content.IndexOf("<STMTTRN>", id1)
+
+            End While
+            ' LEDGERBAL is looked for after the last transaction. With no transactions, id1 is 0
+            ' and the search starts at the beginning.
+            pos1 = content.IndexOf("<BALAMT>", id1)
+            pos1 = pos1 + 8
+            Dim pos6 As Integer = content.IndexOf("<DTASOF>", pos1)
+            ldgerbal = Convert.ToDecimal(content.Substring(pos1, pos6 - pos1))
+            pos1 = pos6 + 8
+            pos6 = content.IndexOf("</LEDGERBAL>", pos1)
+            str7 = content.Substring(pos1, pos6 - pos1)
+            str1 = Convert.ToDateTime(str7.Substring(4, 2) & "/" & str7.Substring(6, 2) & "/" & str7.Substring(0, 4))
+            ' The stored balance date never moves before _currentdt1.
+            If CDate(str1) < _currentdt1 Then
+                str1 = _currentdt1
+            Else
+            End If
+
+            ' @p0 is the OFX id and @p1 is the account name.
+            Dim sql7 As String = "update tbalances1 set balance='" & ldgerbal & "', date1='" & str1 & "', acctid=@p0 where name1=@p1"
+            'update the balance in bal table
+            Try
+                insertdata(sql7, str2, acctid1)
+            Catch ex As Exception
+
+            End Try
+
+            Dim sql3 As String = ""
+            Try
+
+            Catch ex As Exception
+
+            End Try
+
+        End If
+
+    End Sub
+    ''' <summary>
+    ''' Requires con11 to be open. Failures are caught here and not reported to the caller.
+    ''' </summary>
+    Sub insertdata(ByVal str1 As String)
+        Dim cmd1 As New SqlCeCommand
+        cmd1.Connection = con11
+        cmd1.CommandText = str1
+
+        Try
+            cmd1.ExecuteNonQuery()
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+    Private Sub insertdata(ByVal str1 As String, ByVal ParamArray values() As Object)
+        Dim cmd1 As New SqlCeCommand
+        cmd1.Connection = con11
+        cmd1.CommandText = str1
+        For i As Integer = 0 To values.Length - 1
+            cmd1.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+
+        Try
+            cmd1.ExecuteNonQuery()
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+    ''' <summary>
+    ''' Uses its own connection. It returns the last matching name1, or "" when none matches.
+    ''' </summary>
+    Public Function getaccount(ByVal acctid As String)
+        Dim rv1 As String = ""
+        Using con11 As New SqlCeConnection
+            con11.ConnectionString = My.Settings.Test11ConnectionString()
+            con11.Open()
+
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = con11
+            cmd1.CommandText = "Select name1 from tbalances1 where acctid=@p0"
+            cmd1.Parameters.AddWithValue("@p0", If(acctid, ""))
+            Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
+
+            While dr1.Read
+                rv1 = dr1.GetString(0)
+
+            End While
+            dr1.Close()
+            con11.Close()
+        End Using
+        Return rv1
+    End Function
+    Public Function getdate(ByVal acctid As String) As Date
+        Dim rv1 As Date = Convert.ToDateTime("01/01/2000")
+        Using con11 As New SqlCeConnection
+            con11.ConnectionString = My.Settings.Test11ConnectionString()
+            con11.Open()
+
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = con11
+            cmd1.CommandText = "Select date1 from tbalances1 where acctid=@p0"
+            cmd1.Parameters.AddWithValue("@p0", If(acctid, ""))
+            Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
+
+            While dr1.Read
+                rv1 = Convert.ToDateTime(dr1.GetValue(0))
+
+            End While
+            dr1.Close()
+            con11.Close()
+        End Using
+
+        Return rv1
+    End Function
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If t1.IsAlive Then
+            Try
+                t1.Abort()
+                Me.Close()
+            Catch ex As Exception
+
+            End Try
+
+
+        Else
+
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Polls at the default timer interval and closes the form once the worker ends.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        If t1.IsAlive Then
+
+        Else
+            Timer1.Stop()
+            Me.Close()
+        End If
+    End Sub
+    ''' <summary>
+    ''' The account name is the file name before the first "-". "Savings-export.qif" gives
+    ''' "Savings"; with no dash the whole file name is used.
+    ''' </summary>
+    Sub readfile1(ByVal str1 As String, ByVal bank1 As String, ByVal accounts1 As String)
+        Try
+            accounts1 = System.IO.Path.GetFileName(str1).Split("-"c)(0)
+
+
+        Catch ex As Exception
+            _err1 += "Invalid filename for file " & str1 & ". Please try manual import." & vbCrLf
+            Exit Sub
+        End Try
+        Dim file2 As System.IO.StreamReader
+        file2 = My.Computer.FileSystem.OpenTextFileReader(str1)
+
+
+        Dim skipheader1 As Boolean = False
+        Dim categ1 As String = ""
+        Dim payee1 As String = ""
+        Dim amount As Double = 0
+        ' Staged fitid values are sequence numbers starting one past the highest tr1 id.
+        Dim seq1 As Integer = getidcnt1() + 1
+        Do While file2.Peek <> -1
+            Dim str14 As String = file2.ReadLine
+
+            If str14.StartsWith("C") Then categ1 = str14.Replace("C", "")
+            If str14.StartsWith("N") Then
+                Dim num1 As String = str14.Replace("N", "")
+            End If
+            If str14.StartsWith("T") Then
+                amount = Convert.ToDouble(str14.Replace("T", "").Replace("$", ""))
+            End If
+            If str14.StartsWith("P") Then
+                ' P and M lines of one record are joined into a single payee.
+                payee1 += Mid(str14, 2)
+                If payee1.Contains("'") Then
+                    payee1 = payee1.Replace("'", "")
+                End If
+            End If
+            If str14.StartsWith("M") Then
+                payee1 += Mid(str14, 2)
+                If payee1.Contains("'") Then
+                    payee1 = payee1.Replace("'", "")
+                End If
+
+            End If
+            Dim d1 As String
+            If str14.StartsWith("D") Then
+                ' An apostrophe before the year becomes a slash.
+                d1 = str14.Replace("D", "").Replace("'", "/")
+            End If
+            ' "^" ends a record. amount and d1 keep their values when a later record omits them.
+            If str14.StartsWith("^") Then
+                If bank1 = "India" Then
+
+                End If
+                Dim sql2, delsql As String
+                If amount > 0 Then
+                    delsql = "delete from tr1 where payee='" & payee1 & "' and date='" & d1 & "' and amount='0' and credit1='" & amount & "'"
+                    sql2 = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@p0,'" & Convert.ToDateTime(d1) & "','" & "0" & "','" & amount & "',@p1,'" & seq1.ToString & "')"
+                Else
+                    ' Zero or negative amounts go to the amount column as positive values, e.g.
+                    ' T-12.00 becomes amount 12.
+                    amount = -amount
+                    delsql = "delete from tr1 where payee='" & payee1 & "' and date='" & d1 & "' and amount='" & amount & "' and credit1='0'"
+                    sql2 = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@p0,'" & Convert.ToDateTime(d1) & "','" & amount & "','" & "0" & "',@p1,'" & seq1.ToString & "')"
+                End If
+                ' A copy is needed because payee1 is cleared before the insert.
+                Dim payeeval1 As String = payee1
+                Try
+                    seq1 += 1
+                    payee1 = ""
+                Catch ex As Exception
+
+                End Try
+                insertdata(sql2, payeeval1, accounts1)
+            End If
+            If skipheader1 = True Then
+
+            End If
+        Loop
+        file2.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Returns 0 when tr1 is empty, because converting the NULL max fails and the error is caught.
+    ''' </summary>
+    Public Function getidcnt1() As Integer
+        Dim con1 As New SqlCeConnection
+        con1.ConnectionString = My.Settings.Test11ConnectionString()
+
+        con1.Open()
+        Dim cmd1 As New SqlCeCommand
+        cmd1.Connection = con1
+        Dim id1 As Integer = 0
+        cmd1.CommandText = "Select max(id) from tr1"
+        Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
+        While dr1.Read
+
+            Try
+                id1 = Convert.ToInt32(dr1.GetValue(0))
+            Catch ex As Exception
+
+            End Try
+
+        End While
+        dr1.Close()
+        con1.Close()
+        Return id1
+
+
+    End Function
+End Class

@@ -1,0 +1,33 @@
+Public Class checkupdate1
+    Sub checkupdates()
+        Cursor = Cursors.WaitCursor
+        Dim astr As String = My.Computer.FileSystem.GetTempFileName
+
+        Dim web As New Net.WebClient
+
+        Try
+
+
+            web.DownloadFile("http://www.updates.example/version1.txt", astr)
+            Dim rtext As String = My.Computer.FileSystem.ReadAllText(astr)
+            My.Computer.FileSystem.DeleteFile(astr)
+            ' The downloaded text must parse as a number, and anything above 0.09 counts as an
+            ' update. A download or parse failure goes to the Catch.
+            If Convert.ToDouble(rtext) > 0.09 Then
+                MsgBox("Updates available", MsgBoxStyle.Information, "Information")
+            Else
+                MsgBox("No update is available", MsgBoxStyle.Information, "Information")
+            End If
+
+        Catch ex As Exception
+            MsgBox("Error. " & ex.Message.ToString, MsgBoxStyle.Information, "Information")
+        End Try
+        ' This reset sits after the Try, so it runs on both the success and the error paths.
+        Cursor = Cursors.Default
+        Return
+    End Sub
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        checkupdates()
+
+    End Sub
+End Class

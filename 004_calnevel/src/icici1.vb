@@ -1,0 +1,234 @@
+Imports System.Data
+Imports System.Text
+Imports System.Security.Cryptography
+Imports System.Management
+Imports System.Data.SqlServerCe
+''' <summary>
+''' Constructing this class performs the whole import at once. It signs in, reads the balance and
+''' the mini statement, stages the rows in temptr12, runs the import rules and then empties
+''' temptr12.
+''' </summary>
+Public Class icici1
+    Public username As String
+    Public password As String
+    Public accounts As String
+    Public accountnumber As String
+    Public id1 As Integer
+    Public Sub New(ByVal ls1 As ListBox)
+
+
+        ' The fitid numbering starts one above the current max id in tr1. An empty tr1 gives 0
+        ' from getidcnt1, so numbering starts at 1.
+        id1 = getidcnt1() + 1
+        importicici1()
+    End Sub
+    Public Sub New(ByVal username1 As String, ByVal password1 As String, ByVal accounts1 As String)
+        username = username1
+        password = password1
+        accounts = accounts1
+
+        id1 = getidcnt1() + 1
+        importicici1()
+    End Sub
+    Public Sub New(ByVal username1 As String, ByVal password1 As String, ByVal accounts1 As String, ByVal accountnumber1 As String)
+        username = username1
+        password = password1
+        accounts = accounts1
+        accountnumber = accountnumber1
+
+        id1 = getidcnt1() + 1
+        importicici1()
+
+    End Sub
+    Public Sub importicici1()
+        Dim x As New AllPage1(False, 0)
+        x.navigateToWebPage("https://infinity.icicibank.co.in/BANKAWAY?Action.RetUser.Init.001=Y&AppSignonBankId=ICI&AppType=corporate&abrdPrf=N")
+        x.setTextboxTextByName("CorporateSignonCorpId", username)
+        x.setTextboxTextByName("CorporateSignonPassword", password)
+        x.clickElementByName("Action.CorpUser.Signon")
+        ' Sign-in must finish before this click, because the account link is found by its text on
+        ' the page shown after sign-in.
+        x.clickLinkByInnerHTML2(accountnumber, 4, "Mini")
+        ' Each table is read in its own Try, so a missing or malformed table does not stop the
+        ' remaining tables from being read.
+        Try
+            insert2(x.parseTable(20))
+        Catch ex As Exception
+
+        End Try
+        Try
+            insert1(x.parseTable(24))
+        Catch ex As Exception
+
+        End Try
+        Try
+            insert1(x.parseTable(23))
+        Catch ex As Exception
+
+        End Try
+
+        ' The staged rows must be processed by the import rules before temptr12 is cleared.
+        ' Otherwise they are lost.
+        Dim a1 As New importrules1
+        a1.updateall()
+        Dim ao1 As New Class1
+        Dim st11 As String
+        st11 = "Delete from temptr12"
+        ao1.insertdata1(st11)
+    End Sub
+    Public Sub insert2(ByVal str1 As String)
+
+        Using ax As New SqlCeConnection
+            ax.ConnectionString = My.Settings.Test11ConnectionString
+
+            ax.Open()
+
+            Dim x1 As New SqlCeCommand
+            Dim st1, str11 As String
+            x1.Connection = ax
+            st1 = str1
+            str11 = ""
+            ' Rows are separated by "~" and cells by "^". The loop stops before the last piece.
+            Dim values() As String = st1.Split(New Char() {"~"c})
+            Dim values1() As String
+            For j As Integer = 0 To values.Length - 2
+
+                values1 = values(j).Split(New Char() {"^"c})
+                str11 = values1(1).Replace("&nbsp;", "").Replace("<BR>", "")
+                Dim cntr1, cntr2, cntr3 As Integer
+                ' The balance is the text between "INR" and the next "<". For example, "INR
+                ' 1,234.50<" yields " 1,234.50", which is then parsed with the current culture.
+                cntr1 = str11.IndexOf("INR")
+                cntr2 = cntr1 + 3
+                cntr1 = str11.IndexOf("<", cntr2 + 1)
+
+                x1.Parameters.Clear()
+                x1.Parameters.AddWithValue("@balance", CStr(System.Convert.ToDouble(str11.Substring(cntr2, cntr1 - cntr2))))
+                x1.Parameters.AddWithValue("@date1", CStr(System.DateTime.Now))
+                x1.Parameters.AddWithValue("@name1", If(accounts, ""))
+                ' Every row updates the same row, matched by account name, so the last row parsed
+                ' sets the stored balance.
+                x1.CommandText = "Update tbalances1 set balance=@balance,date1=@date1 where name1=@name1"
+
+                x1.ExecuteNonQuery()
+
+
+            Next
+            ax.Close()
+        End Using
+
+    End Sub
+
+    Public Sub insert1(ByVal str1 As String)
+        Dim ax As New SqlCeConnection
+        Try
+            ax.ConnectionString = My.Settings.Test11ConnectionString
+            ax.Open()
+            Dim x1 As New SqlCeCommand
+            Dim st1, str11 As String
+            x1.Connection = ax
+            st1 = str1
+            Dim values() As String = st1.Split(New Char() {"~"c})
+            Dim values1() As String
+            Dim accountnum As String
+            Dim paymentdate1, paymentamount1, codedescription1, amount1 As String
+            Dim billid1 As Integer
+            ' The loop starts at 1, so the first piece is never stored.
+            For j As Integer = 1 To values.Length - 1
+
+                values1 = values(j).Split(New Char() {"^"c})
+                ' Cell 1 holds the date text in day/month/year order. Cell 2 is stored as the
+                ' payee with quotes removed, cell 3 decides debit or credit, and cell 4 is the
+                ' amount with "INR" removed.
+                accountnum = values1(1)
+                paymentdate1 = values1(2).Replace("&nbsp;", "").Replace("<BR>", "").Replace("'", "")
+                codedescription1 = values1(3).Replace("&nbsp;", "").Replace("<BR>", "")
+                amount1 = values1(4).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "")
+                billid1 = getidcnt1() + 1
+
+                ' A description containing "DR" in any case puts the amount in the amount column
+                ' with credit1 = "0". Every other row stores the reverse.
+                If codedescription1.ToUpper.Contains("DR") = True Then
+                    x1.CommandText = ""
+                    x1.Parameters.Clear()
+                    x1.Parameters.AddWithValue("@accounts", If(accounts, ""))
+                    x1.Parameters.AddWithValue("@payee", paymentdate1)
+                    x1.Parameters.AddWithValue("@date1", CStr(System.Convert.ToDateTime(parsedate(accountnum))))
+                    x1.Parameters.AddWithValue("@amount", amount1)
+                    x1.Parameters.AddWithValue("@credit1", "0")
+                    x1.Parameters.AddWithValue("@fitid", id1.ToString)
+                    x1.CommandText = "Delete from tr1 where accounts1=@accounts and payee=@payee and date=@date1 and amount=@amount and credit1=@credit1"
+                    Try
+                    Catch ex As Exception
+                        MsgBox(x1.CommandText & vbCrLf & ex.Message.ToString)
+                    End Try
+                    x1.CommandText = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@payee,@date1,@amount,@credit1,@accounts,@fitid)"
+
+                Else
+                    x1.Parameters.Clear()
+                    x1.Parameters.AddWithValue("@accounts", If(accounts, ""))
+                    x1.Parameters.AddWithValue("@payee", paymentdate1)
+                    x1.Parameters.AddWithValue("@date1", CStr(System.Convert.ToDateTime(parsedate(accountnum))))
+                    x1.Parameters.AddWithValue("@amount", "0")
+                    x1.Parameters.AddWithValue("@credit1", amount1)
+                    x1.Parameters.AddWithValue("@fitid", id1.ToString)
+                    x1.CommandText = "Delete from tr1 where accounts1=@accounts and payee=@payee and date=@date1 and amount=@amount and credit1=@credit1"
+                    Try
+                    Catch ex As Exception
+                        MsgBox(x1.CommandText & vbCrLf & ex.Message.ToString)
+
+                    End Try
+
+                    x1.CommandText = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@payee,@date1,@amount,@credit1,@accounts,@fitid)"
+
+                End If
+                x1.ExecuteNonQuery()
+
+                ' id1 keeps counting across insert1 calls, so the rows from the second statement
+                ' table continue the numbering after the first.
+                id1 = id1 + 1
+            Next
+            ax.Close()
+        Finally
+            If Not ax Is Nothing Then
+                ax.Dispose()
+            End If
+        End Try
+    End Sub
+    Public Function getidcnt1() As Integer
+        Dim ax As New SqlCeConnection
+        ax.ConnectionString = My.Settings.Test11ConnectionString
+
+        ax.Open()
+
+        Dim x1 As New SqlCeCommand
+        Dim st1, str11 As String
+        Dim inter1 As Integer = 0
+        x1.Connection = ax
+        x1.CommandText = "Select max(id) from tr1"
+
+        Dim rdp1 As SqlCeDataReader
+        rdp1 = x1.ExecuteReader()
+        While rdp1.Read()
+            Try
+                ' max(id) on an empty table returns DBNull. Converting it throws, the exception is
+                ' caught here, and inter1 stays 0.
+                inter1 = Convert.ToInt32(rdp1.GetValue(0))
+            Catch ex As Exception
+
+            End Try
+
+        End While
+        rdp1.Close()
+        ax.Close()
+        Return inter1
+
+    End Function
+    Public Function parsedate(ByVal date1 As String) As String
+        ' The first two "/" parts are swapped, so "d/m/y" becomes "m/d/y". Text with fewer than
+        ' three parts throws IndexOutOfRangeException.
+        Dim values() As String = date1.Split(New Char() {"/"c})
+        Return values(1) + "/" + values(0) + "/" + values(2)
+
+    End Function
+End Class
