@@ -421,8 +421,8 @@ Partial Public Class MDIParent1
         ' Seeded only once, when the setting is empty. It is saved at once so the value survives a
         ' crash before exit.
         If My.Settings.bankac1 = "" Then
-            Dim cs41 As cs4.Class1
-            cs41 = New cs4.Class1
+            Dim cs41 As cs4.StringCipher
+            cs41 = New cs4.StringCipher
             My.Settings.bankac1 = cs41.EncryptString128Bit("no", "YOUR_ENCRYPTION_KEY")
             My.Settings.Save()
         End If

@@ -26,7 +26,7 @@ Public Class autoimportallaccounts1
         Me.error2 = ""
         'check if bank profile activate
         If My.Settings.lite1 = True Then
-            Dim c1 As New cs4.Class1
+            Dim c1 As New cs4.StringCipher
             Try
                 ' In lite mode a decrypt failure is treated the same as a "no" value. Either way
                 ' the run stops before the database is touched.

@@ -15,7 +15,7 @@ Public Class check1
 
         Dim keyvalue As String = ""
 
-        Dim p1 As New cs4.Class1
+        Dim p1 As New cs4.StringCipher
 
         Dim nuse1 As Double
 
@@ -66,7 +66,7 @@ Public Class check1
     ''' </summary>
     Function checkkey11() As Boolean
         Try
-            Dim p1 As New cs4.Class1
+            Dim p1 As New cs4.StringCipher
 
             Dim keyvalue As String = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE", True).OpenSubKey("TORTERO", True).GetValue("test1")
             If keyvalue = "" Then

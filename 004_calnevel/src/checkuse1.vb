@@ -8,7 +8,7 @@ Public Class checkuse1
         Dim norofrec1 As Double = 0
         Dim husecount As Integer = 0
         Dim str1 As String
-        Dim entcls As New cs4.Class1
+        Dim entcls As New cs4.StringCipher
         Using con As New SqlCeConnection
             con.ConnectionString = My.Settings.Test11ConnectionString
             con.Open()
@@ -56,7 +56,7 @@ Public Class checkuse1
         Dim norofrec1 As Double = 0
         Dim husecount As Integer = 0
         Dim str1 As String
-        Dim entcls As New cs4.Class1
+        Dim entcls As New cs4.StringCipher
         Using con As New SqlCeConnection
             con.ConnectionString = My.Settings.Test11ConnectionString
             con.Open()

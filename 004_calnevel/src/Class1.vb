@@ -1,0 +1,71 @@
+Imports System.Data.SqlServerCe
+
+''' <summary>
+''' Data helper over the working database (Test11): counts accounts, runs a statement, binds a
+''' query to a grid and deletes single rows for the screens that list them.
+''' </summary>
+Public Class Class1
+
+    Public Function checkaccounts() As Integer
+        Using con As New SqlCeConnection()
+            con.ConnectionString = My.Settings.Test11ConnectionString
+            con.Open()
+            Dim com As New SqlCeCommand()
+            com.Connection = con
+            com.CommandText = "select count(*) from tbalances1"
+            Dim r As SqlCeDataReader = com.ExecuteReader()
+            Dim n As Integer = 0
+            If r.Read() Then n = Convert.ToInt32(r.GetValue(0))
+            r.Close()
+            con.Close()
+            Return n
+        End Using
+    End Function
+
+    Public Sub insertdata1(ByVal sql As String)
+        run1(sql)
+    End Sub
+
+    Public Sub loaddgview1(ByVal grid As DataGridView, ByVal sql As String)
+        Using con As New SqlCeConnection()
+            con.ConnectionString = My.Settings.Test11ConnectionString
+            con.Open()
+            Dim t As New DataTable()
+            Dim a As New SqlCeDataAdapter(sql, con)
+            a.Fill(t)
+            grid.DataSource = t
+            con.Close()
+        End Using
+    End Sub
+
+    Public Sub deletecategory1(ByVal category As String)
+        run1("delete from category1 where category=@p0", category)
+    End Sub
+
+    Public Sub deletecol(ByVal id As Integer)
+        run1("delete from tr1 where id=@p0", id)
+    End Sub
+
+    Public Sub deletefam1(ByVal name As String, ByVal relationship As String, ByVal bdate1 As Date)
+        run1("delete from tblfam1 where name=@p0 and relationship=@p1 and bdate1=@p2", name, relationship, bdate1)
+    End Sub
+
+    Public Sub deletetax1(ByVal taxp1 As String)
+        run1("delete from tax where taxp1=@p0", taxp1)
+    End Sub
+
+    Private Sub run1(ByVal sql As String, ByVal ParamArray values() As Object)
+        Using con As New SqlCeConnection()
+            con.ConnectionString = My.Settings.Test11ConnectionString
+            con.Open()
+            Dim com As New SqlCeCommand()
+            com.Connection = con
+            com.CommandText = sql
+            For i As Integer = 0 To values.Length - 1
+                com.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            com.ExecuteNonQuery()
+            con.Close()
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,516 @@
+Imports System.Data.SqlServerCe
+
+''' <summary>
+''' The typed DataSet behind the grids: the twenty tables the forms bind to by name (BindingSource
+''' DataMember) and fill through the adapters in DataSet1TableAdapters below. Id columns count down
+''' from -1 so rows added in a grid carry a temporary id until Update and the next Fill.
+''' </summary>
+Partial Public Class DataSet1
+    Inherits DataSet
+
+    Private Shared ReadOnly TText As Type = GetType(String)
+    Private Shared ReadOnly TInt As Type = GetType(Integer)
+    Private Shared ReadOnly TNum As Type = GetType(Double)
+    Private Shared ReadOnly TDate As Type = GetType(DateTime)
+
+    ''' <summary>
+    ''' Adds the columns given as name/type pairs and makes key (if not "") the primary key; an
+    ''' integer key is an AutoIncrement id with seed -1 and step -1.
+    ''' </summary>
+    Private Shared Sub Define(ByVal table As DataTable, ByVal key As String, ByVal ParamArray cols() As Object)
+        For n As Integer = 0 To cols.Length - 1 Step 2
+            table.Columns.Add(CStr(cols(n)), CType(cols(n + 1), Type))
+        Next
+        If key = "" Then Return
+        Dim k As DataColumn = table.Columns(key)
+        If k.DataType Is TInt Then
+            k.AutoIncrement = True
+            k.AutoIncrementSeed = -1
+            k.AutoIncrementStep = -1
+        End If
+        table.PrimaryKey = New DataColumn() {k}
+    End Sub
+
+    Public Class tr1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("tr1")
+            Define(Me, "id", "id", TInt, "payee", TText, "accounts1", TText, "category", TText, "description", TText, "links", TText, "date", TDate, "amount", TNum, "credit1", TNum, "essentials1", TText, "date1", TDate, "fitid", TText)
+        End Sub
+    End Class
+
+    Public Class tbalances1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("tbalances1")
+            Define(Me, "name1", "name1", TText, "acctid", TText, "type1", TText, "balance", TNum, "date1", TDate, "userid", TText, "password", TText, "bank1", TText, "state1", TText, "supported1", TText)
+        End Sub
+    End Class
+
+    Public Class tbalances11DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("tbalances11")
+            Define(Me, "", "name1", TText)
+        End Sub
+    End Class
+
+    Public Class accounttype1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("accounttype1")
+            Define(Me, "", "type1", TText)
+        End Sub
+    End Class
+
+    Public Class banksall1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("banksall1")
+            Define(Me, "", "banks1", TText)
+        End Sub
+    End Class
+
+    Public Class category1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("category1")
+            Define(Me, "category", "category", TText, "budget", TNum)
+        End Sub
+    End Class
+
+    Public Class taxDataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("tax")
+            Define(Me, "taxp1", "taxp1", TText, "short1", TText)
+        End Sub
+    End Class
+
+    Public Class tblassets1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("tblassets1")
+            Define(Me, "id", "id", TInt, "name1", TText, "description", TText, "type1", TText)
+            ' The asset form's error message says fields must be shorter than 100 characters.
+            For Each c As String In New String() {"name1", "description", "type1"}
+                Columns(c).MaxLength = 100
+            Next
+        End Sub
+    End Class
+
+    Public Class tbletr1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("tbletr1")
+            Define(Me, "id", "id", TInt, "name1", TText, "description", TText, "date", TDate, "date1", TDate)
+        End Sub
+    End Class
+
+    Public Class tblfam1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("tblfam1")
+            Define(Me, "id", "name", TText, "relationship", TText, "bdate1", TDate, "id", TInt)
+        End Sub
+    End Class
+
+    Public Class friendstr1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("friendstr1")
+            Define(Me, "id", "id", TInt, "payee", TText, "date", TDate, "amount", TNum, "credit1", TNum)
+        End Sub
+    End Class
+
+    Public Class friendstr11DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("friendstr11")
+            Define(Me, "id", "id", TInt, "payee", TText, "description", TText, "date", TDate, "amount", TNum, "credit1", TNum)
+        End Sub
+    End Class
+
+    Public Class billesotf1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("billesotf1")
+            Define(Me, "id", "id", TInt, "payee", TText, "billdate", TDate, "amount", TNum)
+        End Sub
+    End Class
+
+    Public Class billsr1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("billsr1")
+            Define(Me, "id", "id", TInt, "payee", TText, "day", TInt)
+        End Sub
+    End Class
+
+    Public Class tblprules1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("tblprules1")
+            Define(Me, "id", "id", TInt, "payee", TText, "renameto", TText)
+        End Sub
+    End Class
+
+    Public Class securities1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("securities1")
+            Define(Me, "id", "id", TInt, "sec1", TText, "buy1", TNum, "bcom1", TNum, "sale1", TNum, "scom1", TNum, "buydate1", TDate, "saledate1", TDate, "qty", TInt, "comments", TText)
+        End Sub
+    End Class
+
+    Public Class exchange1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("exchange1")
+            Define(Me, "", "name1", TText)
+        End Sub
+    End Class
+
+    Public Class temptr1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("temptr1")
+            Define(Me, "id", "id", TInt, "payee", TText, "accounts", TText, "category", TText, "amount", TNum, "credit1", TNum, "date1", TDate)
+        End Sub
+    End Class
+
+    Public Class tempvendor1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("tempvendor1")
+            Define(Me, "", "vendor1", TText)
+        End Sub
+    End Class
+
+    Public Class trules1DataTable
+        Inherits DataTable
+        Public Sub New()
+            MyBase.New("trules1")
+            Define(Me, "id", "payee", TText, "category", TText, "id", TInt)
+        End Sub
+    End Class
+
+    Private ReadOnly _tr1 As New tr1DataTable
+    Private ReadOnly _tbalances1 As New tbalances1DataTable
+    Private ReadOnly _tbalances11 As New tbalances11DataTable
+    Private ReadOnly _accounttype1 As New accounttype1DataTable
+    Private ReadOnly _banksall1 As New banksall1DataTable
+    Private ReadOnly _category1 As New category1DataTable
+    Private ReadOnly _tax As New taxDataTable
+    Private ReadOnly _tblassets1 As New tblassets1DataTable
+    Private ReadOnly _tbletr1 As New tbletr1DataTable
+    Private ReadOnly _tblfam1 As New tblfam1DataTable
+    Private ReadOnly _friendstr1 As New friendstr1DataTable
+    Private ReadOnly _friendstr11 As New friendstr11DataTable
+    Private ReadOnly _billesotf1 As New billesotf1DataTable
+    Private ReadOnly _billsr1 As New billsr1DataTable
+    Private ReadOnly _tblprules1 As New tblprules1DataTable
+    Private ReadOnly _securities1 As New securities1DataTable
+    Private ReadOnly _exchange1 As New exchange1DataTable
+    Private ReadOnly _temptr1 As New temptr1DataTable
+    Private ReadOnly _tempvendor1 As New tempvendor1DataTable
+    Private ReadOnly _trules1 As New trules1DataTable
+
+    Public Sub New()
+        MyBase.New("DataSet1")
+        Tables.AddRange(New DataTable() {_tr1, _tbalances1, _tbalances11, _accounttype1, _banksall1, _category1, _tax, _tblassets1, _tbletr1, _tblfam1,
+                                         _friendstr1, _friendstr11, _billesotf1, _billsr1, _tblprules1, _securities1, _exchange1, _temptr1, _tempvendor1, _trules1})
+    End Sub
+
+    Public ReadOnly Property tr1() As tr1DataTable
+        Get
+            Return _tr1
+        End Get
+    End Property
+    Public ReadOnly Property tbalances1() As tbalances1DataTable
+        Get
+            Return _tbalances1
+        End Get
+    End Property
+    Public ReadOnly Property tbalances11() As tbalances11DataTable
+        Get
+            Return _tbalances11
+        End Get
+    End Property
+    Public ReadOnly Property accounttype1() As accounttype1DataTable
+        Get
+            Return _accounttype1
+        End Get
+    End Property
+    Public ReadOnly Property banksall1() As banksall1DataTable
+        Get
+            Return _banksall1
+        End Get
+    End Property
+    Public ReadOnly Property category1() As category1DataTable
+        Get
+            Return _category1
+        End Get
+    End Property
+    Public ReadOnly Property tax() As taxDataTable
+        Get
+            Return _tax
+        End Get
+    End Property
+    Public ReadOnly Property tblassets1() As tblassets1DataTable
+        Get
+            Return _tblassets1
+        End Get
+    End Property
+    Public ReadOnly Property tbletr1() As tbletr1DataTable
+        Get
+            Return _tbletr1
+        End Get
+    End Property
+    Public ReadOnly Property tblfam1() As tblfam1DataTable
+        Get
+            Return _tblfam1
+        End Get
+    End Property
+    Public ReadOnly Property friendstr1() As friendstr1DataTable
+        Get
+            Return _friendstr1
+        End Get
+    End Property
+    Public ReadOnly Property friendstr11() As friendstr11DataTable
+        Get
+            Return _friendstr11
+        End Get
+    End Property
+    Public ReadOnly Property billesotf1() As billesotf1DataTable
+        Get
+            Return _billesotf1
+        End Get
+    End Property
+    Public ReadOnly Property billsr1() As billsr1DataTable
+        Get
+            Return _billsr1
+        End Get
+    End Property
+    Public ReadOnly Property tblprules1() As tblprules1DataTable
+        Get
+            Return _tblprules1
+        End Get
+    End Property
+    Public ReadOnly Property securities1() As securities1DataTable
+        Get
+            Return _securities1
+        End Get
+    End Property
+    Public ReadOnly Property exchange1() As exchange1DataTable
+        Get
+            Return _exchange1
+        End Get
+    End Property
+    Public ReadOnly Property temptr1() As temptr1DataTable
+        Get
+            Return _temptr1
+        End Get
+    End Property
+    Public ReadOnly Property tempvendor1() As tempvendor1DataTable
+        Get
+            Return _tempvendor1
+        End Get
+    End Property
+    Public ReadOnly Property trules1() As trules1DataTable
+        Get
+            Return _trules1
+        End Get
+    End Property
+End Class
+
+Namespace DataSet1TableAdapters
+
+    ''' <summary>
+    ''' What every adapter shares: Fill and Update of one DataTable over the Test11 database through
+    ''' its own select. Update writes added, changed and deleted rows with commands built from that
+    ''' select, so the select must name one table and include its key.
+    ''' </summary>
+    Public MustInherit Class TableAdapterBase
+        Private ReadOnly selectSql As String
+        Private _clearBeforeFill As Boolean = True
+
+        Protected Sub New(ByVal selectSql As String)
+            Me.selectSql = selectSql
+        End Sub
+
+        ''' <summary>When True, Fill empties the table first so it replaces rows instead of adding them.</summary>
+        Public Property ClearBeforeFill() As Boolean
+            Get
+                Return _clearBeforeFill
+            End Get
+            Set(ByVal value As Boolean)
+                _clearBeforeFill = value
+            End Set
+        End Property
+
+        Public Function Fill(ByVal dataTable As DataTable) As Integer
+            If _clearBeforeFill Then dataTable.Clear()
+            Using con As New SqlCeConnection()
+                con.ConnectionString = My.Settings.Test11ConnectionString
+                con.Open()
+                Dim adapter As New SqlCeDataAdapter(selectSql, con)
+                Return adapter.Fill(dataTable)
+            End Using
+        End Function
+
+        Public Function Update(ByVal dataTable As DataTable) As Integer
+            Using con As New SqlCeConnection()
+                con.ConnectionString = My.Settings.Test11ConnectionString
+                con.Open()
+                Dim adapter As New SqlCeDataAdapter(selectSql, con)
+                Dim builder As New SqlCeCommandBuilder(adapter)
+                Return adapter.Update(dataTable)
+            End Using
+        End Function
+    End Class
+
+    Public Class tr1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT id, payee, accounts1, category, description, links, date, amount, credit1, essentials1, date1, fitid FROM tr1")
+        End Sub
+    End Class
+
+    Public Class tbalances1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT name1, acctid, type1, balance, date1, userid, password, bank1, state1, supported1 FROM tbalances1")
+        End Sub
+    End Class
+
+    ''' <summary>The account names again, as a second table for the account combo boxes.</summary>
+    Public Class tbalances11TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT name1 FROM tbalances1")
+        End Sub
+    End Class
+
+    Public Class accounttype1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT type1 FROM accounttype1")
+        End Sub
+    End Class
+
+    Public Class banksall1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT banks1 FROM banksall1")
+        End Sub
+    End Class
+
+    Public Class category1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT category, budget FROM category1")
+        End Sub
+    End Class
+
+    Public Class taxTableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT taxp1, short1 FROM tax")
+        End Sub
+    End Class
+
+    Public Class tblassets1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT id, name1, description, type1 FROM tblassets1")
+        End Sub
+    End Class
+
+    Public Class tbletr1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT id, name1, description, date, date1 FROM tbletr1")
+        End Sub
+    End Class
+
+    Public Class tblfam1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT name, relationship, bdate1, id FROM tblfam1")
+        End Sub
+    End Class
+
+    ''' <summary>Buddy transactions entered directly: the friendstr1 rows without a description.</summary>
+    Public Class friendstr1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT id, payee, date, amount, credit1 FROM friendstr1 WHERE description IS NULL OR description = ''")
+        End Sub
+    End Class
+
+    ''' <summary>Buddy transactions imported from the register: the friendstr1 rows with a description.</summary>
+    Public Class friendstr11TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT id, payee, description, date, amount, credit1 FROM friendstr1 WHERE description <> ''")
+        End Sub
+    End Class
+
+    Public Class billesotf1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT id, payee, billdate, amount FROM billesotf1")
+        End Sub
+    End Class
+
+    Public Class billsr1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT id, payee, day FROM billsr1")
+        End Sub
+    End Class
+
+    Public Class tblprules1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT id, payee, renameto FROM tblprules1")
+        End Sub
+    End Class
+
+    Public Class securities1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT id, sec1, buy1, bcom1, sale1, scom1, buydate1, saledate1, qty, comments FROM securities1")
+        End Sub
+    End Class
+
+    Public Class exchange1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT name1 FROM exchange1")
+        End Sub
+    End Class
+
+    Public Class temptr1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT id, payee, accounts, category, amount, credit1, date1 FROM temptr1")
+        End Sub
+    End Class
+
+    Public Class tempvendor1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT vendor1 FROM tempvendor1")
+        End Sub
+    End Class
+
+    Public Class trules1TableAdapter
+        Inherits TableAdapterBase
+        Public Sub New()
+            MyBase.New("SELECT payee, category, id FROM trules1")
+        End Sub
+    End Class
+
+End Namespace

@@ -1,0 +1,3 @@
+' Compile placeholder: declares only what callers use until the class is written.
+Public Class Class12
+End Class

@@ -1,0 +1,4 @@
+' Compile placeholder: declares only what callers use until the class is written.
+Public Class splash1
+    Inherits System.Windows.Forms.Form
+End Class
