@@ -248,6 +248,8 @@ namespace System.Data.SqlServerCe
                             if (v is string && !(p.Value is string)) p.DbType = DbType.String;
                             if (v is double && !(p.Value is double)) p.DbType = DbType.Double;
                             p.Value = v;
+                            DataColumn col = e.StatementType == StatementType.Insert ? dataTable.Columns[p.SourceColumn] : null;
+                            if (col != null && col.AutoIncrement) p.Value = DBNull.Value;   // the database numbers new rows
                         }
                     };
                     return da.Update(dataTable);
