@@ -27,7 +27,7 @@ Public Class Form1
     End Function
     Sub updateall1()
         Dim str1 As String = System.IO.Path.GetTempFileName()
-        wc1.DownloadFile("http://www.updates.example/version2.txt", str1)
+        wc1.DownloadFile(My.Settings.updatesite1 & "version2.txt", str1)
         Dim verinfo1() As String
         verinfo1 = System.IO.File.ReadAllLines(str1)
         If Convert.ToDouble(verinfo1(0)) <= My.Settings.curver1 Then
@@ -48,7 +48,7 @@ Public Class Form1
 
             My.Settings.curver1 = Convert.ToDouble(verinfo1(0))
             My.Settings.Save()
-            Dim strserverurl As String = "http://www.updates.example/update1/"
+            Dim strserverurl As String = My.Settings.updatesite1 & "update1/"
             Dim strtemppath As String = System.IO.Path.GetTempPath
             For f = 1 To verinfo1.Length - 1
                 Dim strtempfilepath As String
