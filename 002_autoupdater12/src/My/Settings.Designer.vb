@@ -52,16 +52,13 @@ Namespace My
             End Set
         End Property
         
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("http://www.updates.example/")>  _
-        Public Property updatesite1() As String
+        Public ReadOnly Property updatesite1() As String
             Get
                 Return CType(Me("updatesite1"),String)
             End Get
-            Set
-                Me("updatesite1") = value
-            End Set
         End Property
     End Class
 End Namespace
