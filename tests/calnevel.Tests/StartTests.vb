@@ -201,6 +201,44 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub EveryProfileTableComesBackAfterSaveAndLogIn()
+        TestDb.Fresh()
+        NewProfile("anna")
+        AddAccountAndTransaction("Cash", "Grocer")
+        Dim c As New calnevel.Class1
+        For Each sql As String In {
+            "insert into tr11(payee,date,amount,credit1,description,category,essentials1,link) values('Plan','1/1/2025','5','0','d','Misc','e','son-school')",
+            "insert into rules1(payee,category) values('Grocer','Grocery')",
+            "insert into essentials1(payee,category) values('Grocer','Essential')",
+            "insert into tblprules1(payee,renameto) values('GROCER 12','Grocer')",
+            "insert into billesotf1(payee,billdate,amount) values('Power','2/1/2025','30')",
+            "insert into billsr1(payee,day) values('Rent','5')",
+            "insert into tax(taxp1,short1) values('80C','savings')",
+            "insert into tax1(payee,tax) values('Grocer','80C')",
+            "insert into tblfam1(name,relationship) values('Sam','son')",
+            "insert into securities1(sec1,buy1,qty,comments) values('ACME','10','3','NSE')",
+            "insert into friendsall1(name,email) values('Lee','lee@x')",
+            "insert into friendstr1(payee,date,amount,credit1,description) values('Lee','3/1/2024','4','0','taxi')",
+            "insert into tblassets1(name1,description,type1) values('Car','red','Vehicle')",
+            "insert into tblassetstr1(assetname1,payee,date,amount,credit1) values('Car','Garage','3/2/2024','50','0')",
+            "insert into tbletr1(name1,description,date) values('Trip','work','3/3/2024')",
+            "insert into tblexrep1(etr1,trid1) values('Trip','1')"}
+            c.insertdata1(sql)
+        Next
+        Dim tables As String() = {"tr1", "tr11", "rules1", "essentials1", "tblprules1", "billesotf1", "billsr1", "tax", "tax1", "tblfam1", "securities1", "friendsall1", "friendstr1", "tblassets1", "tblassetstr1", "tbletr1", "tblexrep1", "tbalances1"}
+        Dim m As New calnevel.MDIParent1
+        m.saveprofiles1()
+        NewProfile("bob")
+        Assert.Equal("", New calnevel.profilesform1().login1("anna", "pw"))
+        For Each t As String In tables
+            Assert.True(1L = T11("select count(*) from " & t), t)
+        Next
+        Assert.Equal("son-school", T11("select link from tr11"))
+        Assert.Equal(New Date(2025, 2, 1), T11("select billdate from billesotf1"))
+        Assert.Equal(20L, T11("select count(*) from category1"))
+    End Sub
+
+    <Fact>
     Public Sub SavingTwiceReplacesTheProfileRowsAndLeavesOtherProfiles()
         TestDb.Fresh()
         NewProfile("bob")
