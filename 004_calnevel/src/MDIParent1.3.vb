@@ -473,6 +473,8 @@ Partial Public Class MDIParent1
         ' stays, until both are closed.
         backupall1.ShowDialog()
         profilesform1.ShowDialog()
+        ' The profile's data is loaded now: remind the user of the bills due.
+        Dim bills1 As New checkbillsall1
        
         Me.Cursor = Cursors.Default
 

@@ -48,11 +48,11 @@ Partial Public Class MDIParent1
 
     Private Sub ViewTransactionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewTransactionsToolStripMenuItem.Click
         Try
-            friendstrv12.Close()
+            friendstrv1.Close()
         Catch ex As Exception
         End Try
-        friendstrv12.MdiParent = Me
-        friendstrv12.Show()
+        friendstrv1.MdiParent = Me
+        friendstrv1.Show()
     End Sub
 
     Private Sub ImportTransactionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportTransactionsToolStripMenuItem.Click

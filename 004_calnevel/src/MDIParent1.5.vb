@@ -175,6 +175,7 @@ Partial Public Class MDIParent1
         Catch ex As Exception
         End Try
         profilesform1.ShowDialog()
+        Dim bills1 As New checkbillsall1
     End Sub
 
     Private Sub ToolStripMenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem31.Click

@@ -138,6 +138,7 @@ Partial Class friendstrv1
         '
         'DataGridView2
         '
+        Me.DataGridView2.AllowUserToAddRows = False
         DataGridViewCellStyle101.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
         DataGridViewCellStyle101.SelectionBackColor = System.Drawing.Color.Gray
         Me.DataGridView2.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle101
@@ -151,7 +152,7 @@ Partial Class friendstrv1
         Me.DataGridView2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.IdDataGridViewTextBoxColumn1, Me.PayeeDataGridViewTextBoxColumn1, Me.DescriptionDataGridViewTextBoxColumn, Me.DateDataGridViewTextBoxColumn1, Me.AmountDataGridViewTextBoxColumn1, Me.Credit1DataGridViewTextBoxColumn1, Me.Action})
         Me.DataGridView2.DataSource = Me.Friendstr11BindingSource
         Me.DataGridView2.GridColor = System.Drawing.SystemColors.ControlLight
-        Me.DataGridView2.Location = New System.Drawing.Point(10, 14)
+        Me.DataGridView2.Location = New System.Drawing.Point(15, 300)
         Me.DataGridView2.Name = "DataGridView2"
         Me.DataGridView2.RowHeadersVisible = False
         Me.DataGridView2.Size = New System.Drawing.Size(719, 293)
@@ -219,7 +220,7 @@ Partial Class friendstrv1
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(741, 329)
+        Me.ClientSize = New System.Drawing.Size(741, 610)
         Me.Controls.Add(Me.DataGridView2)
         Me.Controls.Add(Me.DataGridView1)
         Me.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

@@ -1,0 +1,111 @@
+Imports System.Data.SqlServerCe
+''' <summary>
+''' Step 1 of the buddy split: the buddy list (table friendsall1: name, email). The table has no
+''' key, so Update writes the grid back whole.
+''' </summary>
+Public Class friendsall1
+
+    Private Sub friendsall1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        loadfriends1()
+        If My.Settings.lite1 = True Then
+            MsgBox("This feature is not available in lite edition.", MsgBoxStyle.Information, "Information")
+            For i As Integer = 0 To Me.Controls.Count - 1
+                Me.Controls.Item(i).Enabled = False
+            Next
+        End If
+    End Sub
+
+    Sub loadfriends1()
+        DataGridView1.Rows.Clear()
+        Using cn As New SqlCeConnection
+            cn.ConnectionString = My.Settings.Test11ConnectionString
+            cn.Open()
+            Dim cm As New SqlCeCommand
+            cm.Connection = cn
+            cm.CommandText = "Select name,email from friendsall1 order by name"
+            Dim dr As SqlCeDataReader = cm.ExecuteReader
+            While dr.Read
+                DataGridView1.Rows.Add(dr.GetValue(0).ToString, dr.GetValue(1).ToString)
+            End While
+            dr.Close()
+            cn.Close()
+        End Using
+    End Sub
+
+    ''' <summary>The buddy names, for the screens that pick a buddy.</summary>
+    Shared Function getfriends1() As List(Of String)
+        Dim l1 As New List(Of String)
+        Using cn As New SqlCeConnection
+            cn.ConnectionString = My.Settings.Test11ConnectionString
+            cn.Open()
+            Dim cm As New SqlCeCommand
+            cm.Connection = cn
+            cm.CommandText = "Select name from friendsall1 order by name"
+            Dim dr As SqlCeDataReader = cm.ExecuteReader
+            While dr.Read
+                l1.Add(dr.GetValue(0).ToString)
+            End While
+            dr.Close()
+            cn.Close()
+        End Using
+        Return l1
+    End Function
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        DataGridView1.EndEdit()
+        For Each r As DataGridViewRow In DataGridView1.Rows
+            If Not r.IsNewRow AndAlso Convert.ToString(r.Cells(0).Value).Trim = "" Then
+                MsgBox("Please enter the name of your buddy.", MsgBoxStyle.Information, "Information")
+                Exit Sub
+            End If
+        Next
+        Try
+            Using cn As New SqlCeConnection
+                cn.ConnectionString = My.Settings.Test11ConnectionString
+                cn.Open()
+                Dim cm As New SqlCeCommand
+                cm.Connection = cn
+                cm.CommandText = "Delete from friendsall1"
+                cm.ExecuteNonQuery()
+                For Each r As DataGridViewRow In DataGridView1.Rows
+                    If Not r.IsNewRow Then
+                        Dim cm1 As New SqlCeCommand
+                        cm1.Connection = cn
+                        cm1.CommandText = "Insert into friendsall1(name,email) values(@name,@email)"
+                        cm1.Parameters.AddWithValue("@name", Convert.ToString(r.Cells(0).Value).Trim)
+                        cm1.Parameters.AddWithValue("@email", Convert.ToString(r.Cells(1).Value))
+                        cm1.ExecuteNonQuery()
+                    End If
+                Next
+                cn.Close()
+            End Using
+            loadfriends1()
+        Catch ex As Exception
+            MsgBox("Error updating buddies", MsgBoxStyle.Information, "Information")
+        End Try
+    End Sub
+
+    Private Sub DataGridView1_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
+        ' Column 2 is the Delete button; the buddy is removed from the table at once.
+        If e.ColumnIndex = 2 AndAlso e.RowIndex >= 0 AndAlso Not DataGridView1.Rows(e.RowIndex).IsNewRow Then
+            Using cn As New SqlCeConnection
+                cn.ConnectionString = My.Settings.Test11ConnectionString
+                cn.Open()
+                Dim cm As New SqlCeCommand
+                cm.Connection = cn
+                cm.CommandText = "Delete from friendsall1 where name=@name"
+                cm.Parameters.AddWithValue("@name", Convert.ToString(DataGridView1.Rows(e.RowIndex).Cells(0).Value))
+                cm.ExecuteNonQuery()
+                cn.Close()
+            End Using
+            DataGridView1.Rows.RemoveAt(e.RowIndex)
+        End If
+    End Sub
+
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        Dim cht1 As New contexthelp1
+        Dim hall1 As New helpall1
+        cht1.RichTextBox1.Text = hall1.getbuddysplitall1()
+        cht1.ShowDialog()
+    End Sub
+End Class
