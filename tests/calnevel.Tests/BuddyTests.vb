@@ -236,7 +236,7 @@ Public Class BuddyTests
         Dim f As New friendstrv1
         f.Show()
         Assert.Equal(2, f.DataGridView1.Rows.Count)
-        Assert.Equal(1, f.DataGridView2.Rows.Count - If(f.DataGridView2.AllowUserToAddRows, 1, 0))
+        Assert.Equal(1, f.DataGridView2.Rows.Count)
         ' The two grids must not cover each other.
         Assert.False(f.DataGridView1.Bounds.IntersectsWith(f.DataGridView2.Bounds))
         Raise(f, "DataGridView2_CellClick", New DataGridViewCellEventArgs(6, 0))
