@@ -59,11 +59,11 @@ Partial Public Class MDIParent1
 
     Private Sub ToolStripMenuItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem25.Click
         Try
-            justmimici1.Close()
+            bulkofxall1.Close()
         Catch ex As Exception
         End Try
-        justmimici1.MdiParent = Me
-        justmimici1.Show()
+        bulkofxall1.MdiParent = Me
+        bulkofxall1.Show()
     End Sub
 
     Private Sub ToolStripMenuItem26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem26.Click
@@ -341,7 +341,7 @@ Public Class moneyimport1
                 payee1 = s.Replace("N", "")
             End If
             If s.StartsWith("L") Then
-                category11 = s.Replace("L", "")
+                category11 = Mid(s, 2)
                 checkcategory1(category11)
             End If
             If s.StartsWith("T") Then

@@ -59,8 +59,12 @@ Public Class bulkofxall1
                 End Try
             ElseIf foundFile.ToUpper.Contains("QIF") Then
                 ' readfile1 replaces "Test" with the account name taken from the file name.
-                readfile1(foundFile, "US", "Test")
-                My.Computer.FileSystem.DeleteFile(foundFile)
+                Try
+                    readfile1(foundFile, "US", "Test")
+                    My.Computer.FileSystem.DeleteFile(foundFile)
+                Catch ex As Exception
+                    _err1 += "Could not process " & foundFile & ". Invalid format." & vbCrLf
+                End Try
             End If
         Next
         Dim a1 As New Class1

@@ -145,7 +145,7 @@ Public Class temptr1
     End Sub
     Public Sub importall1()
         Dim aa As String = "Delete from temptr12"
-        Dim rr1 As qifall1 = New qifall1
+        Dim rr1 As moneyimport1 = New moneyimport1
         ' fitid numbering starts one past getidcnt1 and goes up per row. For example, 10 gives 11,
         ' 12, 13.
         Dim k As Integer = rr1.getidcnt1() + 1
