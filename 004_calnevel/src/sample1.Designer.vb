@@ -45,7 +45,7 @@ Partial Class sample1
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(496, 46)
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Save your statement as a csv file with these four columns: date (month/day/year), payee, amount spent and amount received. The first row may hold the column names."
+        Me.Label1.Text = "A csv file with four columns: date (month/day/year), payee, amount spent and amount received. A header row is allowed."
         '
         'TextBox1
         '

@@ -50,7 +50,7 @@ Partial Class sample2
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(496, 46)
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Keep the statement on the first sheet of an xls or xlsx workbook in columns A to D: date, payee, amount spent and amount received. The first row may hold the column names."
+        Me.Label1.Text = "First sheet of an xls or xlsx file, columns A to D: date, payee, amount spent and amount received. A header row is allowed."
         '
         'DataGridView1
         '

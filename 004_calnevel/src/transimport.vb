@@ -16,11 +16,11 @@ Public Class transimport
             Select Case System.IO.Path.GetExtension(file1).ToLower
                 Case ".ofx", ".qfx"
                     Dim f1 As New ofxmall1
-                    msg1 &= f1.import1(file1, account1) & vbCrLf
+                    msg1 &= System.IO.Path.GetFileName(file1) & ": " & f1.import1(file1, account1) & vbCrLf
                     f1.Dispose()
                 Case ".qif"
                     Dim f2 As New qifmall1
-                    msg1 &= f2.import1(file1, account1) & vbCrLf
+                    msg1 &= System.IO.Path.GetFileName(file1) & ": " & f2.import1(file1, account1) & vbCrLf
                     f2.Dispose()
                 Case Else
                     msg1 &= "Could not process " & file1 & ". Invalid format." & vbCrLf

@@ -41,7 +41,7 @@ Partial Class upload1
         Me.Panel1.Controls.Add(Me.Label1)
         Me.Panel1.Location = New System.Drawing.Point(0, 0)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(520, 58)
+        Me.Panel1.Size = New System.Drawing.Size(520, 80)
         Me.Panel1.TabIndex = 0
         '
         'Label1
@@ -49,14 +49,14 @@ Partial Class upload1
         Me.Label1.ForeColor = System.Drawing.Color.White
         Me.Label1.Location = New System.Drawing.Point(12, 6)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(496, 46)
+        Me.Label1.Size = New System.Drawing.Size(496, 68)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Choose the account and the xls, xlsx or csv statement, then click Import."
         '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(12, 76)
+        Me.Label2.Location = New System.Drawing.Point(12, 98)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(60, 19)
         Me.Label2.TabIndex = 1
@@ -65,7 +65,7 @@ Partial Class upload1
         'ComboBox1
         '
         Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboBox1.Location = New System.Drawing.Point(90, 73)
+        Me.ComboBox1.Location = New System.Drawing.Point(90, 95)
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.Size = New System.Drawing.Size(300, 27)
         Me.ComboBox1.TabIndex = 2
@@ -73,7 +73,7 @@ Partial Class upload1
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(12, 115)
+        Me.Label3.Location = New System.Drawing.Point(12, 137)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(33, 19)
         Me.Label3.TabIndex = 3
@@ -81,14 +81,14 @@ Partial Class upload1
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(90, 112)
+        Me.TextBox1.Location = New System.Drawing.Point(90, 134)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(300, 27)
         Me.TextBox1.TabIndex = 4
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(400, 111)
+        Me.Button1.Location = New System.Drawing.Point(400, 133)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(100, 28)
         Me.Button1.TabIndex = 5
@@ -97,7 +97,7 @@ Partial Class upload1
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(294, 160)
+        Me.Button2.Location = New System.Drawing.Point(294, 182)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(100, 28)
         Me.Button2.TabIndex = 6
@@ -106,7 +106,7 @@ Partial Class upload1
         '
         'Button3
         '
-        Me.Button3.Location = New System.Drawing.Point(400, 160)
+        Me.Button3.Location = New System.Drawing.Point(400, 182)
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(100, 28)
         Me.Button3.TabIndex = 7
@@ -122,7 +122,7 @@ Partial Class upload1
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 19.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(520, 204)
+        Me.ClientSize = New System.Drawing.Size(520, 226)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
