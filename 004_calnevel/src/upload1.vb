@@ -48,7 +48,13 @@ Public Class upload1
             If System.IO.Path.GetExtension(file1).ToLower = ".csv" Then
                 rd1 = ExcelReaderFactory.CreateCsvReader(st1)
             Else
-                rd1 = ExcelReaderFactory.CreateReader(st1)
+                ' Some banks save their "xls" statements as tab-separated text.
+                Try
+                    rd1 = ExcelReaderFactory.CreateReader(st1)
+                Catch ex As Exception
+                    st1.Position = 0
+                    rd1 = ExcelReaderFactory.CreateCsvReader(st1, New ExcelReaderConfiguration With {.AutodetectSeparators = New Char() {ControlChars.Tab}})
+                End Try
             End If
             Using rd1
                 While rd1.Read()

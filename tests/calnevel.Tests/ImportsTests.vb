@@ -191,12 +191,13 @@ Public Class ImportsTests
     Public Sub DateAndAmountRules()
         fresh1()
         account1("SBI", 0)
-        ' Day-first numeric dates, amounts with INR or Rs. and grouping; a total row without a date is skipped.
-        Dim csv1 As String = "Txn Date,Value Date,Description,Ref,Debit,Credit,Balance" & vbCrLf &
-            "07/02/2024,07/02/2024,SHOP,1,""INR 1,250.50"",,0" & vbCrLf &
-            "8-2-24,8-2-24,REFUND,2,,Rs. 10,0" & vbCrLf &
-            "Total,,,,1250.50,10,"
-        Call upload11("sbi").import1(text1("s.csv", csv1), "SBI")
+        ' Day-first numeric dates, amounts with INR or Rs. and grouping; a total row without a date is
+        ' skipped. The "xls" is tab-separated text, as some banks save it.
+        Dim xls1 As String = "Txn Date|Value Date|Description|Ref|Debit|Credit|Balance" & vbCrLf &
+            "07/02/2024|07/02/2024|SHOP|1|INR 1,250.50||0" & vbCrLf &
+            "8-2-24|8-2-24|REFUND|2||Rs. 10|0" & vbCrLf &
+            "Total|||||1250.50|10|"
+        Call upload11("sbi").import1(text1("s.xls", xls1.Replace("|", vbTab)), "SBI")
         Assert.Equal(New String() {"SHOP|2024-02-07|1250.5|0|SBI|Misc", "REFUND|2024-02-08|0|10|SBI|Misc"}, tr1())
         ' The custom layout reads month-first dates and ISO dates.
         exec1("Delete from tr1")
