@@ -30,8 +30,9 @@ Public Class ofxmall1
     End Sub
 
     ''' <summary>
-    ''' Runs the rules over the staged rows (temptr12 to tr1), brings every balance up to date and
-    ''' returns the message for the user. The staging table is emptied afterwards.
+    ''' Runs the rules over the staged rows (temptr12 to tr1), then calcallbal1 adds to each balance
+    ''' the transactions dated after the account's last update, as the dashboard does. Returns the
+    ''' message for the user; the staging table is emptied afterwards.
     ''' </summary>
     Public Shared Function finishimport1(ByVal account1 As String) As String
         Dim cnt1 As Integer = 0
