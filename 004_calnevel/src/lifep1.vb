@@ -49,7 +49,7 @@ Public Class lifep1
         SQLcommand.Connection = SQLconnection
         ' This key must be built exactly as in insert1 and insert11, or the delete will not match
         ' their rows. A missing selection in either combo throws here.
-        Dim temp1 As String = ComboBox1.SelectedItem.ToString & "-" & ComboBox2.SelectedItem.ToString
+        Dim temp1 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
         SQLcommand.CommandText = ("Delete from tr11 where link=@link")
         SQLcommand.Parameters.AddWithValue("@link", temp1)
         SQLcommand.ExecuteNonQuery()
@@ -65,7 +65,7 @@ Public Class lifep1
         SQLconnection.Open()
         SQLcommand = New SqlServerCe.SqlCeCommand
         SQLcommand.Connection = SQLconnection
-        Dim temp1 As String = ComboBox1.SelectedItem.ToString & "-" & ComboBox2.SelectedItem.ToString
+        Dim temp1 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
 
         SQLcommand.CommandText = ("insert into tr11 (payee, date, amount, credit1,link) values (@payee,@date,@amount,@credit1,@link)")
         SQLcommand.Parameters.AddWithValue("@payee", TextBox1.Text)
@@ -105,7 +105,7 @@ Public Class lifep1
                 SQLconnection.Open()
                 SQLcommand = New SqlServerCe.SqlCeCommand
                 SQLcommand.Connection = SQLconnection
-                Dim temp2 As String = ComboBox1.SelectedItem.ToString & "-" & ComboBox2.SelectedItem.ToString
+                Dim temp2 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
 
                 SQLcommand.CommandText = ("insert into tr11 (payee, date, amount, credit1,link) values (@payee,@date,@amount,@credit1,@link)")
                 SQLcommand.Parameters.AddWithValue("@payee", TextBox1.Text)

@@ -1,0 +1,93 @@
+Imports System.Data.SqlServerCe
+
+''' <summary>
+''' Shared by the planning and report screens: the period check and a select on the working
+''' database (Test11) with its values as parameters @p0, @p1, ...
+''' </summary>
+Public Class reportsql1
+
+    ''' <summary>
+    ''' Returns the message for a period whose end is before its start, or "" when the period is
+    ''' valid. A period of one day (start = end) is valid.
+    ''' </summary>
+    Public Function checkperiod1(ByVal dt1 As Date, ByVal dt2 As Date) As String
+        If dt2.Date < dt1.Date Then
+            Return "The end date must not be before the start date."
+        End If
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' Runs the select and returns its rows. Period filters are written as
+    ''' date >= start AND date &lt; the day after the end, so the whole end day counts whatever
+    ''' time of day a transaction carries.
+    ''' </summary>
+    Public Function gettable1(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
+        Dim t As New DataTable
+        Using con As New SqlCeConnection
+            con.ConnectionString = My.Settings.Test11ConnectionString
+            con.Open()
+            Dim com As New SqlCeCommand
+            com.Connection = con
+            com.CommandText = sql
+            For i As Integer = 0 To values.Length - 1
+                com.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Dim dr As SqlCeDataReader = com.ExecuteReader
+            For i As Integer = 0 To dr.FieldCount - 1
+                t.Columns.Add(dr.GetName(i), GetType(Object))
+            Next
+            Do While dr.Read = True
+                Dim row(dr.FieldCount - 1) As Object
+                For i As Integer = 0 To dr.FieldCount - 1
+                    row(i) = dr.GetValue(i)
+                Next
+                t.Rows.Add(row)
+            Loop
+            dr.Close()
+            con.Close()
+        End Using
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' Adds a planned transaction to tr11 on dt1 and then on the same day of every following month
+    ''' up to and including dt2 (as lifep1.insert11: 31 Jan to 15 Mar gives 31 Jan and 28 Feb).
+    ''' With dt2 = dt1 it is added once. Returns the number of rows added.
+    ''' </summary>
+    Public Function insertplan1(ByVal payee1 As String, ByVal category1 As String, ByVal description1 As String, ByVal amount1 As Decimal, ByVal credit1 As Decimal, ByVal link1 As String, ByVal dt1 As Date, ByVal dt2 As Date) As Integer
+        Dim n As Integer = 0
+        Using con As New SqlCeConnection
+            con.ConnectionString = My.Settings.Test11ConnectionString
+            con.Open()
+            Dim com As New SqlCeCommand
+            com.Connection = con
+            com.CommandText = "insert into tr11 (payee, date, amount, credit1, category, description, link) values (@payee,@date,@amount,@credit1,@category,@description,@link)"
+            For i As Integer = 0 To CInt(DateDiff(DateInterval.Month, dt1.Date, dt2.Date))
+                Dim duedate As Date = dt1.Date.AddMonths(i)
+                If duedate <= dt2.Date Then
+                    com.Parameters.Clear()
+                    com.Parameters.AddWithValue("@payee", payee1)
+                    com.Parameters.AddWithValue("@date", duedate)
+                    com.Parameters.AddWithValue("@amount", amount1)
+                    com.Parameters.AddWithValue("@credit1", credit1)
+                    com.Parameters.AddWithValue("@category", category1)
+                    com.Parameters.AddWithValue("@description", description1)
+                    com.Parameters.AddWithValue("@link", link1)
+                    com.ExecuteNonQuery()
+                    n = n + 1
+                End If
+            Next
+            con.Close()
+        End Using
+        Return n
+    End Function
+
+    ''' <summary>
+    ''' A number read from the database; NULL (for example SUM over no rows) counts as 0.
+    ''' </summary>
+    Public Function num1(ByVal v As Object) As Double
+        If v Is Nothing OrElse IsDBNull(v) Then Return 0
+        Return Convert.ToDouble(v)
+    End Function
+End Class
