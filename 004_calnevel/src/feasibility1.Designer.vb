@@ -45,13 +45,13 @@ Partial Class feasibility1
         '
         Me.DateTimePicker1.Location = New System.Drawing.Point(53, 14)
         Me.DateTimePicker1.Name = "DateTimePicker1"
-        Me.DateTimePicker1.Size = New System.Drawing.Size(210, 23)
+        Me.DateTimePicker1.Size = New System.Drawing.Size(232, 23)
         Me.DateTimePicker1.TabIndex = 1
         '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(277, 18)
+        Me.Label2.Location = New System.Drawing.Point(295, 18)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(20, 15)
         Me.Label2.TabIndex = 2
@@ -59,15 +59,15 @@ Partial Class feasibility1
         '
         'DateTimePicker2
         '
-        Me.DateTimePicker2.Location = New System.Drawing.Point(303, 14)
+        Me.DateTimePicker2.Location = New System.Drawing.Point(321, 14)
         Me.DateTimePicker2.Name = "DateTimePicker2"
-        Me.DateTimePicker2.Size = New System.Drawing.Size(210, 23)
+        Me.DateTimePicker2.Size = New System.Drawing.Size(232, 23)
         Me.DateTimePicker2.TabIndex = 3
         '
         'Button1
         '
         Me.Button1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.Button1.Location = New System.Drawing.Point(529, 13)
+        Me.Button1.Location = New System.Drawing.Point(567, 13)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(101, 25)
         Me.Button1.TabIndex = 6
@@ -87,7 +87,7 @@ Partial Class feasibility1
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.ReadOnly = True
         Me.DataGridView1.RowHeadersVisible = False
-        Me.DataGridView1.Size = New System.Drawing.Size(618, 306)
+        Me.DataGridView1.Size = New System.Drawing.Size(656, 306)
         Me.DataGridView1.TabIndex = 7
         '
         'Label3
@@ -104,7 +104,7 @@ Partial Class feasibility1
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(642, 392)
+        Me.ClientSize = New System.Drawing.Size(680, 392)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.DataGridView1)
         Me.Controls.Add(Me.Button1)

@@ -87,8 +87,11 @@ Public Class transall11
     End Sub
 
     Private Sub DataGridView1_DataError(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DataGridView1.DataError
+        ' The typed text is dropped before the message opens, so the focus change of the message
+        ' box does not commit the same text again and raise this event once more.
+        e.Cancel = False
+        DataGridView1.CancelEdit()
         MsgBox("Date must be in mm/dd/yyyy format. Expense and Credit must be numerical.", MsgBoxStyle.Information, "Information")
-        e.Cancel = True
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
