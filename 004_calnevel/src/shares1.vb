@@ -221,6 +221,7 @@ Public Class shares1
                 Dim sv1 As New spv1
                 sv1.deletecol1(CInt(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString()))
                 Me.Securities1TableAdapter.Fill(Me.DataSet1.securities1)
+                calcallt1()
 
             ElseIf e.ColumnIndex = 13 AndAlso e.RowIndex >= 0 Then
                 'add a row in securities1 table
