@@ -16,8 +16,8 @@ Public Class sharesall1
         Dim g1 As New DataTable()
         g1.Columns.Add("Stock", GetType(String))
         g1.Columns.Add("Quantity", GetType(Double))
-        g1.Columns.Add("Buy Date", GetType(Object))
-        g1.Columns.Add("Sale Date", GetType(Object))
+        g1.Columns.Add("Buy Date", GetType(String))
+        g1.Columns.Add("Sale Date", GetType(String))
         g1.Columns.Add("Net Buy Price", GetType(Double))
         g1.Columns.Add("Net Sale Price", GetType(Double))
         g1.Columns.Add("Capital Gain", GetType(Double))
@@ -26,10 +26,15 @@ Public Class sharesall1
             Dim qty1 As Double = spv1.num1(r1(1))
             Dim buy1 As Double = (spv1.num1(r1(2)) + spv1.num1(r1(3))) * qty1
             Dim sale1 As Double = (spv1.num1(r1(4)) - spv1.num1(r1(5))) * qty1
-            g1.Rows.Add(r1(0).ToString(), qty1, r1(6), r1(7), buy1, sale1, sale1 - buy1)
+            g1.Rows.Add(r1(0).ToString(), qty1, date1(r1(6)), date1(r1(7)), buy1, sale1, sale1 - buy1)
             tgain1 = tgain1 + sale1 - buy1
         Next
         DataGridView1.DataSource = g1
         Label1.Text = "Total capital gain: " & Format(tgain1, "0.00")
     End Sub
+
+    Private Function date1(ByVal v As Object) As String
+        If IsDBNull(v) Then Return ""
+        Return Format(CDate(v), "MM/dd/yyyy")
+    End Function
 End Class

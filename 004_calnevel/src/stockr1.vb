@@ -6,7 +6,7 @@ Public Class stockr1
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If search1() = 0 Then
-            MsgBox("No stock found with this code. Import the BSE or NSE Bhavcopy first.", MsgBoxStyle.Information, "Information")
+            MsgBox("No stock found with this code.", MsgBoxStyle.Information, "Information")
         End If
     End Sub
 
