@@ -34,3 +34,4 @@ INSERT INTO banksall1 (banks1) VALUES ('State Bank of India'), ('ICICI Bank'), (
 INSERT INTO exchange1 (name1) VALUES ('BSE'), ('NSE'), ('NYSE'), ('NASDAQ');
 INSERT INTO tblv1 (nuse) VALUES ('');
 INSERT INTO category1 (category, budget) VALUES ('Dining Out', 1200), ('Automobile', 1200), ('Shopping', 1200), ('Entertainment', 1200), ('Income', 1200), ('Household', 1200), ('Bills', 1200), ('Grocery', 1200), ('Clothing', 1200), ('Travel', 1200), ('Gift', 1200), ('Healthcare', 1200), ('Investment', 1200), ('Utilities', 1200), ('Gas', 1200), ('Misc', 1200), ('Interest', 1200), ('Account Related', 1200), ('Charity', 1200), ('Payment', 1200);
+CREATE TABLE tblinv1 (id INTEGER PRIMARY KEY AUTOINCREMENT, name1 TEXT COLLATE NOCASE, type1 TEXT COLLATE NOCASE, amount DOUBLE, rate1 DOUBLE, date1 DATETIME, maturity1 DATETIME);

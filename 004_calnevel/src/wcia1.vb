@@ -410,7 +410,7 @@ Public Class wcia1
         diff1 = DateDiff(DateInterval.Day, startdt1, enddt2)
 
         Try
-            avg1 = ((tcredit1 - texpense1) / diff1) * 30
+            avg1 = (CDec(tcredit1 - texpense1) / diff1) * 30
         Catch ex As Exception
             avg1 = 0.0
         End Try
