@@ -192,16 +192,16 @@ Partial Class cania1
         Me.GroupBox2.Size = New System.Drawing.Size(480, 131)
         Me.GroupBox2.TabIndex = 2
         Me.GroupBox2.TabStop = False
-        Me.GroupBox2.Text = "Based on"
+        Me.GroupBox2.Text = "Based on my planned transactions, or"
         '
         'CheckBox1
         '
         Me.CheckBox1.AutoSize = True
         Me.CheckBox1.Location = New System.Drawing.Point(20, 30)
         Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(480, 19)
+        Me.CheckBox1.Size = New System.Drawing.Size(264, 19)
         Me.CheckBox1.TabIndex = 0
-        Me.CheckBox1.Text = "My past transactions between these dates (otherwise my planned transactions)"
+        Me.CheckBox1.Text = "My past transactions between these dates"
         Me.CheckBox1.UseVisualStyleBackColor = True
         '
         'Label7

@@ -45,4 +45,9 @@ Public Class targets1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         calctarget1()
     End Sub
+
+    Private Sub targets1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        TextBox3.Text = "12"
+        Label5.Text = "My planned transactions will save: " & Format(getplanned1(Date.Now.Date, Date.Now.Date.AddMonths(12)), "#,##0.00")
+    End Sub
 End Class

@@ -190,11 +190,13 @@ Public Class ToolsTests
         Plan(Date.Now.Date.AddMonths(6), 1200, 0)
         Plan(Date.Now.Date.AddMonths(18), 0, 5000)
         Using f As New calnevel.targets1
-            ' 100000 in 12 months at 12%: 100000 * 0.01 / (1.01^12 - 1). The plan saves 3000 - 1200 within them.
-            f.TextBox1.Text = "100000" : f.TextBox2.Text = "12" : f.TextBox3.Text = "12"
+            ' Opened (as from Family Finance Planning's "How much will I save?") it shows the next 12 months: 3000 - 1200.
+            f.Show()
+            Assert.Equal("My planned transactions will save: 1,800.00", f.Label5.Text)
+            ' 100000 in 12 months at 12%: 100000 * 0.01 / (1.01^12 - 1).
+            f.TextBox1.Text = "100000" : f.TextBox2.Text = "12"
             f.calctarget1()
             Assert.Equal("Invest every month: 7,884.88", f.Label4.Text)
-            Assert.Equal("My planned transactions will save: 1,800.00", f.Label5.Text)
             ' 60000 in 24 months at 8%: i = 0.006667, 1.006667^24 = 1.172888. The third planned row now counts.
             f.TextBox1.Text = "60000" : f.TextBox2.Text = "8" : f.TextBox3.Text = "24"
             f.calctarget1()
