@@ -73,13 +73,13 @@ Partial Class zip1
         '
         Me.TextBox1.Location = New System.Drawing.Point(140, 30)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(240, 23)
+        Me.TextBox1.Size = New System.Drawing.Size(225, 23)
         Me.TextBox1.TabIndex = 1
         '
         'Button1
         '
         Me.Button1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.Button1.Location = New System.Drawing.Point(390, 28)
+        Me.Button1.Location = New System.Drawing.Point(375, 28)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(90, 27)
         Me.Button1.TabIndex = 2
@@ -99,13 +99,13 @@ Partial Class zip1
         '
         Me.TextBox2.Location = New System.Drawing.Point(140, 62)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.Size = New System.Drawing.Size(240, 23)
+        Me.TextBox2.Size = New System.Drawing.Size(225, 23)
         Me.TextBox2.TabIndex = 4
         '
         'Button2
         '
         Me.Button2.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.Button2.Location = New System.Drawing.Point(390, 60)
+        Me.Button2.Location = New System.Drawing.Point(375, 60)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(90, 27)
         Me.Button2.TabIndex = 5
@@ -115,7 +115,7 @@ Partial Class zip1
         'Button3
         '
         Me.Button3.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.Button3.Location = New System.Drawing.Point(390, 99)
+        Me.Button3.Location = New System.Drawing.Point(375, 99)
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(90, 27)
         Me.Button3.TabIndex = 6
