@@ -355,9 +355,28 @@ Namespace DataSet1TableAdapters
                 con.ConnectionString = My.Settings.Test11ConnectionString
                 con.Open()
                 Dim adapter As New SqlCeDataAdapter(selectSql, con)
-                Return adapter.Fill(dataTable)
+                Fill = adapter.Fill(dataTable)
             End Using
+            For Each f As Form In Application.OpenForms
+                relayout1(f, dataTable)
+            Next
         End Function
+
+        ''' <summary>
+        ''' Mono's grid lags one row behind a table refilled while the grid shows its new-row line;
+        ''' turning that line off and on lays the rows out again, as on Windows.
+        ''' </summary>
+        Private Shared Sub relayout1(ByVal parent As Control, ByVal dataTable As DataTable)
+            For Each c As Control In parent.Controls
+                Dim g As DataGridView = TryCast(c, DataGridView)
+                Dim bs As BindingSource = If(g Is Nothing, Nothing, TryCast(g.DataSource, BindingSource))
+                If bs IsNot Nothing AndAlso g.AllowUserToAddRows AndAlso Not g.InvokeRequired AndAlso TypeOf bs.List Is DataView AndAlso CType(bs.List, DataView).Table Is dataTable Then
+                    g.AllowUserToAddRows = False
+                    g.AllowUserToAddRows = True
+                End If
+                relayout1(c, dataTable)
+            Next
+        End Sub
 
         Public Function Update(ByVal dataTable As DataTable) As Integer
             Using con As New SqlCeConnection()
