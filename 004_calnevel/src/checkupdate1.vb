@@ -8,7 +8,7 @@ Public Class checkupdate1
         Try
 
 
-            web.DownloadFile("http://www.updates.example/version1.txt", astr)
+            web.DownloadFile(My.Settings.versionurl1, astr)
             Dim rtext As String = My.Computer.FileSystem.ReadAllText(astr)
             My.Computer.FileSystem.DeleteFile(astr)
             ' The downloaded text must parse as a number, and anything above 0.09 counts as an

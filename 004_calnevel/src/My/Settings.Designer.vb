@@ -191,6 +191,42 @@ Namespace My
                 Me("importdir1") = value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("mail.finance-helpdesk.example")>  _
+        Public ReadOnly Property smtpserver1() As String
+            Get
+                Return CType(Me("smtpserver1"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("25")>  _
+        Public ReadOnly Property smtpport1() As Integer
+            Get
+                Return CType(Me("smtpport1"),Integer)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("support@finance-helpdesk.example")>  _
+        Public ReadOnly Property mailto1() As String
+            Get
+                Return CType(Me("mailto1"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.updates.example/version1.txt")>  _
+        Public ReadOnly Property versionurl1() As String
+            Get
+                Return CType(Me("versionurl1"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
