@@ -31,12 +31,12 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If is1.getaccounts() = 0 Then
             MsgBox("Please setup the software by adding accounts.", MsgBoxStyle.Information, "information")
             Try
-                w1.Close()
+                ball12.Close()
             Catch ex As Exception
 
             End Try
-            w1.MdiParent = MDIParent1
-            w1.Show()
+            ball12.MdiParent = MDIParent1
+            ball12.Show()
             ' Close is queued with BeginInvoke so it runs after Load has finished.
             Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Return

@@ -89,14 +89,13 @@ Public Class ball1
         Dim bal1 As Double
         Dim acctype As String
         Dim r As Integer
-        ' A balance on any account whose type contains "credit" is negated before saving. For
-        ' example, 500 entered becomes -500. This runs on every Update click over every row, not
-        ' only new ones.
+        ' A balance on any account whose type contains "credit" is saved negative. For example,
+        ' 500 entered becomes -500, and a later Update keeps it at -500.
         For r = 0 To DataGridView1.Rows.Count - 2
             bal1 = Convert.ToDouble(DataGridView1.Rows(r).Cells(3).Value.ToString())
             acctype = DataGridView1.Rows(r).Cells(2).Value.ToString()
             If acctype.ToLower.Contains("credit") Then
-                bal1 = bal1 * -1
+                bal1 = -Math.Abs(bal1)
                 DataGridView1.Rows(r).Cells(3).Value = bal1
             End If
         Next

@@ -176,13 +176,13 @@ Public Class ball12
             If chk.checkalls1(DataGridView1) = False Then
 
                 Try
-                    w12.Close()
+                    importall1.Close()
                 Catch ex2 As Exception
 
                 End Try
 
-                w12.MdiParent = MDIParent1
-                w12.Show()
+                importall1.MdiParent = MDIParent1
+                importall1.Show()
 
             Else
 

@@ -281,12 +281,12 @@ Public Class temptr1
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         Try
-            w12.Close()
+            importall1.Close()
         Catch ex As Exception
 
         End Try
-        w12.MdiParent = MDIParent1
-        w12.Show()
+        importall1.MdiParent = MDIParent1
+        importall1.Show()
 
     End Sub
 End Class
