@@ -350,14 +350,41 @@ Namespace DataSet1TableAdapters
         End Property
 
         Public Function Fill(ByVal dataTable As DataTable) As Integer
-            If _clearBeforeFill Then dataTable.Clear()
-            Using con As New SqlCeConnection()
-                con.ConnectionString = My.Settings.Test11ConnectionString
-                con.Open()
-                Dim adapter As New SqlCeDataAdapter(selectSql, con)
-                Return adapter.Fill(dataTable)
-            End Using
+            ' Mono's DataGridView loses step with a table filled under it while it offers a new row
+            ' (rows missing, a stray pending new row): the grids showing this table are unbound for
+            ' the fill and bound again after it.
+            Dim bound As New List(Of DataGridView)
+            For Each f As Form In Application.OpenForms
+                grids1(f, dataTable, bound)
+            Next
+            For Each g As DataGridView In bound
+                CType(g.DataSource, BindingSource).CancelEdit()
+                g.Tag = g.DataSource
+                g.DataSource = Nothing
+            Next
+            Try
+                If _clearBeforeFill Then dataTable.Clear()
+                Using con As New SqlCeConnection()
+                    con.ConnectionString = My.Settings.Test11ConnectionString
+                    con.Open()
+                    Dim adapter As New SqlCeDataAdapter(selectSql, con)
+                    Return adapter.Fill(dataTable)
+                End Using
+            Finally
+                For Each g As DataGridView In bound
+                    g.DataSource = g.Tag
+                Next
+            End Try
         End Function
+
+        Private Shared Sub grids1(ByVal c As Control, ByVal t As DataTable, ByVal found As List(Of DataGridView))
+            For Each child As Control In c.Controls
+                Dim g As DataGridView = TryCast(child, DataGridView)
+                Dim bs As BindingSource = If(g Is Nothing, Nothing, TryCast(g.DataSource, BindingSource))
+                If bs IsNot Nothing AndAlso g.AllowUserToAddRows AndAlso bs.DataSource Is t.DataSet AndAlso bs.DataMember = t.TableName Then found.Add(g)
+                grids1(child, t, found)
+            Next
+        End Sub
 
         Public Function Update(ByVal dataTable As DataTable) As Integer
             Using con As New SqlCeConnection()

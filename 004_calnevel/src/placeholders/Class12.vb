@@ -1,3 +1,0 @@
-' Compile placeholder: declares only what callers use until the class is written.
-Public Class Class12
-End Class

@@ -1,5 +1,0 @@
-' Compile placeholder: declares only what callers use until the class is written.
-Public Class classacc1
-    Public Sub loadaccounts()
-    End Sub
-End Class

@@ -1,4 +1,0 @@
-' Compile placeholder: declares only what callers use until the class is written.
-Public Class w12
-    Inherits System.Windows.Forms.Form
-End Class
