@@ -281,12 +281,12 @@ Public Class temptr1
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         Try
-            importall1.Close()
+            My.Forms.importall1.Close()
         Catch ex As Exception
 
         End Try
-        importall1.MdiParent = MDIParent1
-        importall1.Show()
+        My.Forms.importall1.MdiParent = MDIParent1
+        My.Forms.importall1.Show()
 
     End Sub
 End Class

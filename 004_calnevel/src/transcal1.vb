@@ -13,7 +13,7 @@ Public Class transcal1
 
     Public Sub loadmonth1(ByVal day1 As Date)
         month1 = New Date(day1.Year, day1.Month, 1)
-        Dim tbl1 As New DataTable
+        Dim tbl1 As DataTable
         Using con1 As New SqlCeConnection
             con1.ConnectionString = My.Settings.Test11ConnectionString
             con1.Open()
@@ -22,11 +22,11 @@ Public Class transcal1
             cmd1.CommandText = "Select date as [Date], payee as Vendor, accounts1 as Account, category as Category, amount as Expense, credit1 as Credit from tr1 where date >= @dt1 and date < @dt2 order by date, id"
             cmd1.Parameters.AddWithValue("@dt1", month1)
             cmd1.Parameters.AddWithValue("@dt2", month1.AddMonths(1))
-            Dim da1 As New SqlCeDataAdapter(cmd1)
-            da1.Fill(tbl1)
+            tbl1 = gettable1(cmd1)
             con1.Close()
         End Using
         DataGridView1.DataSource = tbl1
+        DataGridView1.Columns(0).DefaultCellStyle.Format = "d"
         Dim days1 As New List(Of Date)
         Dim expense1, credit1 As Double
         For Each r As DataRow In tbl1.Rows
@@ -38,6 +38,26 @@ Public Class transcal1
         Label2.Text = "Expense in " & month1.ToString("MMMM yyyy") & ": " & Math.Round(expense1, 2)
         Label3.Text = "Credit in " & month1.ToString("MMMM yyyy") & ": " & Math.Round(credit1, 2)
     End Sub
+
+    ''' <summary>
+    ''' Reads the command's rows into a table for the grid.
+    ''' </summary>
+    Private Function gettable1(ByVal cmd1 As SqlCeCommand) As DataTable
+        Dim tbl1 As New DataTable
+        Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
+        For i As Integer = 0 To dr1.FieldCount - 1
+            tbl1.Columns.Add(dr1.GetName(i), GetType(Object))
+        Next
+        While dr1.Read
+            Dim row1(dr1.FieldCount - 1) As Object
+            For i As Integer = 0 To dr1.FieldCount - 1
+                row1(i) = dr1.GetValue(i)
+            Next
+            tbl1.Rows.Add(row1)
+        End While
+        dr1.Close()
+        Return tbl1
+    End Function
 
     Private Sub MonthCalendar1_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles MonthCalendar1.DateChanged
         ' Only a change of month reloads; moving within the month keeps the list.
