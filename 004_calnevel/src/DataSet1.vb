@@ -387,6 +387,11 @@ Namespace DataSet1TableAdapters
         End Sub
 
         Public Function Update(ByVal dataTable As DataTable) As Integer
+            ' A grid edit still pending on its row (Mono commits it only when the row changes) is
+            ' committed first, so Update saves what the grid shows.
+            For Each r As DataRow In dataTable.Rows
+                If r.HasVersion(DataRowVersion.Proposed) Then r.EndEdit()
+            Next
             Using con As New SqlCeConnection()
                 con.ConnectionString = My.Settings.Test11ConnectionString
                 con.Open()
