@@ -249,4 +249,204 @@ Public Class AccountsTests
         Assert.Same(Main(), calnevel.My.MyProject.Forms.importall1.MdiParent)
         Assert.True(w.IsDisposed)
     End Sub
+
+    ' ---- Transactions ----
+
+    <Fact>
+    Public Sub AddTransactionsForTwoAccountsShowInTheRegisterAndTheBalances()
+        AddAccount("Cash", 1000, Now.Date.AddDays(-1))
+        AddAccount("Card", 0, Now.Date.AddDays(-1))
+        Dim f As New temptr1
+        Typed(f.Temptr1TableAdapter, f.DataSet1.temptr1, "payee", "Grocer", "accounts", "Cash", "category", "Grocery", "amount", 12.5, "date1", Now.Date)
+        Typed(f.Temptr1TableAdapter, f.DataSet1.temptr1, "payee", "Refund", "accounts", "Card", "category", "Shopping", "credit1", 20, "date1", Now.Date)
+        Answer("OK", Sub() ShowTyped(f, f.Temptr1TableAdapter))
+        Answer("OK", Sub() f.Button1.PerformClick())
+        Assert.Equal("Grocer|Cash|Grocery|12.5|0;Refund|Card|Shopping|0|20", Scalar("select group_concat(payee||'|'||accounts1||'|'||category||'|'||printf('%g',amount)||'|'||printf('%g',credit1), ';') from (select * from tr1 order by payee)"))
+        Dim v As New transall1
+        v.Show()
+        Assert.Equal(2, v.DataGridView1.Rows.Count)
+        Dim b As New ball1
+        b.Show()
+        b.Button2.PerformClick()
+        Assert.Equal("987.5;20", Scalar("select group_concat(printf('%g',balance), ';') from (select balance from tbalances1 order by name1 desc)"))
+    End Sub
+
+    <Fact>
+    Public Sub TransactionDateCannotBeInTheFuture()
+        AddAccount("Cash", 0, Now.Date)
+        Dim f As New temptr1
+        Typed(f.Temptr1TableAdapter, f.DataSet1.temptr1, "accounts", "Cash", "amount", 1)
+        Answer("OK", Sub() ShowTyped(f, f.Temptr1TableAdapter))
+        Dim m = WithModal(Sub() Fire(f, "DataGridView1_CellMouseClick", f.DataGridView1, New DataGridViewCellMouseEventArgs(6, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))),
+                          Sub(d)
+                              If TypeOf d Is datetime1 Then CType(d, datetime1).DateTimePicker1.Value = Now.Date.AddDays(2)
+                              Click(d, "OK")
+                          End Sub)
+        Assert.Equal("datetime1", m(0))
+        Assert.Contains("Only Past", m(1))
+        Assert.Equal(Now.Date, f.DataGridView1.Rows(0).Cells(6).Value)
+    End Sub
+
+    <Fact>
+    Public Sub ViewOrEditSetsAccountAndCategoryThroughTheDialog()
+        AddAccount("Cash", 0, Now.Date)
+        AddAccount("Card", 0, Now.Date)
+        AddTr("Grocer", "Cash", Now.Date, 9)
+        Dim f As New transall1
+        f.Show()
+        WithModal(Sub() Fire(f, "DataGridView1_CellDoubleClick", f.DataGridView1, New DataGridViewCellEventArgs(2, 0)),
+                  Sub(d)
+                      Dim a = CType(d, addcategory1)
+                      Assert.False(a.ComboBox1.Enabled)
+                      a.ComboBox2.SelectedItem = "Card"
+                      Click(d, "OK")
+                  End Sub)
+        WithModal(Sub() Fire(f, "DataGridView1_CellDoubleClick", f.DataGridView1, New DataGridViewCellEventArgs(3, 0)),
+                  Sub(d)
+                      CType(d, addcategory1).ComboBox1.Text = "Travel"
+                      Click(d, "OK")
+                  End Sub)
+        f.Close()
+        Assert.Equal("Card|Travel", Scalar("select accounts1||'|'||category from tr1"))
+        Assert.Equal("Grocer|Travel", Scalar("select payee||'|'||category from rules1"))
+    End Sub
+
+    <Fact>
+    Public Sub AttachmentCellOffersViewOrAttach()
+        AddTr("Grocer", "Cash", Now.Date, 9)
+        Dim f As New transall1
+        f.Show()
+        Dim captions As String = ""
+        Dim m = WithModal(Sub() Fire(f, "DataGridView1_CellDoubleClick", f.DataGridView1, New DataGridViewCellEventArgs(5, 0)),
+                          Sub(d)
+                              If TypeOf d Is frmmessage1 Then captions = d.Text & "|" & String.Join("|", AllControls(d).OfType(Of Button).Select(Function(b) b.Text).OrderBy(Function(x) x))
+                              Click(d, If(TypeOf d Is frmmessage1, "View", "OK"))
+                          End Sub)
+        Assert.Equal("Attachment Link Options|Attach|View", captions)
+        Assert.Contains("Invalid file", m(1))
+    End Sub
+
+    <Fact>
+    Public Sub SplitOneAndMergeTwoKeepEachAccountsTotal()
+        AddTr("ATM", "Cash", Now.Date, 100)
+        AddTr("Coffee", "Card", Now.Date, 5)
+        AddTr("Coffee", "Card", Now.Date, 7)
+        Dim f As New tsplitsall1
+        f.Show()
+        Assert.Equal(3, f.DataGridView1.Rows.Count)
+        Pick(f, "ATM")
+        f.ComboBox1.Text = "Grocer" : f.TextBox1.Text = "30"
+        f.Button2.PerformClick()
+        Pick(f, "Coffee")
+        f.ComboBox1.Text = "Cafe"
+        f.Button2.PerformClick()
+        Assert.Equal("ATM|Cash|70;Cafe|Card|12;Grocer|Cash|30", Scalar("select group_concat(payee||'|'||accounts1||'|'||printf('%g',amount), ';') from (select * from tr1 order by payee)"))
+        Assert.Equal(3, f.DataGridView1.Rows.Count)
+    End Sub
+
+    Private Shared Sub Pick(ByVal f As tsplitsall1, ByVal vendor As String)
+        f.DataGridView1.ClearSelection()
+        For Each r As DataGridViewRow In f.DataGridView1.Rows
+            r.Selected = (CStr(r.Cells(2).Value) = vendor)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SplitNeedsAnAmountBelowTheExpenseAndMergeOneAccount()
+        AddTr("ATM", "Cash", Now.Date, 100)
+        AddTr("Coffee", "Card", Now.Date, 5)
+        AddTr("Salary", "Cash", Now.Date, 0, 500)
+        Dim f As New tsplitsall1
+        f.Show()
+        ' Credits are not offered.
+        Assert.Equal(2, f.DataGridView1.Rows.Count)
+        Pick(f, "ATM")
+        f.ComboBox1.Text = "Grocer"
+        Dim m As New List(Of String)
+        For Each amount In {"abc", "100", "0"}
+            f.TextBox1.Text = amount
+            m.AddRange(Answer("OK", Sub() f.Button2.PerformClick()))
+        Next
+        f.DataGridView1.SelectAll()
+        m.AddRange(Answer("OK", Sub() f.Button2.PerformClick()))
+        Assert.Equal(4, m.Count)
+        Assert.Contains("numeric", m(0))
+        Assert.Contains("less than", m(1))
+        Assert.Contains("less than", m(2))
+        Assert.Contains("one account", m(3))
+        Assert.Equal(3L, Scalar("select count(*) from tr1"))
+        Assert.Equal(105.0, Scalar("select sum(amount) from tr1"))
+    End Sub
+
+    <Fact>
+    Public Sub CalendarShowsEachMonthsTransactions()
+        Dim thisMonth As New Date(Now.Year, Now.Month, 1)
+        AddTr("Grocer", "Cash", thisMonth, 10)
+        AddTr("Salary", "Cash", thisMonth.AddDays(1), 0, 300)
+        AddTr("Rent", "Cash", thisMonth.AddMonths(-1).AddDays(4), 500)
+        Dim f As New transcal1
+        f.Show()
+        Assert.Equal(2, f.DataGridView1.Rows.Count)
+        Assert.Equal({thisMonth, thisMonth.AddDays(1)}, f.MonthCalendar1.BoldedDates)
+        Assert.EndsWith(": 10", f.Label2.Text)
+        Assert.EndsWith(": 300", f.Label3.Text)
+        f.MonthCalendar1.SetDate(thisMonth.AddMonths(-1).AddDays(9))
+        Assert.Equal("Rent", f.DataGridView1.Rows.Cast(Of DataGridViewRow).Single().Cells(1).Value)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAllEmptiesTheRegisterOnlyAfterYes()
+        AddTr("Grocer", "Cash", Now.Date, 10)
+        AddTr("Rent", "Cash", Now.Date, 500)
+        Dim v As New transall1
+        v.Show()
+        Dim f As New deleteall1
+        f.Show()
+        Answer("No", Sub() f.Button1.PerformClick())
+        Assert.Equal(2L, Scalar("select count(*) from tr1"))
+        Dim m = Answer("Yes", Sub() f.Button1.PerformClick())
+        Assert.Contains("deleted", m(1))
+        Assert.Equal(0L, Scalar("select count(*) from tr1"))
+        Assert.Equal(0, v.DataGridView1.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub StatementShowsAndDeletesOneAccountsPeriod()
+        AddAccount("Cash", 100, Now.Date.AddDays(-40))
+        AddAccount("Card", 0, Now.Date.AddDays(-40))
+        AddTr("Grocer", "Cash", Now.Date.AddDays(-2), 10)
+        AddTr("Salary", "Cash", Now.Date.AddDays(-1), 0, 300)
+        AddTr("Rent", "Cash", Now.Date.AddDays(-30), 500)
+        AddTr("Cafe", "Card", Now.Date.AddDays(-1), 4)
+        Dim f As New statementsall1
+        f.Show()
+        f.ComboBox1.SelectedItem = "Cash"
+        f.DateTimePicker1.Value = Now.Date.AddDays(-7) : f.DateTimePicker2.Value = Now.Date
+        f.Button1.PerformClick()
+        Assert.Equal(2, f.DataGridView1.Rows.Count)
+        Assert.Equal("Transactions: 2    Expense: 10    Credit: 300    Net: 290", f.Label4.Text)
+        Answer("Yes", Sub() f.Button2.PerformClick())
+        Assert.Equal("Cafe;Rent", Scalar("select group_concat(payee, ';') from (select payee from tr1 order by payee)"))
+        Assert.Equal(0, f.DataGridView1.Rows.Count)
+    End Sub
+
+    ' ---- Dashboard ----
+
+    <Fact>
+    Public Sub DashboardShowsTheMonthsTotalsAndItsSearchOpensAScreen()
+        AddAccount("Cash", 500, Now.Date)
+        AddAccount("Visa", -200, Now.Date, "Credit Card")
+        AddTr("Grocer", "Cash", Now.Date, 60, 0, "Grocery")
+        AddTr("Cinema", "Cash", Now.Date, 40, 0, "Entertainment")
+        Run("insert into searchall1(keyword1,title1,form1) values('add account new','Add Accounts','accounts1')")
+        Dim f As New date1
+        f.Show()
+        Assert.Equal("Grocery|60|60;Entertainment|40|40", String.Join(";", From r As DataGridViewRow In f.DataGridView1.Rows Select r.Cells(0).Value & "|" & r.Cells(1).Value & "|" & r.Cells(3).Value))
+        Assert.Equal("Grocery|60|1200", String.Join("|", f.DataGridView2.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)))
+        Assert.Equal({"500", "-200", "300"}, {f.Label5.Text, f.Label7.Text, f.Label9.Text})
+        f.TextBox1.Text = "account"
+        Assert.Equal("Add Accounts", f.DataGridView3.Rows(0).Cells(0).Value)
+        Fire(f, "TextBox1_KeyPress", f.TextBox1, New KeyPressEventArgs(ChrW(Keys.Enter)))
+        Assert.NotNull(Opened(Of accounts1)())
+    End Sub
 End Class
