@@ -3,10 +3,13 @@ Imports System.Drawing.Drawing2D
 Public Class dashboarddrawing1
     ''' <summary>
     ''' Draws a pie from grid column 3. The first four rows get their own slices and the rest become
-    ''' "Other". The grid needs at least four rows.
+    ''' "Other". The grid needs at least four rows. The pie is drawn on a bitmap that becomes the box's
+    ''' Image, so the box's own repaint keeps it; the same rows leave the Image as it is.
     ''' </summary>
     Public Sub draw1(ByVal dg1 As DataGridView, ByVal picturebox1 As PictureBox)
-        Dim g1 As Graphics = picturebox1.CreateGraphics()
+        Dim bmp As New Bitmap(picturebox1.Width, picturebox1.Height)
+        Dim g1 As Graphics = Graphics.FromImage(bmp)
+        Dim key1 As String = ""
         g1.SmoothingMode = SmoothingMode.HighQuality
         g1.Clear(Color.White)
         Dim Font1 As New Font("Arial", 8)
@@ -17,7 +20,11 @@ Public Class dashboarddrawing1
         ' The total covers every row, so the four slices plus Other make 360 degrees.
         For i As Integer = 0 To dg1.Rows.Count - 1
             total = total + Convert.ToDouble(dg1.Rows(i).Cells(3).Value)
+            key1 = key1 & dg1.Rows(i).Cells(0).Value & "=" & dg1.Rows(i).Cells(3).Value & ";"
         Next
+        If picturebox1.Image IsNot Nothing AndAlso CStr(picturebox1.Tag) = key1 Then Return
+        picturebox1.Tag = key1
+        picturebox1.Image = bmp
 
         Dim defaultBrushes As Brush() = New Brush(4) {Brushes.Orange, Brushes.BlanchedAlmond, Brushes.LightCoral, Brushes.LightGreen, Brushes.Olive}
         For i As Integer = 0 To 3

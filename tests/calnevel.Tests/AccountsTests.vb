@@ -444,6 +444,8 @@ Public Class AccountsTests
         Assert.Equal("Grocery|60|60;Entertainment|40|40", String.Join(";", From r As DataGridViewRow In f.DataGridView1.Rows Select r.Cells(0).Value & "|" & r.Cells(1).Value & "|" & r.Cells(3).Value))
         Assert.Equal("Grocery|60|1200", String.Join("|", f.DataGridView2.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)))
         Assert.Equal({"500", "-200", "300"}, {f.Label5.Text, f.Label7.Text, f.Label9.Text})
+        ' The pie's first slice (Grocery, 60%) starts at three o'clock and runs clockwise.
+        Assert.Equal(Color.Orange.ToArgb(), CType(f.PictureBox1.Image, Bitmap).GetPixel(135, 135).ToArgb())
         f.TextBox1.Text = "account"
         Assert.Equal("Add Accounts", f.DataGridView3.Rows(0).Cells(0).Value)
         Fire(f, "TextBox1_KeyPress", f.TextBox1, New KeyPressEventArgs(ChrW(Keys.Enter)))
