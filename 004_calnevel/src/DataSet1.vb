@@ -350,39 +350,31 @@ Namespace DataSet1TableAdapters
         End Property
 
         Public Function Fill(ByVal dataTable As DataTable) As Integer
-            ' Mono's DataGridView loses step with a table filled under it while it offers a new row
-            ' (rows missing, a stray pending new row): the grids showing this table are unbound for
-            ' the fill and bound again after it.
-            Dim bound As New List(Of DataGridView)
+            If _clearBeforeFill Then dataTable.Clear()
+            Using con As New SqlCeConnection()
+                con.ConnectionString = My.Settings.Test11ConnectionString
+                con.Open()
+                Dim adapter As New SqlCeDataAdapter(selectSql, con)
+                Fill = adapter.Fill(dataTable)
+            End Using
             For Each f As Form In Application.OpenForms
-                grids1(f, dataTable, bound)
+                relayout1(f, dataTable)
             Next
-            For Each g As DataGridView In bound
-                CType(g.DataSource, BindingSource).CancelEdit()
-                g.Tag = g.DataSource
-                g.DataSource = Nothing
-            Next
-            Try
-                If _clearBeforeFill Then dataTable.Clear()
-                Using con As New SqlCeConnection()
-                    con.ConnectionString = My.Settings.Test11ConnectionString
-                    con.Open()
-                    Dim adapter As New SqlCeDataAdapter(selectSql, con)
-                    Return adapter.Fill(dataTable)
-                End Using
-            Finally
-                For Each g As DataGridView In bound
-                    g.DataSource = g.Tag
-                Next
-            End Try
         End Function
 
-        Private Shared Sub grids1(ByVal c As Control, ByVal t As DataTable, ByVal found As List(Of DataGridView))
-            For Each child As Control In c.Controls
-                Dim g As DataGridView = TryCast(child, DataGridView)
+        ''' <summary>
+        ''' Mono's grid lags one row behind a table refilled while the grid shows its new-row line;
+        ''' turning that line off and on lays the rows out again, as on Windows.
+        ''' </summary>
+        Private Shared Sub relayout1(ByVal parent As Control, ByVal dataTable As DataTable)
+            For Each c As Control In parent.Controls
+                Dim g As DataGridView = TryCast(c, DataGridView)
                 Dim bs As BindingSource = If(g Is Nothing, Nothing, TryCast(g.DataSource, BindingSource))
-                If bs IsNot Nothing AndAlso g.AllowUserToAddRows AndAlso bs.DataSource Is t.DataSet AndAlso bs.DataMember = t.TableName Then found.Add(g)
-                grids1(child, t, found)
+                If bs IsNot Nothing AndAlso g.AllowUserToAddRows AndAlso Not g.InvokeRequired AndAlso TypeOf bs.List Is DataView AndAlso CType(bs.List, DataView).Table Is dataTable Then
+                    g.AllowUserToAddRows = False
+                    g.AllowUserToAddRows = True
+                End If
+                relayout1(c, dataTable)
             Next
         End Sub
 
