@@ -108,6 +108,7 @@ Public Class tsplitsall1
                 End While
                 dr1.Close()
             Next
+            ' The new row is made as a split of the first one, which then goes with the others.
             split1(ids1(0), vendor1, total1, date1)
             For Each id1 As Integer In ids1
                 Dim cmd1 As SqlCeCommand = newcommand1(con1, "Delete from tr1 where id=@id")
