@@ -96,7 +96,9 @@ Public Class dashboard1
         dt5 = dt4.AddDays(-dt4.Day)
         dt6 = dt5.AddDays(-dt5.Day)
         Dim g1 As Graphics
-        g1 = PictureBox1.CreateGraphics
+        ' The chart is drawn on a bitmap that becomes the box's Image, so the box's own repaint keeps it.
+        Dim bmp As New Bitmap(PictureBox1.Width, PictureBox1.Height)
+        g1 = Graphics.FromImage(bmp)
         g1.Clear(Color.White)
         f1 = New Font("Verdana", 8)
         ' Rows are 50 px apart. The expense bar sits on top and the credit bar is 15 px below it.
@@ -219,6 +221,9 @@ Public Class dashboard1
             g1.DrawString(dt.Month & "/" & dt.Year, f1, Brushes.DarkGreen, 5, 270)
         Catch ex As Exception
         End Try
+        Dim old As Image = PictureBox1.Image
+        PictureBox1.Image = bmp
+        If old IsNot Nothing Then old.Dispose()
     End Sub
     ''' <summary>
     ''' Sums credit1 and amount in TR1 over an inclusive date range. A boundary shared by two
