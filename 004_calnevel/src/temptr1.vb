@@ -145,7 +145,7 @@ Public Class temptr1
     End Sub
     Public Sub importall1()
         Dim aa As String = "Delete from temptr12"
-        Dim rr1 As qifall1 = New qifall1
+        Dim rr1 As moneyimport1 = New moneyimport1
         ' fitid numbering starts one past getidcnt1 and goes up per row. For example, 10 gives 11,
         ' 12, 13.
         Dim k As Integer = rr1.getidcnt1() + 1
@@ -281,12 +281,12 @@ Public Class temptr1
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         Try
-            w12.Close()
+            My.Forms.importall1.Close()
         Catch ex As Exception
 
         End Try
-        w12.MdiParent = MDIParent1
-        w12.Show()
+        My.Forms.importall1.MdiParent = MDIParent1
+        My.Forms.importall1.Show()
 
     End Sub
 End Class

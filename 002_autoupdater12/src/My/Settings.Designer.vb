@@ -51,6 +51,15 @@ Namespace My
                 Me("curver1") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.updates.example/")>  _
+        Public ReadOnly Property updatesite1() As String
+            Get
+                Return CType(Me("updatesite1"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
