@@ -364,16 +364,15 @@ Namespace DataSet1TableAdapters
 
         ''' <summary>
         ''' Mono's grid lags one row behind a table refilled while the grid shows its new-row line;
-        ''' dropping the pending new row and binding the grid again lays the rows out, as on Windows.
+        ''' turning that line off and on lays the rows out again, as on Windows.
         ''' </summary>
         Private Shared Sub relayout1(ByVal parent As Control, ByVal dataTable As DataTable)
             For Each c As Control In parent.Controls
                 Dim g As DataGridView = TryCast(c, DataGridView)
                 Dim bs As BindingSource = If(g Is Nothing, Nothing, TryCast(g.DataSource, BindingSource))
                 If bs IsNot Nothing AndAlso g.AllowUserToAddRows AndAlso Not g.InvokeRequired AndAlso TypeOf bs.List Is DataView AndAlso CType(bs.List, DataView).Table Is dataTable Then
-                    bs.CancelEdit()
-                    g.DataSource = Nothing
-                    g.DataSource = bs
+                    g.AllowUserToAddRows = False
+                    g.AllowUserToAddRows = True
                 End If
                 relayout1(c, dataTable)
             Next
