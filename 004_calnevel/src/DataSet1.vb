@@ -1,3 +1,4 @@
+Imports System.ComponentModel
 Imports System.Data.SqlServerCe
 
 ''' <summary>
@@ -7,6 +8,7 @@ Imports System.Data.SqlServerCe
 ''' </summary>
 Partial Public Class DataSet1
     Inherits DataSet
+    Implements IListSource
 
     Private Shared ReadOnly TText As Type = GetType(String)
     Private Shared ReadOnly TInt As Type = GetType(Integer)
@@ -14,8 +16,10 @@ Partial Public Class DataSet1
     Private Shared ReadOnly TDate As Type = GetType(DateTime)
 
     ''' <summary>
-    ''' Adds the columns given as name/type pairs and makes key (if not "") the primary key; an
-    ''' integer key is an AutoIncrement id with seed -1 and step -1.
+    ''' Adds the columns given as name/type pairs. An integer key is the primary key, an AutoIncrement
+    ''' id with seed -1 and step -1; a text key (a name the user types) is left open here, so the
+    ''' new-row line and a row still being typed can stand in the table, and the database's key checks
+    ''' it on Update.
     ''' </summary>
     Private Shared Sub Define(ByVal table As DataTable, ByVal key As String, ByVal ParamArray cols() As Object)
         For n As Integer = 0 To cols.Length - 1 Step 2
@@ -27,8 +31,8 @@ Partial Public Class DataSet1
             k.AutoIncrement = True
             k.AutoIncrementSeed = -1
             k.AutoIncrementStep = -1
+            table.PrimaryKey = New DataColumn() {k}
         End If
-        table.PrimaryKey = New DataColumn() {k}
     End Sub
 
     Public Class tr1DataTable
@@ -322,6 +326,217 @@ Partial Public Class DataSet1
             Return _trules1
         End Get
     End Property
+
+    ' Mono's DataGridView (6.8) cannot add rows through a bound list. Entering its new-row line calls
+    ' AddNew; committing the first cell of that row moves the grid onto a second new-row line (another
+    ' AddNew), which commits the half-typed row, cancels the next one and ends in "Index was out of
+    ' range" or a constraint error. Its CurrencyManager also moves the grid onto the new-row line before
+    ' the grid has the rows of a refill, so a refill starts an AddNew by itself (rows missing, one row
+    ' behind). So under Mono a grid that lets the user add rows gets its new-row line from the table
+    ' instead (newrow1): a blank row kept Unchanged at the end, so Update leaves it out, whose cells read
+    ' Nothing as on the grid's own line; the first value put into it makes it an added row and puts a
+    ' fresh blank row after it. The grid's own line is switched off through the list's AllowNew
+    ' (TableAdapterBase.keepgrids1). On Windows no grid is taken and the lists act as plain DataViews.
+
+    ''' <summary>BindingSources over this DataSet get each table as a RowsView1.</summary>
+    Private Function GetList1() As IList Implements IListSource.GetList
+        Return New Views1(Me)
+    End Function
+
+    Private ReadOnly Property ContainsListCollection1() As Boolean Implements IListSource.ContainsListCollection
+        Get
+            Return True
+        End Get
+    End Property
+
+    ''' <summary>True when the row behind a grid item is its table's blank new-row line.</summary>
+    Friend Shared Function isnewrow1(ByVal item As Object) As Boolean
+        Dim v As DataRowView = TryCast(item, DataRowView)
+        Return v IsNot Nothing AndAlso v.Row.RowState = DataRowState.Unchanged AndAlso v.Row Is v.Row.Table.ExtendedProperties("newrow1")
+    End Function
+
+    ''' <summary>Puts a blank, Unchanged new-row line at the end of a table that a grid adds rows to.</summary>
+    Friend Shared Sub newrow1(ByVal table As DataTable)
+        If Not table.ExtendedProperties.ContainsKey("newrow1") Then AddHandler table.RowChanged, AddressOf lastrow1
+        Dim r As DataRow = table.NewRow()
+        table.Rows.Add(r)
+        r.AcceptChanges()
+        table.ExtendedProperties("newrow1") = r
+    End Sub
+
+    ''' <summary>A row that code adds behind the new-row line moves that line back to the end.</summary>
+    Private Shared Sub lastrow1(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
+        Dim table As DataTable = CType(sender, DataTable)
+        Dim r As DataRow = TryCast(table.ExtendedProperties("newrow1"), DataRow)
+        If e.Action = DataRowAction.Add AndAlso r IsNot Nothing AndAlso r IsNot e.Row AndAlso r.RowState = DataRowState.Unchanged Then
+            table.Rows.Remove(r)
+            newrow1(table)
+        End If
+    End Sub
+
+    ''' <summary>The DataSet's DataViewManager, with each table's list as a RowsView1.</summary>
+    Private Class Views1
+        Inherits DataViewManager
+        Implements ITypedList
+
+        Public Sub New(ByVal ds As DataSet)
+            MyBase.New(ds)
+        End Sub
+
+        Private Function GetItemProperties1(ByVal listAccessors() As PropertyDescriptor) As PropertyDescriptorCollection Implements ITypedList.GetItemProperties
+            If listAccessors IsNot Nothing AndAlso listAccessors.Length > 0 Then
+                Return CType(listAccessors(0).GetValue(Me), ITypedList).GetItemProperties(Nothing)
+            End If
+            Dim tables As New List(Of PropertyDescriptor)
+            For Each t As DataTable In DataSet.Tables
+                tables.Add(New Table1(t))
+            Next
+            Return New PropertyDescriptorCollection(tables.ToArray())
+        End Function
+
+        Private Function GetListName1(ByVal listAccessors() As PropertyDescriptor) As String Implements ITypedList.GetListName
+            Return ""
+        End Function
+    End Class
+
+    ''' <summary>A table as a member of the DataSet's list: its value is a new RowsView1 over it.</summary>
+    Private Class Table1
+        Inherits PropertyDescriptor
+        Private ReadOnly table As DataTable
+
+        Public Sub New(ByVal table As DataTable)
+            MyBase.New(table.TableName, Nothing)
+            Me.table = table
+        End Sub
+
+        Public Overrides Function GetValue(ByVal component As Object) As Object
+            Return New RowsView1(table)
+        End Function
+
+        Public Overrides ReadOnly Property ComponentType() As Type
+            Get
+                Return GetType(DataViewManager)
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property PropertyType() As Type
+            Get
+                Return GetType(IBindingList)
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property IsReadOnly() As Boolean
+            Get
+                Return True
+            End Get
+        End Property
+
+        Public Overrides Function CanResetValue(ByVal component As Object) As Boolean
+            Return False
+        End Function
+
+        Public Overrides Sub ResetValue(ByVal component As Object)
+        End Sub
+
+        Public Overrides Sub SetValue(ByVal component As Object, ByVal value As Object)
+        End Sub
+
+        Public Overrides Function ShouldSerializeValue(ByVal component As Object) As Boolean
+            Return False
+        End Function
+    End Class
+
+    ''' <summary>A table's rows as a grid or combo box lists them, with the cells of Cell1.</summary>
+    Public Class RowsView1
+        Inherits DataView
+        Implements ITypedList
+        Private cells As PropertyDescriptorCollection
+
+        Public Sub New(ByVal table As DataTable)
+            MyBase.New(table)
+        End Sub
+
+        Private Function GetItemProperties1(ByVal listAccessors() As PropertyDescriptor) As PropertyDescriptorCollection Implements ITypedList.GetItemProperties
+            If cells Is Nothing Then
+                Dim plain As PropertyDescriptorCollection = CType(Table.DefaultView, ITypedList).GetItemProperties(Nothing)
+                Dim a(plain.Count - 1) As PropertyDescriptor
+                For i As Integer = 0 To a.Length - 1
+                    a(i) = New Cell1(plain(i))
+                Next
+                cells = New PropertyDescriptorCollection(a)
+            End If
+            Return cells
+        End Function
+
+        Private Function GetListName1(ByVal listAccessors() As PropertyDescriptor) As String Implements ITypedList.GetListName
+            Return Table.TableName
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' A column's cell: Nothing on the new-row line; a value put into that line makes it an added row
+    ''' and adds the next new-row line.
+    ''' </summary>
+    Private Class Cell1
+        Inherits PropertyDescriptor
+        Private ReadOnly plain As PropertyDescriptor
+
+        Public Sub New(ByVal plain As PropertyDescriptor)
+            MyBase.New(plain)
+            Me.plain = plain
+        End Sub
+
+        Public Overrides Function GetValue(ByVal component As Object) As Object
+            If isnewrow1(component) Then Return Nothing
+            Return plain.GetValue(component)
+        End Function
+
+        Public Overrides Sub SetValue(ByVal component As Object, ByVal value As Object)
+            If Not isnewrow1(component) Then
+                plain.SetValue(component, value)
+                Return
+            End If
+            Dim r As DataRow = CType(component, DataRowView).Row
+            r.SetAdded()
+            Try
+                plain.SetValue(component, value)
+            Catch
+                r.AcceptChanges()
+                Throw
+            End Try
+            newrow1(r.Table)
+        End Sub
+
+        Public Overrides ReadOnly Property ComponentType() As Type
+            Get
+                Return plain.ComponentType
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property PropertyType() As Type
+            Get
+                Return plain.PropertyType
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property IsReadOnly() As Boolean
+            Get
+                Return plain.IsReadOnly
+            End Get
+        End Property
+
+        Public Overrides Function CanResetValue(ByVal component As Object) As Boolean
+            Return plain.CanResetValue(component)
+        End Function
+
+        Public Overrides Sub ResetValue(ByVal component As Object)
+            plain.ResetValue(component)
+        End Sub
+
+        Public Overrides Function ShouldSerializeValue(ByVal component As Object) As Boolean
+            Return plain.ShouldSerializeValue(component)
+        End Function
+    End Class
 End Class
 
 Namespace DataSet1TableAdapters
@@ -350,6 +565,13 @@ Namespace DataSet1TableAdapters
         End Property
 
         Public Function Fill(ByVal dataTable As DataTable) As Integer
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then
+                For Each f As Form In Application.OpenForms
+                    keepgrids1(f, dataTable)
+                Next
+            End If
+            Dim newrow As DataRow = TryCast(dataTable.ExtendedProperties("newrow1"), DataRow)
+            If newrow IsNot Nothing AndAlso newrow.RowState = DataRowState.Unchanged Then dataTable.Rows.Remove(newrow)
             If _clearBeforeFill Then dataTable.Clear()
             Using con As New SqlCeConnection()
                 con.ConnectionString = My.Settings.Test11ConnectionString
@@ -357,24 +579,23 @@ Namespace DataSet1TableAdapters
                 Dim adapter As New SqlCeDataAdapter(selectSql, con)
                 Fill = adapter.Fill(dataTable)
             End Using
-            For Each f As Form In Application.OpenForms
-                relayout1(f, dataTable)
-            Next
+            If newrow IsNot Nothing Then DataSet1.newrow1(dataTable)
         End Function
 
         ''' <summary>
-        ''' Mono's grid lags one row behind a table refilled while the grid shows its new-row line;
-        ''' turning that line off and on lays the rows out again, as on Windows.
+        ''' Under Mono, a grid on an open form that lets the user add rows to this table gets the
+        ''' table's new-row line in place of its own (see DataSet1.newrow1).
         ''' </summary>
-        Private Shared Sub relayout1(ByVal parent As Control, ByVal dataTable As DataTable)
+        Private Shared Sub keepgrids1(ByVal parent As Control, ByVal dataTable As DataTable)
             For Each c As Control In parent.Controls
                 Dim g As DataGridView = TryCast(c, DataGridView)
                 Dim bs As BindingSource = If(g Is Nothing, Nothing, TryCast(g.DataSource, BindingSource))
-                If bs IsNot Nothing AndAlso g.AllowUserToAddRows AndAlso Not g.InvokeRequired AndAlso TypeOf bs.List Is DataView AndAlso CType(bs.List, DataView).Table Is dataTable Then
-                    g.AllowUserToAddRows = False
-                    g.AllowUserToAddRows = True
+                Dim view As DataView = If(bs Is Nothing, Nothing, TryCast(bs.List, DataSet1.RowsView1))
+                If view IsNot Nothing AndAlso view.Table Is dataTable AndAlso g.AllowUserToAddRows AndAlso Not g.InvokeRequired Then
+                    view.AllowNew = False
+                    If dataTable.ExtendedProperties("newrow1") Is Nothing Then DataSet1.newrow1(dataTable)
                 End If
-                relayout1(c, dataTable)
+                keepgrids1(c, dataTable)
             Next
         End Sub
 
