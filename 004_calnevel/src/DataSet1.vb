@@ -474,8 +474,8 @@ Partial Public Class DataSet1
     End Class
 
     ''' <summary>
-    ''' A column's cell: Nothing on the new-row line; a value put into that line makes it an added row
-    ''' and adds the next new-row line.
+    ''' A column's cell: Nothing on the new-row line; a value (not an empty one) put into that line
+    ''' makes it an added row and adds the next new-row line.
     ''' </summary>
     Private Class Cell1
         Inherits PropertyDescriptor
@@ -496,6 +496,8 @@ Partial Public Class DataSet1
                 plain.SetValue(component, value)
                 Return
             End If
+            ' Leaving a cell of the new-row line empty keeps it the new-row line.
+            If value Is Nothing OrElse IsDBNull(value) OrElse value.Equals("") Then Return
             Dim r As DataRow = CType(component, DataRowView).Row
             r.SetAdded()
             Try
