@@ -40,15 +40,6 @@ Public Class BuddyTests
         Dim c As New checkbillsall1
     End Sub
 
-    ''' <summary>
-    ''' Mono's DataGridView shows rows added to its bound table after it is on screen one behind while
-    ''' it offers a new row; switching the new row off and on lays the rows out again, as on Windows.
-    ''' </summary>
-    Private Shared Sub Relay(ByVal grid As DataGridView)
-        grid.AllowUserToAddRows = False
-        grid.AllowUserToAddRows = True
-    End Sub
-
     Private Shared Sub Sql(ByVal text As String)
         Call New Class1().insertdata1(text)
     End Sub
@@ -300,7 +291,6 @@ Public Class BuddyTests
         Dim f As New billsr1
         f.Show()
         f.DataSet1.billsr1.Rows.Add(Nothing, "Rent", 32)
-        Relay(f.DataGridView1)
         Assert.Equal({"Invalid day"}, Messages(Sub() f.Button1.PerformClick()).ToArray())
         Assert.Equal(0, Query("select id from billsr1").Rows.Count)
         f.DataSet1.billsr1.Rows(0)("day") = 5
@@ -331,7 +321,6 @@ Public Class BuddyTests
         Dim e As New expense1
         e.Show()
         e.DataSet1.tbletr1.Rows.Add(Nothing, "", "No item", New Date(2024, 3, 10))
-        Relay(e.DataGridView1)
         Assert.Equal({"Please enter Item, Description and Date."}, Messages(Sub() e.Button1.PerformClick()).ToArray())
         ' (expense1 saves whatever the grid holds when it closes, as its comment says.)
         e.Close()
