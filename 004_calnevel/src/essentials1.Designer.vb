@@ -38,7 +38,7 @@ Partial Class essentials1
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(380, 15)
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Mark a vendor as essential or non essential. All its transactions take that mark."
+        Me.Label1.Text = "Mark all transactions of a vendor essential or non essential."
         '
         'Label2
         '

@@ -27,8 +27,9 @@ Public Class prules1
 
 
     Private Sub DataGridView1_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
-        ' Column 3 is the Delete button column and row -1 is the header. No confirmation is asked.
-        If e.ColumnIndex = 3 AndAlso e.RowIndex >= 0 Then
+        ' Column 3 is the Delete button column, row -1 is the header and the new-row line has no id.
+        ' No confirmation is asked.
+        If e.ColumnIndex = 3 AndAlso e.RowIndex >= 0 AndAlso Me.DataGridView1.Rows(e.RowIndex).Cells(0).Value IsNot Nothing Then
             Dim sql As String
             Dim obj As New Class1
             ' Cells(0) is the hidden id column. The delete goes straight to the database and

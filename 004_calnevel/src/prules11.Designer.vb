@@ -38,7 +38,7 @@ Partial Class prules11
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(380, 15)
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Vendors whose name contains the Vendor text are renamed when the rules are run."
+        Me.Label1.Text = "Each vendor containing the Vendor text is renamed when the rules run."
         '
         'Label2
         '

@@ -43,7 +43,7 @@ Partial Class taxr1
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(380, 15)
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Select a vendor and a tax provision. All its transactions take that provision."
+        Me.Label1.Text = "Select a vendor and a tax provision for all its transactions."
         '
         'Label2
         '

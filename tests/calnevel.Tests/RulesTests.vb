@@ -222,6 +222,9 @@ Public Class RulesTests
         f.Button1.PerformClick()
         raise(f, "DataGridView1_CellClick", New DataGridViewCellEventArgs(3, 1))
         Assert.Equal({"AMZ|Amazon.com"}, rows("select payee,renameto from tblprules1"))
+        ' Delete on the blank new-row line deletes nothing.
+        raise(f, "DataGridView1_CellClick", New DataGridViewCellEventArgs(3, f.DataGridView1.Rows.Count - 1))
+        Assert.Equal({"AMZ|Amazon.com"}, rows("select payee,renameto from tblprules1"))
         f.Close()
     End Sub
 
