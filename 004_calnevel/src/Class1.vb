@@ -38,6 +38,26 @@ Public Class Class1
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Reads the command's rows into a table (columns named as the select names them).
+    ''' </summary>
+    Public Shared Function readtable1(ByVal cmd1 As SqlCeCommand) As DataTable
+        Dim tbl1 As New DataTable
+        Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
+        For i As Integer = 0 To dr1.FieldCount - 1
+            tbl1.Columns.Add(dr1.GetName(i), GetType(Object))
+        Next
+        While dr1.Read
+            Dim row1(dr1.FieldCount - 1) As Object
+            For i As Integer = 0 To dr1.FieldCount - 1
+                row1(i) = dr1.GetValue(i)
+            Next
+            tbl1.Rows.Add(row1)
+        End While
+        dr1.Close()
+        Return tbl1
+    End Function
+
     Public Sub deletecategory1(ByVal category As String)
         run1("delete from category1 where category=@p0", category)
     End Sub

@@ -23,7 +23,7 @@ Public Class reportsql1
     ''' time of day a transaction carries.
     ''' </summary>
     Public Function gettable1(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
-        Dim t As New DataTable
+        Dim t As DataTable
         Using con As New SqlCeConnection
             con.ConnectionString = My.Settings.Test11ConnectionString
             con.Open()
@@ -33,18 +33,7 @@ Public Class reportsql1
             For i As Integer = 0 To values.Length - 1
                 com.Parameters.AddWithValue("@p" & i, values(i))
             Next
-            Dim dr As SqlCeDataReader = com.ExecuteReader
-            For i As Integer = 0 To dr.FieldCount - 1
-                t.Columns.Add(dr.GetName(i), GetType(Object))
-            Next
-            Do While dr.Read = True
-                Dim row(dr.FieldCount - 1) As Object
-                For i As Integer = 0 To dr.FieldCount - 1
-                    row(i) = dr.GetValue(i)
-                Next
-                t.Rows.Add(row)
-            Loop
-            dr.Close()
+            t = Class1.readtable1(com)
             con.Close()
         End Using
         Return t

@@ -44,22 +44,9 @@ Public Class spv1
 
     ''' <summary>The rows of a query on Test11 (values as @p0, @p1, ...).</summary>
     Public Function gettable1(ByVal sql1 As String, ByVal ParamArray values() As Object) As DataTable
-        Dim t1 As New DataTable()
         Using con1 As SqlCeConnection = open1()
-            Dim dr1 As SqlCeDataReader = command1(con1, sql1, values).ExecuteReader()
-            For i As Integer = 0 To dr1.FieldCount - 1
-                t1.Columns.Add("c" & i, GetType(Object))
-            Next
-            While dr1.Read()
-                Dim v1(dr1.FieldCount - 1) As Object
-                For i As Integer = 0 To dr1.FieldCount - 1
-                    v1(i) = dr1.GetValue(i)
-                Next
-                t1.Rows.Add(v1)
-            End While
-            dr1.Close()
+            Return Class1.readtable1(command1(con1, sql1, values))
         End Using
-        Return t1
     End Function
 
     ''' <summary>A price or quantity as a number; a blank (NULL) one counts as 0.</summary>

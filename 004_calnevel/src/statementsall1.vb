@@ -48,7 +48,7 @@ Public Class statementsall1
         Using con1 As New SqlCeConnection
             con1.ConnectionString = My.Settings.Test11ConnectionString
             con1.Open()
-            tbl1 = gettable1(newcommand1(con1, "Select id, date as [Date], payee as Vendor, category as Category, amount as Expense, credit1 as Credit from tr1 where accounts1=@accounts1 and date >= @dt1 and date < @dt2 order by date, id"))
+            tbl1 = Class1.readtable1(newcommand1(con1, "Select id, date as [Date], payee as Vendor, category as Category, amount as Expense, credit1 as Credit from tr1 where accounts1=@accounts1 and date >= @dt1 and date < @dt2 order by date, id"))
             Dim dr1 As SqlCeDataReader = newcommand1(con1, "Select balance, date1 from tbalances1 where name1=@accounts1").ExecuteReader
             While dr1.Read
                 balance1 = "Account balance: " & dr1.GetValue(0).ToString & " (last updated " & Convert.ToDateTime(dr1.GetValue(1)).ToShortDateString & ")"
@@ -67,26 +67,6 @@ Public Class statementsall1
         Label4.Text = "Transactions: " & tbl1.Rows.Count & "    Expense: " & Math.Round(expense1, 2) & "    Credit: " & Math.Round(credit1, 2) & "    Net: " & Math.Round(credit1 - expense1, 2)
         Label5.Text = balance1
     End Sub
-
-    ''' <summary>
-    ''' Reads the command's rows into a table for the grid.
-    ''' </summary>
-    Private Function gettable1(ByVal cmd1 As SqlCeCommand) As DataTable
-        Dim tbl1 As New DataTable
-        Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
-        For i As Integer = 0 To dr1.FieldCount - 1
-            tbl1.Columns.Add(dr1.GetName(i), GetType(Object))
-        Next
-        While dr1.Read
-            Dim row1(dr1.FieldCount - 1) As Object
-            For i As Integer = 0 To dr1.FieldCount - 1
-                row1(i) = dr1.GetValue(i)
-            Next
-            tbl1.Rows.Add(row1)
-        End While
-        dr1.Close()
-        Return tbl1
-    End Function
 
     Public Sub deletestatement1()
         Using con1 As New SqlCeConnection

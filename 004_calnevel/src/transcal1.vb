@@ -22,7 +22,7 @@ Public Class transcal1
             cmd1.CommandText = "Select date as [Date], payee as Vendor, accounts1 as Account, category as Category, amount as Expense, credit1 as Credit from tr1 where date >= @dt1 and date < @dt2 order by date, id"
             cmd1.Parameters.AddWithValue("@dt1", month1)
             cmd1.Parameters.AddWithValue("@dt2", month1.AddMonths(1))
-            tbl1 = gettable1(cmd1)
+            tbl1 = Class1.readtable1(cmd1)
             con1.Close()
         End Using
         DataGridView1.DataSource = tbl1
@@ -38,26 +38,6 @@ Public Class transcal1
         Label2.Text = "Expense in " & month1.ToString("MMMM yyyy") & ": " & Math.Round(expense1, 2)
         Label3.Text = "Credit in " & month1.ToString("MMMM yyyy") & ": " & Math.Round(credit1, 2)
     End Sub
-
-    ''' <summary>
-    ''' Reads the command's rows into a table for the grid.
-    ''' </summary>
-    Private Function gettable1(ByVal cmd1 As SqlCeCommand) As DataTable
-        Dim tbl1 As New DataTable
-        Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
-        For i As Integer = 0 To dr1.FieldCount - 1
-            tbl1.Columns.Add(dr1.GetName(i), GetType(Object))
-        Next
-        While dr1.Read
-            Dim row1(dr1.FieldCount - 1) As Object
-            For i As Integer = 0 To dr1.FieldCount - 1
-                row1(i) = dr1.GetValue(i)
-            Next
-            tbl1.Rows.Add(row1)
-        End While
-        dr1.Close()
-        Return tbl1
-    End Function
 
     Private Sub MonthCalendar1_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles MonthCalendar1.DateChanged
         ' Only a change of month reloads; moving within the month keeps the list.

@@ -34,7 +34,7 @@ Public Class tsplitsall1
             Dim cmd1 As SqlCeCommand = newcommand1(con1, "Select id, date as [Date], payee as Vendor, accounts1 as Account, category as Category, amount as Expense from tr1 where date >= @dt1 and date < @dt2 and amount > 0 and (credit1 = 0 or credit1 is null) order by date, id")
             cmd1.Parameters.AddWithValue("@dt1", DateTimePicker1.Value.Date)
             cmd1.Parameters.AddWithValue("@dt2", DateTimePicker2.Value.Date.AddDays(1))
-            tbl1 = gettable1(cmd1)
+            tbl1 = Class1.readtable1(cmd1)
             Dim vendor1 As String = ComboBox1.Text
             ComboBox1.Items.Clear()
             Dim dr1 As SqlCeDataReader = newcommand1(con1, "Select distinct payee from tr1 order by payee").ExecuteReader
@@ -49,26 +49,6 @@ Public Class tsplitsall1
         DataGridView1.Columns(0).Visible = False
         DataGridView1.Columns(1).DefaultCellStyle.Format = "d"
     End Sub
-
-    ''' <summary>
-    ''' Reads the command's rows into a table for the grid.
-    ''' </summary>
-    Private Function gettable1(ByVal cmd1 As SqlCeCommand) As DataTable
-        Dim tbl1 As New DataTable
-        Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
-        For i As Integer = 0 To dr1.FieldCount - 1
-            tbl1.Columns.Add(dr1.GetName(i), GetType(Object))
-        Next
-        While dr1.Read
-            Dim row1(dr1.FieldCount - 1) As Object
-            For i As Integer = 0 To dr1.FieldCount - 1
-                row1(i) = dr1.GetValue(i)
-            Next
-            tbl1.Rows.Add(row1)
-        End While
-        dr1.Close()
-        Return tbl1
-    End Function
 
     ''' <summary>
     ''' Moves amount1 out of expense id1 into a new expense of vendor1 on date1.
