@@ -97,7 +97,7 @@ Public Class bulkofxall1
         If pt3 = -1 Then pt3 = content.IndexOf("<ACCTTYPE>", pt2)
 
         If pt3 > 0 Then
-            str2 = content.Substring(pt2, pt3 - pt2)
+            str2 = content.Substring(pt2, pt3 - pt2).Replace(vbCr, "").Replace(vbLf, "")
             acctid1 = getaccount(str2)
         Else
             str2 = ""
@@ -157,14 +157,14 @@ Public Class bulkofxall1
                 id2 = mystr.IndexOf("<", id3 + 7)
                 id3 = id3 + 7
                 Dim str20 As String = Trim(mystr.Substring(id3, id2 - id3))
-                str20 = str20.Replace(vbCr, "")
+                str20 = str20.Replace(vbCr, "").Replace(vbLf, "")
                 id3 = mystr.IndexOf("<NAME>")
                 id2 = mystr.IndexOf("</STMTTRN>")
 
                 id3 = id3 + 6
                 Dim payee1 As String = Trim(mystr.Substring(id3, id2 - id3))
                 payee1 = payee1.Replace("'", "")
-                payee1 = payee1.Replace(vbCr, "")
+                payee1 = payee1.Replace(vbCr, "").Replace(vbLf, "")
                 id3 = id2
                 ' Only the first eight characters (yyyymmdd) are used; they are rearranged to
                 ' mm/dd/yyyy for Convert.ToDateTime.

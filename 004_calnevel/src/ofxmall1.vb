@@ -81,9 +81,12 @@ Public Class ofxmall1
             con1.Open()
             Dim cmd1 As New SqlCeCommand
             cmd1.Connection = con1
-            cmd1.CommandText = "update tbalances1 set acctid=@p0 where name1=@p1"
-            cmd1.Parameters.AddWithValue("@p0", content.Substring(pt2, pt3 - pt2))
+            ' Only the chosen account keeps the id (the others get accounts1's 'na'), so getaccount finds it.
+            cmd1.CommandText = "update tbalances1 set acctid='na' where acctid=@p0 and name1<>@p1"
+            cmd1.Parameters.AddWithValue("@p0", content.Substring(pt2, pt3 - pt2).Replace(vbCr, "").Replace(vbLf, ""))
             cmd1.Parameters.AddWithValue("@p1", account1)
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "update tbalances1 set acctid=@p0 where name1=@p1"
             cmd1.ExecuteNonQuery()
         End Using
 

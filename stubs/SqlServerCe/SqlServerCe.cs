@@ -224,7 +224,7 @@ namespace System.Data.SqlServerCe
         }
 
         // Writes the table's added, changed and deleted rows back (needs a SqlCeCommandBuilder on this adapter);
-        // rows are found by the table's primary key.
+        // rows are found by the table's primary key. Every column is written, so a row marked changed with equal values saves too.
         public int Update(DataTable dataTable)
         {
             if (!HasBuilder) throw new InvalidOperationException("Update needs a SqlCeCommandBuilder.");
@@ -237,6 +237,7 @@ namespace System.Data.SqlServerCe
                 using (var cb = new SqliteCommandBuilder(da))
                 {
                     cb.ConflictOption = ConflictOption.OverwriteChanges;
+                    cb.SetAllValues = true;
                     try { da.InsertCommand = cb.GetInsertCommand(); } catch (InvalidOperationException) { }
                     try { da.UpdateCommand = cb.GetUpdateCommand(); } catch (InvalidOperationException) { }
                     try { da.DeleteCommand = cb.GetDeleteCommand(); } catch (InvalidOperationException) { }

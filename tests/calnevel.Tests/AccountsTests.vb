@@ -196,6 +196,20 @@ Public Class AccountsTests
     End Sub
 
     <Fact>
+    Public Sub ViewOrEditAccountsSavesANewAndAnEditedAccountInOneUpdate()
+        AddAccount("A0", 5, Now.Date)
+        AddAccount("A1", 10, Now.Date)
+        Dim f As New ball1
+        Typed(f.Tbalances1TableAdapter, f.DataSet1.tbalances1, "name1", "A2", "acctid", "12", "type1", "Checking", "balance", 20, "bank1", "Other", "state1", "CA")
+        ShowTyped(f, f.Tbalances1TableAdapter)
+        Dim row = (From g As DataGridViewRow In f.DataGridView1.Rows Where CStr(g.Cells(0).Value) = "A1").Single()
+        row.Cells(3).Value = 15
+        Assert.Empty(Answer("OK", Sub() f.Button1.PerformClick()))
+        Assert.Equal("A0:5.0,A1:15.0,A2:20.0", Scalar("select group_concat(name1 || ':' || balance) from (select * from tbalances1 order by name1)"))
+        Assert.True(f.Button3.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub ViewOrEditAccountsRefusesAnEmptyName()
         Dim f As New ball1
         Typed(f.Tbalances1TableAdapter, f.DataSet1.tbalances1, "name1", "", "acctid", "12", "type1", "Savings", "balance", 100, "bank1", "Other", "state1", "NY")

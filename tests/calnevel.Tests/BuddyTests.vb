@@ -267,6 +267,7 @@ Public Class BuddyTests
         Dim f As New buddyr1
         f.Show()
         Dim t As DataTable = CType(f.DataGridView1.DataSource, DataTable)
+        Assert.Equal("-30.00", f.DataGridView1.Rows(1).Cells("Balance").FormattedValue)
         f.Close()
         Assert.Equal(2, t.Rows.Count)
         ' Each owes me (90 + 60) / 3 = 50 and I owe each 30 / 3 = 10.

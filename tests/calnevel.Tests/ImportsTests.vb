@@ -116,6 +116,18 @@ Public Class ImportsTests
     End Sub
 
     <Fact>
+    Public Sub OfxImportTakesTheAccountIdFromAnotherAccount()
+        fresh1()
+        account1("Savings", 500, "1234567890")
+        account1("Checking", 1000)
+        Assert.Equal("3 transactions imported into Checking.", New ofxmall1().import1(data1("statement.ofx"), "Checking"))
+        Assert.Equal(3, tr1().Where(Function(s) s.Contains("|Checking|")).Count)
+        Assert.Equal(3354.5, balance1("Checking"))
+        Assert.Equal(500.0, balance1("Savings"))
+        Assert.Equal("na", rows1("Select acctid from tbalances1 where name1=@p0", "Savings")(0)(0))
+    End Sub
+
+    <Fact>
     Public Sub QifImportGoesToChosenAccountAndUpdatesBalance()
         fresh1()
         account1("Savings", 500)
@@ -235,6 +247,25 @@ Public Class ImportsTests
         Assert.Equal(3, t1.Where(Function(s) s.Contains("|Savings|")).Count)
         Assert.Contains("Acme Payroll|2024-01-15|0|2500|Checking|Salary", t1)
         Assert.Equal(3354.5, balance1("Checking"))
+    End Sub
+
+    <Fact>
+    Public Sub AutomatedImportReadsATagPerLineIntoTheAccountWithThatId()
+        fresh1()
+        account1("Checking", 1000, "1234567890")
+        Dim ofx1 As String = text1("bank.ofx", File.ReadAllText(data1("statement.ofx")).Replace("<", vbLf & "<"))
+        ' processofx1's work for one file, without its message box for an unknown id.
+        Dim b1 As New bulkofxall1
+        b1.con11.ConnectionString = calnevel.My.Settings.Test11ConnectionString
+        b1.con11.Open()
+        b1._err1 = ""
+        b1.loadbal1(ofx1)
+        b1.con11.Close()
+        Call New importrules1().updateall()
+        Assert.Equal("", b1._err1)
+        Assert.Equal(New String() {"Coffee House|2024-01-05|25.5|0|Checking|Food", "Acme Payroll|2024-01-15|0|2500|Checking|Salary", "City Power|2024-01-20|120|0|Checking|Misc"}, tr1())
+        Assert.Equal("2024010501", rows1("Select fitid from tr1 order by date")(0)(0))
+        Assert.Equal(1, rows1("Select name1 from tbalances1").Count)
     End Sub
 
     <Fact>
