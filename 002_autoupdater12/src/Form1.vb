@@ -46,20 +46,20 @@ Public Class Form1
                 End If
             End If
 
-            My.Settings.curver1 = Convert.ToDouble(verinfo1(0))
-            My.Settings.Save()
             Dim strserverurl As String = My.Settings.updatesite1 & "update1/"
             Dim strtemppath As String = System.IO.Path.GetTempPath
             For f = 1 To verinfo1.Length - 1
                 Dim strtempfilepath As String
                 Try
                     strtempfilepath = pathinsidefolder(strtemppath, verinfo1(f))
-                    wc1.DownloadFileAsync(New Uri(strserverurl & verinfo1(f)), strtempfilepath)
-                    While wc1.IsBusy
+                    Dim download1 As System.Threading.Tasks.Task = wc1.DownloadFileTaskAsync(New Uri(strserverurl & verinfo1(f)), strtempfilepath)
+                    While Not download1.IsCompleted
                         Application.DoEvents()
                     End While
+                    download1.GetAwaiter().GetResult()
                 Catch ex As Exception
                     MsgBox(ex.Message.ToString, MsgBoxStyle.OkOnly, Nothing)
+                    Exit Sub
                 End Try
             Next
             For f = 1 To verinfo1.Length - 1
@@ -70,8 +70,11 @@ Public Class Form1
                     System.IO.File.Delete(strtempfilepath)
                 Catch ex As Exception
                     MsgBox(ex.Message.ToString, MsgBoxStyle.OkOnly, Nothing)
+                    Exit Sub
                 End Try
             Next
+            My.Settings.curver1 = Convert.ToDouble(verinfo1(0))
+            My.Settings.Save()
             MsgBox("Update completed successfully. Please restart the application.", MsgBoxStyle.Information, "Information")
             ToolStripProgressBar1.Value = 0
             Me.Cursor = Cursors.Default

@@ -4,15 +4,15 @@ Partial Public Class MDIParent1
 
     Private Sub ShowNewForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click, NewToolStripButton.Click
         ' Yes saves the current profile before moving on, No moves on without saving, and Cancel
-        ' leaves everything open. A failed save only shows a message, and the windows are still
-        ' closed.
+        ' leaves everything open. A failed save shows its message and leaves everything open too.
         Dim t As MsgBoxResult = MsgBox("Press yes to save your current profile and continue.", MsgBoxStyle.YesNoCancel, "Information")
         If (t = MsgBoxResult.Yes) Then
             Try
-                saveprofiles1()
+                If saveprofiles1() = False Then Exit Sub
 
             Catch ex As Exception
                 MsgBox("Profile save error.", MsgBoxStyle.Information, "Information")
+                Exit Sub
             End Try
 
 

@@ -364,9 +364,9 @@ Partial Public Class MDIParent1
                         save1.loadtr1("")
                         save1.loadtr11("")
                     Catch ex As Exception
-                        ' A failed save is only reported. The close still goes ahead because
-                        ' e.Cancel is left unset.
+                        ' A failed save is reported and keeps the main window open.
                         MsgBox("Profile save error. " + ex.Message.ToString, MsgBoxStyle.Information, "Information")
+                        e.Cancel = True
                     End Try
 
                     Me.Cursor = Cursors.Default

@@ -131,9 +131,10 @@ Partial Public Class MDIParent1
         id = id + 1
         sc.savefamily1()
         id = id + 1
+        Dim sp As savep1 = Nothing
         Try
             Cursor = Cursors.WaitCursor
-            Dim sp As New savep1
+            sp = New savep1
             sp.loadcategory1(My.Settings.profile)
             id = id + 1
             sp.loadrules1(My.Settings.profile)
@@ -149,21 +150,27 @@ Partial Public Class MDIParent1
             sp.closecon1()
             Cursor = Cursors.Default
         Catch ex As Exception
+            If sp IsNot Nothing Then sp.closecon1()
             MsgBox("Profiles save error. ID=" & id & " " & ex.Message.ToString, vbInformation, "Information")
             Cursor = Cursors.Default
         End Try
     End Sub
 
-    Public Sub saveprofiles1()
+    ''' <summary>
+    ''' Saves the working data into the current profile. Returns False when the save failed (the
+    ''' message has been shown), so callers do not go on as if it was saved.
+    ''' </summary>
+    Public Function saveprofiles1() As Boolean
         Dim id As Integer = 0
         Dim sc As New sharesclass1
         sc.checkshares1()
         id = id + 1
         sc.savefamily1()
         id = id + 1
+        Dim sp As savep1 = Nothing
         Try
             Cursor = Cursors.WaitCursor
-            Dim sp As New savep1
+            sp = New savep1
             sp.loadcategory1(My.Settings.profile)
             id = id + 1
             sp.loadrules1(My.Settings.profile)
@@ -179,10 +186,13 @@ Partial Public Class MDIParent1
             sp.closecon1()
             Cursor = Cursors.Default
         Catch ex As Exception
+            If sp IsNot Nothing Then sp.closecon1()
             MsgBox("Profiles save error. ErrorId=" & id & " " & ex.Message.ToString, vbInformation, "Information")
             Cursor = Cursors.Default
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
 
     Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
         Try

@@ -151,17 +151,17 @@ Partial Public Class MDIParent1
 
     ''' <summary>
     ''' Yes saves the profile, No goes on without saving, and Cancel leaves everything open. A
-    ''' failed save only shows a message; the children are still closed and the profile dialog still
-    ''' opens.
+    ''' failed save shows its message and leaves everything open too.
     ''' </summary>
     Private Sub ToolStripMenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem30.Click
         Dim a1 As MsgBoxResult
         a1 = MsgBox("Press yes to save your current profile and continue.", MsgBoxStyle.YesNoCancel, "Information")
         If a1 = MsgBoxResult.Yes Then
             Try
-                saveprofiles1()
+                If saveprofiles1() = False Then Exit Sub
             Catch ex As Exception
                 MsgBox("Profile save error.", MsgBoxStyle.Information, "Information")
+                Exit Sub
             End Try
         ElseIf a1 = MsgBoxResult.Cancel Then
             Exit Sub

@@ -20,8 +20,10 @@ Public Class checkupdate1
             End If
 
         Catch ex As Exception
+            IO.File.Delete(astr)
             MsgBox("Error. " & ex.Message.ToString, MsgBoxStyle.Information, "Information")
         End Try
+        web.Dispose()
         ' This reset sits after the Try, so it runs on both the success and the error paths.
         Cursor = Cursors.Default
         Return

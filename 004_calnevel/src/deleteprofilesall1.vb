@@ -36,7 +36,7 @@ Public Class deleteprofilesall1
             cmd1.Parameters.AddWithValue("@profile", name1)
             Dim reader1 As SqlCeDataReader = cmd1.ExecuteReader
             While reader1.Read
-                If Convert.ToString(reader1.GetValue(0)) = password1 Then
+                If profilesall11.hashpassword1(password1, Convert.ToString(reader1.GetValue(0))) = Convert.ToString(reader1.GetValue(0)) Then
                     ok1 = True
                 End If
             End While

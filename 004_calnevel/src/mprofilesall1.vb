@@ -21,7 +21,7 @@ Public Class mprofilesall1
             Dim rder As SqlCeDataReader
             rder = comm.ExecuteReader
             While rder.Read
-                If rder.GetString(1) = password1 Then
+                If profilesall11.hashpassword1(password1, rder.GetString(1)) = rder.GetString(1) Then
                     check = True
                 End If
             End While
@@ -52,7 +52,7 @@ Public Class mprofilesall1
             'insert
             If nouser = True Then
                 comm.CommandText = "insert into tblprofilesall1 (profiles1,password) values(@login1,@password1)"
-                comm.Parameters.AddWithValue("@password1", If(password1, ""))
+                comm.Parameters.AddWithValue("@password1", profilesall11.hashpassword1(If(password1, "")))
                 comm.ExecuteNonQuery()
             End If
             con.Close()

@@ -25,7 +25,7 @@ Public Class profilesall11
             checkcmd11.Parameters.AddWithValue("@login", login1)
             checkreader11 = checkcmd11.ExecuteReader()
             While checkreader11.Read
-                If Convert.ToString(checkreader11.GetValue(1)) = password1 Then
+                If hashpassword1(password1, Convert.ToString(checkreader11.GetValue(1))) = Convert.ToString(checkreader11.GetValue(1)) Then
                     c = True
                 End If
             End While
@@ -60,7 +60,7 @@ Public Class profilesall11
             reader1.Close()
             If b = True Then
                 cmd1.CommandText = "insert into tblprofilesall1 (profiles1,password) values(@login,@password)"
-                cmd1.Parameters.AddWithValue("@password", password1)
+                cmd1.Parameters.AddWithValue("@password", hashpassword1(password1))
                 cmd1.ExecuteNonQuery()
             End If
             con1.Close()
@@ -70,6 +70,27 @@ Public Class profilesall11
             End If
         End Try
         Return b
+    End Function
+
+    ''' <summary>
+    ''' The form in which tblprofilesall1 keeps a password: a random salt and the PBKDF2 hash of the
+    ''' password with it, both in base64, joined by ":". Given the stored value, the salt is taken from
+    ''' it, so the result equals the stored value only for the right password. A stored value without
+    ''' ":" was saved before passwords were hashed and is compared as it is.
+    ''' </summary>
+    Public Shared Function hashpassword1(ByVal password1 As String, Optional ByVal stored1 As String = Nothing) As String
+        If stored1 IsNot Nothing AndAlso Not stored1.Contains(":") Then
+            Return password1
+        End If
+        Dim salt1(15) As Byte
+        If stored1 Is Nothing Then
+            System.Security.Cryptography.RandomNumberGenerator.Create().GetBytes(salt1)
+        Else
+            salt1 = Convert.FromBase64String(stored1.Split(":"c)(0))
+        End If
+        Using kdf1 As New System.Security.Cryptography.Rfc2898DeriveBytes(If(password1, ""), salt1, 10000)
+            Return Convert.ToBase64String(salt1) & ":" & Convert.ToBase64String(kdf1.GetBytes(32))
+        End Using
     End Function
 
 
@@ -644,6 +665,7 @@ Public Class profilesall11
         Try
             ucmd11.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Public Sub closecon1()

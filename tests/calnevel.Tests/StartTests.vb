@@ -165,10 +165,30 @@ Public Class StartTests
         NewProfile("bob")
         AddAccountAndTransaction("Cash", "Grocer")
         Dim f As New calnevel.profilesform1
+        Assert.NotEqual("pw", T12("select password from tblprofilesall1 where profiles1='anna'"))
+        Dim mp As New calnevel.mprofilesall1
+        Assert.True(mp.insertdata1("carl", "pw"))
+        Assert.NotEqual("pw", T12("select password from tblprofilesall1 where profiles1='carl'"))
+        Assert.True(mp.checkprofile("carl", "pw"))
+        Assert.False(mp.checkprofile("carl", "wrong"))
+        mp.closecon1()
+        S.profile = "bob"
         Assert.Equal("Invalid username or password.", f.login1("anna", "wrong"))
         Assert.Equal("Invalid username or password.", f.login1("nobody", "pw"))
         Assert.Equal("bob", S.profile)
         Assert.Equal("Grocer", T11("select payee from tr1"))
+    End Sub
+
+    <Fact>
+    Public Sub LogInFailsWhenARowOfTheProfileCannotBeCopied()
+        TestDb.Fresh()
+        NewProfile("anna")
+        Using con As New SqlCeConnection With {.ConnectionString = S.Test12ConnectionString}
+            con.Open()
+            Dim cmd As New SqlCeCommand With {.Connection = con, .CommandText = "insert into category1(category,budget,profile) values('Gifts',0,'anna'),('Gifts',5,'anna')"}
+            cmd.ExecuteNonQuery()
+        End Using
+        Assert.ThrowsAny(Of Exception)(Function() New calnevel.profilesform1().login1("anna", "pw"))
     End Sub
 
     <Fact>
@@ -268,6 +288,30 @@ Public Class StartTests
         Assert.Equal(2, a.Seen.Count)
         Assert.StartsWith("profilesform1:", a.Seen(1))
         Assert.Equal("Grocer", T12("select payee from tr1 where profile='anna'"))
+    End Sub
+
+    <Fact>
+    Public Sub AFailedProfileSaveKeepsTheSessionOpen()
+        TestDb.Fresh()
+        NewProfile("anna")
+        Using con As New SqlCeConnection With {.ConnectionString = S.Test12ConnectionString}
+            con.Open()
+            Dim cmd As New SqlCeCommand With {.Connection = con, .CommandText = "drop table tax"}
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim m As New calnevel.MDIParent1
+        Dim a As New Answers(DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.OK, DialogResult.Cancel)
+        m.GetType().GetMethod("ShowNewForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, {m, EventArgs.Empty})
+        Assert.Empty(m.MdiChildren)
+        m.GetType().GetMethod("ToolStripMenuItem30_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, {m, EventArgs.Empty})
+        S.exitf = False
+        Dim e As New FormClosingEventArgs(CloseReason.UserClosing, False)
+        m.GetType().GetMethod("MDIParent1_FormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, {m, e})
+        a.Stop()
+        Assert.True(e.Cancel)
+        Assert.Equal(6, a.Seen.Count)
+        Assert.Contains("Profiles save error.", a.Seen(1))
+        Assert.Contains("Profile save error.", a.Seen(5))
     End Sub
 
     <Fact>

@@ -318,4 +318,32 @@ Public Class WebTests
             u.Save()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub UpdaterKeepsTheOldVersionWhenAListedFileFailsToDownload()
+        Dim u As autoupdater12.My.MySettings = autoupdater12.My.MySettingsProperty.Settings
+        Dim exeDir As String = Path.GetDirectoryName(Application.ExecutablePath)
+        Dim saved As Double = u.curver1
+        u("updatesite1") = Site()
+        File.AppendAllText(New Uri(u.updatesite1 & "version2.txt").LocalPath, "missing1.txt" & vbLf)
+        u.curver1 = 0
+        Dim f As New autoupdater12.Form1
+        f.Show()
+        Try
+            Using b As New Boxes
+                Raise(f, "button1_Click")
+                Assert.DoesNotContain("Update completed successfully. Please restart the application.", b.Texts)
+            End Using
+            Assert.Equal(0.09, u.curver1)
+            Assert.False(File.Exists(Path.Combine(exeDir, "missing1.txt")))
+        Finally
+            f.Close()
+            For Each name As String In {"changes1.txt", "readme-update1.txt", "missing1.txt"}
+                File.Delete(Path.Combine(exeDir, name))
+            Next
+            u.Reload()
+            u.curver1 = saved
+            u.Save()
+        End Try
+    End Sub
 End Class

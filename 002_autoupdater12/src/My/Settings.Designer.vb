@@ -54,7 +54,7 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://www.updates.example/")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.updates.example/")>  _
         Public ReadOnly Property updatesite1() As String
             Get
                 Return CType(Me("updatesite1"),String)
