@@ -505,7 +505,7 @@ Public Class AllPage1
         strIndex = str1.IndexOf("</TR>", strIndex + 1) + 5
 
         'We have one row from HTML table where we need to parse column data from
-        nn = getvalue1(str1.Substring(startTR + 1, strIndex - startTR - 1))
+        nn = getvalue1(str1.Substring(startTR, strIndex - startTR))
         startTR = strIndex
 
 

@@ -473,7 +473,7 @@ Public Class AllPage2
         start1 = str1.IndexOf("</TR>", start1 + 1)
 
         start1 += 5
-        listofvalues = getvalue1(str1.Substring(max + 1, start1 - max - 1))
+        listofvalues = getvalue1(str1.Substring(max, start1 - max))
         max = start1
         count += 1
 

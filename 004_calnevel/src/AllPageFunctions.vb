@@ -282,11 +282,12 @@ Public Class AllPageFunctions
         Dim substring1 As String = ""
         Dim count As Integer = 0
         Dim previndex As Integer = 0
-        ' Each segment runs from one "<TR" up to the next, so it holds one row. Rows are appended
-        ' as cell text joined by "^", each row followed by "~".
+        ' Each segment runs from one "<TR" up to the next, or to the end for the last row, so it
+        ' holds one row. Rows are appended as cell text joined by "^", each row followed by "~".
         Do While indexofTR < str.Length - 12
             Try
                 indexofTR = str.IndexOf("<TR", indexofTR)
+                If indexofTR = -1 Then indexofTR = str.Length
                 substring1 = str.Substring(previndex, indexofTR - previndex)
                 ' Keeps only segments with at least two "<TD" (case-sensitive), so header rows
                 ' built from TH cells and single-cell rows are dropped.

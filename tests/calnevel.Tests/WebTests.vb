@@ -121,6 +121,13 @@ Public Class WebTests
     End Sub
 
     <Fact>
+    Public Sub LastTableRowKeepsItsFirstCell()
+        Dim table As String = "<TR><TD>Date</TD><TD>Amount</TD></TR><TR><TD>05-03-2024</TD><TD>12.50</TD></TR>"
+        Assert.Equal("05-03-2024^12.50", New calnevel.AllPage1().getlastvalue(table))
+        Assert.Equal("05-03-2024^12.50", New calnevel.AllPage2(New WebBrowser).getlastvalue(table))
+    End Sub
+
+    <Fact>
     Public Sub DownloadStatementsOpensABrowserAndGoesToTheAddress()
         TestDb.Fresh()
         Dim f As New calnevel.web12
