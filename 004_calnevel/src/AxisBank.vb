@@ -36,7 +36,7 @@ Public Class Axis12
             accountType2 = "&nbsp;" & "Statements"
         End If
         ' The link is matched on its exact inner HTML, including the leading non-breaking space.
-        axis1.clickLinkByInnerHTML("&nbsp;" & accountType)
+        axis1.clickLinkByInnerHTML(accountType2)
         ' The balance is read from table 25 of the page this link opens, before an account is
         ' chosen.
         parsebalance1(axis1.parseTable(25))
@@ -93,7 +93,7 @@ Public Class Axis12
                 date1 = parts2(1).Replace("&nbsp;", "").Replace(" ", "")
                 ' The 16 skips a fixed-length opening DIV tag. Offsets come from the unreplaced
                 ' cell text. Single quotes are stripped from the payee.
-                payee1 = ((parts2(2).Replace("&nbsp; ", "").Replace("<BR>", ""))).Substring(parts2(2).IndexOf("<DIV") + 16, parts2(2).IndexOf("</DIV") - parts2(2).IndexOf("<DIV") - 16).Replace("'", "")
+                payee1 = parts2(2).Substring(parts2(2).IndexOf("<DIV") + 16, parts2(2).IndexOf("</DIV") - parts2(2).IndexOf("<DIV") - 16).Replace("&nbsp; ", "").Replace("<BR>", "").Replace("'", "")
                 amount1 = parts2(4).Replace("&nbsp;", "").Replace(" ", "")
                 ' A row carries a value in only one of the debit and credit columns, so the blank
                 ' one is stored as zero.
@@ -158,10 +158,11 @@ Public Class Axis12
             parts1 = str1.Split("~")
             For i = 1 To parts1.Length - 2
                 Dim balance1 As String
+                If Not parts1(i).Contains(accountNumber) Then Continue For
                 parts2 = parts1(i).Split("^")
                 balance1 = parts2(6).Substring(parts2(6).IndexOf(">") + 1, parts2(6).IndexOf("</DIV>") - parts2(6).IndexOf(">") - 1)
-                ' Every row updates the same tbalances1 row, keyed by accounts, so the last parsed
-                ' row's balance is what remains. If no row has that name1, nothing is written.
+                ' Only the row holding this account's number updates its tbalances1 row, keyed by
+                ' accounts. If no row has that name1, nothing is written.
                 command.CommandText = "Update tbalances1 set balance=@balance,date1=@date1 where name1=@name1"
                 command.Parameters.Clear()
                 command.Parameters.AddWithValue("@balance", CStr(Convert.ToDouble(balance1)))
@@ -246,7 +247,7 @@ Public Class AxisBank
         If accountType = "Credit Card" Then
             accountType2 = "&nbsp;" & "Statements"
         End If
-        axis1.clickLinkByInnerHTML("&nbsp;" & accountType)
+        axis1.clickLinkByInnerHTML(accountType2)
         parsebalance1(axis1.parseTable(25))
         If accountType = "Credit Card" Then
             axis1.setAttributeByName("CreditCardNoList", "value", accountNumber)
@@ -332,7 +333,7 @@ Public Class AxisBank
                 Dim credit1 As String
                 parts2 = parts1(i).Split("^")
                 date1 = parts2(1).Replace("&nbsp;", "").Replace(" ", "")
-                payee1 = ((parts2(2).Replace("&nbsp; ", "").Replace("<BR>", ""))).Substring(parts2(2).IndexOf("<DIV") + 16, parts2(2).IndexOf("</DIV") - parts2(2).IndexOf("<DIV") - 16).Replace("'", "")
+                payee1 = parts2(2).Substring(parts2(2).IndexOf("<DIV") + 16, parts2(2).IndexOf("</DIV") - parts2(2).IndexOf("<DIV") - 16).Replace("&nbsp; ", "").Replace("<BR>", "").Replace("'", "")
                 amount1 = parts2(4).Replace("&nbsp;", "").Replace(" ", "")
                 If amount1 = "" Then
                     amount1 = "0"
@@ -393,6 +394,7 @@ Public Class AxisBank
             parts1 = str1.Split("~")
             For i = 1 To parts1.Length - 2
                 Dim balance1 As String
+                If Not parts1(i).Contains(accountNumber) Then Continue For
                 parts2 = parts1(i).Split("^")
                 balance1 = parts2(6).Substring(parts2(6).IndexOf(">") + 1, parts2(6).IndexOf("</DIV>") - parts2(6).IndexOf(">") - 1)
                 command.CommandText = "Update tbalances1 set balance=@balance,date1=@date1 where name1=@name1"

@@ -127,6 +127,35 @@ Public Class WebTests
         Assert.Equal("05-03-2024^12.50", New calnevel.AllPage2(New WebBrowser).getlastvalue(table))
     End Sub
 
+    ''' <summary>An Axis importer without its constructor, which signs in through the browser first.</summary>
+    Private Shared Function Bare(Of T)() As T
+        Dim a As T = DirectCast(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(T)), T)
+        a.GetType().GetField("accounts").SetValue(a, "Axis savings")
+        a.GetType().GetField("accountNumber").SetValue(a, "12345678")
+        Return a
+    End Function
+
+    <Fact>
+    Public Sub AxisImportTakesThePayeeOfACellWithALineBreak()
+        TestDb.Fresh()
+        Dim rows As String = "head~1^15-03-2024^<DIV align=left>ATM CASH<BR></DIV>^x^500.00^&nbsp;^9500.00~"
+        Bare(Of calnevel.Axis12)().insert1(rows)
+        Bare(Of calnevel.AxisBank)().insert1(rows)
+        Assert.Equal("ATM CASH", T11("select payee from temptr12"))
+        Assert.Equal("ATM CASH", T11("select payee from tr1"))
+    End Sub
+
+    <Fact>
+    Public Sub AxisBalanceComesFromTheImportedAccountsRow()
+        Dim rows As String = "head~1^Savings 12345678^x^x^x^x^<DIV align=right>2500.75</DIV>~2^Savings 87654321^x^x^x^x^<DIV align=right>80.00</DIV>~"
+        For Each parse As Action(Of String) In New Action(Of String)() {AddressOf Bare(Of calnevel.Axis12)().parsebalance1, AddressOf Bare(Of calnevel.AxisBank)().parsebalance1}
+            TestDb.Fresh()
+            AddAccount("Axis savings", "Axis Bank", "Yes", "me")
+            parse(rows)
+            Assert.Equal(2500.75, T11("select balance from tbalances1"))
+        Next
+    End Sub
+
     <Fact>
     Public Sub DownloadStatementsOpensABrowserAndGoesToTheAddress()
         TestDb.Fresh()
