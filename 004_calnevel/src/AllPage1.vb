@@ -143,7 +143,7 @@ Public Class AllPage1
         For l_index As Integer = 0 To Webbrowser1.Document.All.Count - 1
             l_element = Webbrowser1.Document.All(l_index)
             If Not l_element.TagName Is Nothing Then
-                If l_element.InnerText.Contains(innertext) Then
+                If Not l_element.InnerText Is Nothing AndAlso l_element.InnerText.Contains(innertext) Then
                     l_element.InvokeMember("click")
                     Return
                 End If
@@ -289,9 +289,9 @@ Public Class AllPage1
         For l_index As Integer = 0 To Webbrowser1.Document.All.Count - 1
             l_element = Webbrowser1.Document.All(l_index)
             If Not l_element.TagName Is Nothing Then
-                ' The match is against the tag name, not the name attribute. Only the first
-                ' element with that tag is changed.
-                If l_element.TagName.ToUpper() = name1.ToUpper() Then
+                ' The match is against the name attribute, ignoring case. Only the first
+                ' element with that name is changed.
+                If l_element.Name.ToUpper() = name1.ToUpper() Then
                     l_element.SetAttribute(attribute1, value)
                     Return
                 End If
@@ -300,15 +300,15 @@ Public Class AllPage1
     End Sub
 
     ''' <summary>
-    ''' The day comes from today but the month and year from pastmonths back. The day is zero-padded
-    ''' and the month is not: day 7, month 3 gives "07-3-yyyy", or "3-07-yyyy" for "US".
+    ''' The day, month and year come from pastmonths back. The day is zero-padded and the month is
+    ''' not: day 7, month 3 gives "07-3-yyyy", or "3-07-yyyy" for "US".
     ''' </summary>
     Public Sub setdateTextBoxByID(ByVal id As String, ByVal format As String, ByVal pastmonths As Integer)
         While (isworking())
             Application.DoEvents()
         End While
         Dim new1 As DateTime = DateTime.Now.AddMonths(-pastmonths)
-        Dim dd = DateTime.Now.Day.ToString()
+        Dim dd = new1.Day.ToString()
         If dd.Length < 2 Then
             dd = "0" & dd
         End If
@@ -327,7 +327,7 @@ Public Class AllPage1
             Application.DoEvents()
         End While
         Dim new1 As DateTime = DateTime.Now.AddMonths(-pastmonths)
-        Dim dd = DateTime.Now.Day.ToString()
+        Dim dd = new1.Day.ToString()
         If dd.Length < 2 Then
             dd = "0" & dd
         End If

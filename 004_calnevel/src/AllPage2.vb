@@ -115,7 +115,7 @@ Public Class AllPage2
         For index As Integer = 0 To Webbrowser1.Document.All.Count - 1
             h = Webbrowser1.Document.All(index)
             If h.TagName Is Nothing = False Then
-                If h.InnerText.Contains(innertext) Then
+                If h.InnerText Is Nothing = False AndAlso h.InnerText.Contains(innertext) Then
                     h.InvokeMember("click")
                     Exit Sub
                 End If
@@ -275,9 +275,9 @@ Public Class AllPage2
         For index As Integer = 0 To Webbrowser1.Document.All.Count - 1
             h = Webbrowser1.Document.All(index)
             If h.TagName Is Nothing = False Then
-                ' This compares the tag name, not the name attribute, ignoring case. The first
-                ' element with that tag gets the attribute.
-                If h.TagName.ToUpper = name1.ToUpper Then
+                ' This compares the name attribute, ignoring case. The first element with that
+                ' name gets the attribute.
+                If h.Name.ToUpper = name1.ToUpper Then
                     h.SetAttribute(attribute1, value)
                     Exit Sub
                 End If
@@ -292,14 +292,14 @@ Public Class AllPage2
         While Me.isworking
             System.Windows.Forms.Application.DoEvents()
         End While
-        ' The day comes from today. The month and year come from the date shifted back, which can
-        ' cross a year: month 1 with pastmonths 2 gives month 11 of the previous year.
+        ' The day, month and year come from the date shifted back, which can cross a year: month 1
+        ' with pastmonths 2 gives month 11 of the previous year.
         Dim date1 As Date = Date.Now.AddMonths(-pastmonths)
         Dim day1, month1, year1 As String
-        day1 = Date.Now.Day.ToString
+        day1 = date1.Day.ToString
         ' The day is padded to two digits but the month is not. Day 5, month 1 gives
-        ' "05-1-<year>", or "1-05-<year>" for "US". Any other format gives day-month-year. The day
-        ' is not checked against the target month's length.
+        ' "05-1-<year>", or "1-05-<year>" for "US". Any other format gives day-month-year. A day
+        ' past the end of the target month becomes its last day.
         If day1.Length < 2 Then day1 = "0" & day1
         month1 = date1.Month.ToString
         year1 = date1.Year.ToString
@@ -314,7 +314,7 @@ Public Class AllPage2
         End While
         Dim date1 As Date = Date.Now.AddMonths(-pastmonths)
         Dim day1, month1, year1 As String
-        day1 = Date.Now.Day.ToString
+        day1 = date1.Day.ToString
         If day1.Length < 2 Then day1 = "0" & day1
         month1 = date1.Month.ToString
         year1 = date1.Year.ToString

@@ -191,9 +191,9 @@ Public Class AllPageFunctions
         For a1 As Integer = 0 To Webbrowser1.Document.All.Count - 1
             el1 = Webbrowser1.Document.All(a1)
             If Not el1.TagName Is Nothing Then
-                ' Matches on the tag name, ignoring case, and sets the attribute on the first such
-                ' element only.
-                If el1.TagName.ToUpper = name1.ToUpper Then
+                ' Matches on the name attribute, ignoring case, and sets the attribute on the first
+                ' such element only.
+                If el1.Name.ToUpper = name1.ToUpper Then
                     el1.SetAttribute(attribute1, value)
                     Exit Sub
                 End If
@@ -205,11 +205,10 @@ Public Class AllPageFunctions
             Application.DoEvents()
             GoTo goto1
         End If
-        ' Day comes from today, but month and year come from the past date. Only the day is
-        ' zero-padded. For example, today is day 5 of month 3 and pastmonths is 2: "05-1-<year>",
-        ' or "1-05-<year>" for "US".
+        ' Day, month and year come from the past date. Only the day is zero-padded. For example,
+        ' today is day 5 of month 3 and pastmonths is 2: "05-1-<year>", or "1-05-<year>" for "US".
         Dim dt_past As DateTime = DateTime.Now.AddMonths(-pastmonths)
-        Dim day1 As String = DateTime.Now.Day.ToString
+        Dim day1 As String = dt_past.Day.ToString
         If day1.Length < 2 Then
             day1 = "0" + day1
         End If
@@ -227,7 +226,7 @@ Public Class AllPageFunctions
             GoTo goto1
         End If
         Dim dt_past As DateTime = DateTime.Now.AddMonths(-pastmonths)
-        Dim day1 As String = DateTime.Now.Day.ToString
+        Dim day1 As String = dt_past.Day.ToString
         If day1.Length < 2 Then
             day1 = "0" + day1
         End If
