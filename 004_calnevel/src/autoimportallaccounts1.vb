@@ -139,8 +139,9 @@ Public Class autoimportallaccounts1
                 End If
 
                 ' The next row overwrites the shared fields, so each import must finish before the
-                ' loop moves on. DoEvents keeps messages pumping while waiting.
-                Do While Me.t1.IsAlive
+                ' loop moves on. DoEvents keeps messages pumping while waiting. t1 is still Nothing
+                ' when no row so far had a recognised bank.
+                Do While Me.t1 IsNot Nothing AndAlso Me.t1.IsAlive
                     Application.DoEvents()
                 Loop
 

@@ -56,7 +56,8 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
             
         Else
             MsgBox("Please add accounts.", MsgBoxStyle.Information, "Information")
-            ' Here neither the thread nor the timer is started, and the window stays open.
+            ' Neither the thread nor the timer is started, so the window closes as above.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Return
 
         End If
@@ -102,13 +103,13 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
     End Function
     Public Sub autoimport12()
-        ' Exceptions are swallowed so the thread simply ends. autoimport1 reports per-bank errors
-        ' itself.
+        ' autoimport1 reports per-bank errors itself. Any other failure is shown here and the
+        ' thread ends.
         Try
             Dim a1 As New autoimportallaccounts1
             a1.autoimport1()
         Catch ex As Exception
-
+            MsgBox("Error importing. " & ex.Message.ToString(), MsgBoxStyle.Information, "Information")
         End Try
 
     End Sub

@@ -155,6 +155,18 @@ Public Class WebTests
     End Sub
 
     <Fact>
+    Public Sub AutomaticImportGoesOnPastAnAccountOfAnotherBank()
+        TestDb.Fresh()
+        AddAccount("A cash", "Other", "Yes", "me")
+        AddAccount("B checking", "Wells Fargo", "Yes", "me")
+        Using b As New Boxes(DialogResult.No)
+            Dim a As New calnevel.autoimportallaccounts1
+            a.autoimport1()
+            Assert.StartsWith("Error importing Wells Fargo. ", b.Texts.Single())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MadeUpLicenceKeysAreRefusedAndChangeNothing()
         TestDb.Fresh()
         Dim k As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE", True).CreateSubKey("TORTERO")
