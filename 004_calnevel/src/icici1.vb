@@ -133,17 +133,18 @@ Public Class icici1
             Dim accountnum As String
             Dim paymentdate1, paymentamount1, codedescription1, amount1 As String
             Dim billid1 As Integer
+            Dim us As Globalization.CultureInfo = Globalization.CultureInfo.GetCultureInfo("en-US")
             ' The loop starts at 1, so the first piece is never stored.
             For j As Integer = 1 To values.Length - 1
 
                 values1 = values(j).Split(New Char() {"^"c})
                 ' Cell 1 holds the date text in day/month/year order. Cell 2 is stored as the
                 ' payee with quotes removed, cell 3 decides debit or credit, and cell 4 is the
-                ' amount with "INR" removed.
+                ' amount with "INR" and thousands separators removed.
                 accountnum = values1(1)
                 paymentdate1 = values1(2).Replace("&nbsp;", "").Replace("<BR>", "").Replace("'", "")
                 codedescription1 = values1(3).Replace("&nbsp;", "").Replace("<BR>", "")
-                amount1 = values1(4).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "")
+                amount1 = values1(4).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "").Replace(",", "")
                 billid1 = getidcnt1() + 1
 
                 ' A description containing "DR" in any case puts the amount in the amount column
@@ -153,7 +154,7 @@ Public Class icici1
                     x1.Parameters.Clear()
                     x1.Parameters.AddWithValue("@accounts", If(accounts, ""))
                     x1.Parameters.AddWithValue("@payee", paymentdate1)
-                    x1.Parameters.AddWithValue("@date1", CStr(System.Convert.ToDateTime(parsedate(accountnum))))
+                    x1.Parameters.AddWithValue("@date1", System.Convert.ToDateTime(parsedate(accountnum), us).ToString(us))
                     x1.Parameters.AddWithValue("@amount", amount1)
                     x1.Parameters.AddWithValue("@credit1", "0")
                     x1.Parameters.AddWithValue("@fitid", id1.ToString)
@@ -168,7 +169,7 @@ Public Class icici1
                     x1.Parameters.Clear()
                     x1.Parameters.AddWithValue("@accounts", If(accounts, ""))
                     x1.Parameters.AddWithValue("@payee", paymentdate1)
-                    x1.Parameters.AddWithValue("@date1", CStr(System.Convert.ToDateTime(parsedate(accountnum))))
+                    x1.Parameters.AddWithValue("@date1", System.Convert.ToDateTime(parsedate(accountnum), us).ToString(us))
                     x1.Parameters.AddWithValue("@amount", "0")
                     x1.Parameters.AddWithValue("@credit1", amount1)
                     x1.Parameters.AddWithValue("@fitid", id1.ToString)
@@ -225,8 +226,9 @@ Public Class icici1
 
     End Function
     Public Function parsedate(ByVal date1 As String) As String
-        ' The first two "/" parts are swapped, so "d/m/y" becomes "m/d/y". Text with fewer than
-        ' three parts throws IndexOutOfRangeException.
+        ' The first two "/" parts are swapped, so "d/m/y" becomes "m/d/y", which insert1 reads
+        ' as en-US whatever the thread's culture. Text with fewer than three parts throws
+        ' IndexOutOfRangeException.
         Dim values() As String = date1.Split(New Char() {"/"c})
         Return values(1) + "/" + values(0) + "/" + values(2)
 

@@ -120,6 +120,11 @@ Public Class WebTests
         m.Dispose()
     End Sub
 
+    ''' <summary>An importer whose constructor (which signs in to the bank) has not run, to hand its table code the text AllPage parseTable gives.</summary>
+    Private Shared Function Importer(Of T)() As T
+        Return DirectCast(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(T)), T)
+    End Function
+
     <Fact>
     Public Sub DownloadStatementsOpensABrowserAndGoesToTheAddress()
         TestDb.Fresh()
@@ -164,6 +169,21 @@ Public Class WebTests
             a.autoimport1()
             Assert.StartsWith("Error importing Wells Fargo. ", b.Texts.Single())
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub IciciStatementDatesStayDayFirstOnADayMonthMachine()
+        TestDb.Fresh()
+        Dim i As calnevel.icici1 = Importer(Of calnevel.icici1)()
+        i.accounts = "ICICI savings" : i.id1 = 1
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            i.insert1("No^Date^Particulars^Type^Amount~1^25/03/2024^RENT^DR^INR 15,000.00")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US", True)
+        End Try
+        Assert.Equal(New Date(2024, 3, 25), T11("select date1 from temptr12"))
+        Assert.Equal(15000.0, T11("select amount from temptr12"))
     End Sub
 
     <Fact>
