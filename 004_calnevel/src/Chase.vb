@@ -40,12 +40,13 @@ Public Class Chase
         chase1.clickelementbyinnertext("See account activity")
         chase1.setattributebyid("TimePeriodHead", "value", "4")
         chase1.clickelementbyid("TimePeriodHeadConfirmButton")
-        ' Any failure while reading or staging activity is dropped. The import rules and the
-        ' temptr12 cleanup still run.
+        ' A failure while reading or staging activity is kept: the import rules and the temptr12
+        ' cleanup still run for the rows staged so far, and then it is thrown to the caller.
+        Dim error1 As Exception = Nothing
         Try
             insert1(chase1.parseTable(14))
         Catch ex As Exception
-
+            error1 = ex
         End Try
 
         ' Rules run on the staged rows before temptr12 is emptied. Swapping these steps would
@@ -55,6 +56,7 @@ Public Class Chase
         Dim cl1 As New Class1()
         Dim strsql1 As String = "Delete from temptr12"
         cl1.insertdata1(strsql1)
+        If error1 IsNot Nothing Then Throw error1
     End Sub
     Sub updatebalance1(ByVal str1 As String)
         Using con As New SqlCeConnection
@@ -112,18 +114,18 @@ Public Class Chase
 
             Dim strarr1() As String = str1.Split("~")
             Dim amount1 As String
-            ' Starts at 1, so the first "~" segment is skipped. An input with no "~" stages
-            ' nothing.
-            For tmp As Integer = 1 To strarr1.Length - 1
+            ' Starts at 1, so the first "~" segment is skipped, and stops before the empty piece
+            ' after the last "~". An input with no "~" stages nothing.
+            For tmp As Integer = 1 To strarr1.Length - 2
                 Dim templn1 As String = strarr1(tmp)
                 Dim strarr2() As String = templn1.Split("^")
                 Dim posteddate1 As String = strarr2(0)
                 Dim payee1 As String = strarr2(3).Replace("'", "").Replace("&nbsp", "").Replace("<BR>", "")
                 Dim category1 As String = strarr2(2)
 
-                ' The amount is the sixth cell with markup and currency text stripped. CDbl below
-                ' throws on anything left that is not numeric.
-                amount1 = strarr2(5).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "").Replace("$", "")
+                ' The amount is the sixth cell with markup, currency text and thousands separators
+                ' stripped. CDbl below throws on anything left that is not numeric.
+                amount1 = strarr2(5).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "").Replace("$", "").Replace(",", "")
 
                 Dim newid1 As Integer = getidcnt1() + 1
                 ' A positive amount goes to amount with credit1 "0". Zero or negative is

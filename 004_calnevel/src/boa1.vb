@@ -56,11 +56,13 @@ Public Class boa1
 
         a.submitFormByIndex(2)
 
+        Dim error1 As Exception = Nothing
         Try
-            ' A failed parse or insert still lets the rules run and the staging table be emptied.
+            ' A failed parse or insert still lets the rules run and the staging table be emptied,
+            ' and is then thrown to the caller.
             insert1(a.parseTable(6))
         Catch ex As Exception
-
+            error1 = ex
         End Try
         Dim i1 As New importrules1
 
@@ -72,6 +74,7 @@ Public Class boa1
 
         ' Runs after updateall, so the staging rows exist only while the rules run.
         classobj1.insertdata1(str1)
+        If error1 IsNot Nothing Then Throw error1
 
     End Sub
     Sub updatebalance1(ByVal balance1 As String)
@@ -102,9 +105,10 @@ Public Class boa1
             Dim c2 As New SqlCeCommand
             c2.Connection = c1
             Dim strarr() As String = str1.Split(CChar("~"))
-            ' Segment 0 is skipped because rows follow each "~". Fields split on "^": 0 holds the
-            ' date after "</A>", 1 the payee link, 3 the amount.
-            For p22 As Integer = 1 To strarr.Length - 1
+            ' Segment 0 is skipped because rows follow each "~", and so is the empty piece after the
+            ' last "~". Fields split on "^": 0 holds the date after "</A>", 1 the payee link, 3 the
+            ' amount (thousands separators removed).
+            For p22 As Integer = 1 To strarr.Length - 2
                 Dim strarr1() As String = strarr(p22).Split("^")
                 Dim date1 As String = strarr1(0).Substring(strarr1(0).IndexOf("</A>") + 4)
                 Dim payee1 As String = strarr1(1)
@@ -116,7 +120,7 @@ Public Class boa1
 
                 End Try
                 Dim cat1 As String = ""
-                Dim amount As String = strarr1(3).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "").Replace("$", "")
+                Dim amount As String = strarr1(3).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "").Replace("$", "").Replace(",", "")
                 Dim id2 As Integer = Me.getidcnt1() + 1
                 ' Positive amounts go to amount with credit1 '0'; zero or negative go to credit1
                 ' with the sign flipped, e.g. "-20.00" stores 20.

@@ -39,22 +39,25 @@ Public Class sbi2
         ap1.setTextBoxTextByID("startdate", startdate.Day & "/" & startdate.Month & "/" & startdate.Year)
         ap1.setTextBoxTextByID("enddate", enddate.Day & "/" & enddate.Month & "/" & enddate.Year)
         ap1.clickElementByName("Submit3")
+        Dim error1 As Exception = Nothing
         Try
             Me.insert1(ap1.parseTable(13))
         Catch ex As Exception
+            error1 = ex
         End Try
         ' updateall runs while temptr12 still holds the rows just inserted. The delete below
-        ' empties temptr12 only afterwards.
+        ' empties temptr12 only afterwards; a failure in insert1 is then thrown to the caller.
         Dim ir1 As New importrules1
         ir1.updateall()
         Dim c1 As New Class1
         Dim cmdtxt1 As String
         cmdtxt1 = "Delete from temptr12"
         c1.insertdata1(cmdtxt1)
+        If error1 IsNot Nothing Then Throw error1
     End Sub
     Public Sub insert1(ByVal str1 As String)
         ' Rows are separated by '~' and cells by '^'. The loop starts at index 2, so the first two
-        ' '~' segments are never stored.
+        ' '~' segments are never stored, and stops before the empty piece after the last '~'.
         Dim ans1() As String = str1.Split(Chr(126))
         Dim cnt1 As Integer
         cnt1 = ans1.Length
@@ -65,7 +68,7 @@ Public Class sbi2
             con1.Open()
             Dim cmd1 As New SqlCeCommand
             cmd1.Connection = con1
-            For i1 As Integer = 2 To cnt1 - 1 Step 1
+            For i1 As Integer = 2 To cnt1 - 2 Step 1
                 Dim ans12() As String = ans1(i1).Split(Chr(94))
                 Dim date1 As Date
                 ' The date is the text before the first '<' once "&nbsp; " is removed, parsed in
@@ -74,9 +77,10 @@ Public Class sbi2
                 date1 = Convert.ToDateTime(ans12(0).Replace("&nbsp; ", "").Substring(0, ans12(0).Replace("&nbsp; ", "").IndexOf("<")))
                 Dim payee1, amount, credit1 As String
                 payee1 = ans12(1).Replace("&nbsp; ", "").Replace("<BR>", "")
-                ' Cells 3, 4 and 5 hold amount, credit and balance. Cell 2 is never read.
-                amount = ans12(3).Replace("&nbsp; ", "").Replace("<BR>", "")
-                credit1 = ans12(4).Replace("&nbsp; ", "").Replace("<BR>", "")
+                ' Cells 3, 4 and 5 hold amount, credit and balance. Cell 2 is never read. Amount and
+                ' credit lose their thousands separators.
+                amount = ans12(3).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
+                credit1 = ans12(4).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
                 amount1 = ans12(5).Replace("&nbsp; ", "").Replace("<BR>", "")
                 cmd1.CommandText = "Delete from tr1 where accounts1='" & Replace(accounts, "'", "''") & "' and payee='" & Replace(payee1, "'", "''") & "' and date='" & date1 & "' and amount='" & Replace(amount, "'", "''") & "' and credit1='" & Replace(credit1, "'", "''") & "'"
                 Try
@@ -222,7 +226,22 @@ Public Class sbi3
         ap1.setTextboxTextByName("password", password)
         ap1.clickelementbyid("Button2")
         ap1.clickLinkByIndex(18)
-        ap1.clicktableindex("12345678901")
+        ' The account's row is found by the account number saved for it in tbalances1.
+        Dim accountnumber As String = ""
+        Using con1 As New SqlCeConnection()
+            con1.ConnectionString = My.Settings.Test11ConnectionString
+            con1.Open()
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = con1
+            cmd1.CommandText = "Select acctid from tbalances1 where name1=@name1"
+            cmd1.Parameters.AddWithValue("@name1", If(accounts, ""))
+            Dim read As SqlCeDataReader = cmd1.ExecuteReader()
+            While read.Read()
+                accountnumber = Convert.ToString(read.GetValue(0))
+            End While
+            read.Close()
+        End Using
+        ap1.clicktableindex(accountnumber)
         Dim startdate As Date
         startdate = Date.Now.AddMonths(-3)
         Dim enddate As Date
@@ -233,6 +252,7 @@ Public Class sbi3
         Try
             Me.insert1(ap1.parseTable(13))
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Public Sub insert1(ByVal str1 As String)
@@ -246,14 +266,14 @@ Public Class sbi3
             con1.Open()
             Dim cmd1 As New SqlCeCommand
             cmd1.Connection = con1
-            For i1 As Integer = 2 To cnt1 - 1 Step 1
+            For i1 As Integer = 2 To cnt1 - 2 Step 1
                 Dim ans12() As String = ans1(i1).Split(Chr(94))
                 Dim date1 As Date
                 date1 = Convert.ToDateTime(ans12(0).Replace("&nbsp; ", "").Substring(0, ans12(0).Replace("&nbsp; ", "").IndexOf("<")))
                 Dim payee1, amount, credit1 As String
                 payee1 = ans12(1).Replace("&nbsp; ", "").Replace("<BR>", "")
-                amount = ans12(3).Replace("&nbsp; ", "").Replace("<BR>", "")
-                credit1 = ans12(4).Replace("&nbsp; ", "").Replace("<BR>", "")
+                amount = ans12(3).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
+                credit1 = ans12(4).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
                 amount1 = ans12(5).Replace("&nbsp; ", "").Replace("<BR>", "")
                 ' The delete runs before the insert, so importing an overlapping date range
                 ' replaces rows that match on account, payee, date, amount and credit instead of

@@ -126,6 +126,17 @@ Public Class WebTests
     End Function
 
     <Fact>
+    Public Sub SbiWebImportWritesEveryRowOfTheStatementTable()
+        TestDb.Fresh()
+        AddAccount("SBI savings", "State Bank of India", "Yes", "me")
+        Dim s As calnevel.sbi3 = Importer(Of calnevel.sbi3)()
+        s.accounts = "SBI savings"
+        s.insert1("Statement^x~Date^Description^Ref^Debit^Credit^Balance~05/03/2024<BR>^ATM WDL^x^500^0^1500~06/03/2024<BR>^SALARY^x^0^2,000.00^3,500.00~")
+        Assert.Equal("ATM WDL|0;SALARY|2000", T11("select group_concat(payee||'|'||printf('%g',credit1), ';') from (select * from tr1 order by id)"))
+        Assert.Equal(3500.0, T11("select balance from tbalances1"))
+    End Sub
+
+    <Fact>
     Public Sub DownloadStatementsOpensABrowserAndGoesToTheAddress()
         TestDb.Fresh()
         Dim f As New calnevel.web12
@@ -184,6 +195,35 @@ Public Class WebTests
         End Try
         Assert.Equal(New Date(2024, 3, 25), T11("select date1 from temptr12"))
         Assert.Equal(15000.0, T11("select amount from temptr12"))
+    End Sub
+
+    <Fact>
+    Public Sub ChaseActivityTableIsStagedToItsLastRow()
+        TestDb.Fresh()
+        Dim c As calnevel.Chase = Importer(Of calnevel.Chase)()
+        c.accounts = "Visa" : c.id1 = 1
+        c.insert1("Date^Type^Category^Description^^Amount~03/05/2024^Sale^Shopping^GROCER^^-42.10~03/06/2024^Refund^^SHOP^^1,100.00~")
+        Assert.Equal("GROCER|0|42.1;SHOP|1100|0", T11("select group_concat(payee||'|'||printf('%g',amount)||'|'||printf('%g',credit1), ';') from temptr12"))
+    End Sub
+
+    <Fact>
+    Public Sub BankOfAmericaAmountKeepsItsThousands()
+        TestDb.Fresh()
+        Dim o As calnevel.boa1 = Importer(Of calnevel.boa1)()
+        o.accounts = "Visa" : o.id1 = 1
+        o.insert1("Date^Description^Type^Amount~<A href=""#"">+</A>03/05/2024^<A href=""#"">PAYMENT</A>^x^1,042.10~")
+        Assert.Equal(1042.1, T11("select amount from temptr12"))
+    End Sub
+
+    <Fact>
+    Public Sub SbiAutomaticImportStagesEveryRowOfTheStatementTable()
+        TestDb.Fresh()
+        AddAccount("SBI savings", "State Bank of India", "Yes", "me")
+        Dim s As calnevel.sbi2 = Importer(Of calnevel.sbi2)()
+        s.accounts = "SBI savings" : s.id1 = 1
+        s.insert1("Statement^x~Date^Description^Ref^Debit^Credit^Balance~05/03/2024<BR>^ATM WDL^x^500^0^1500~06/03/2024<BR>^SALARY^x^0^2,000.00^3,500.00~")
+        Assert.Equal("ATM WDL|0;SALARY|2000", T11("select group_concat(payee||'|'||printf('%g',credit1), ';') from temptr12"))
+        Assert.Equal(3500.0, T11("select balance from tbalances1"))
     End Sub
 
     <Fact>
