@@ -74,7 +74,7 @@ Public Class autoimport1
         End Using
         Try
             If bank1 = "State Bank of India" Then
-                Dim s1 As New sbi3(WebBrowser1, username, password, account1)
+                Dim s1 As New sbi3(WebBrowser1, username, password, account1, acctid)
             ElseIf bank1 = "ICICI Bank" Then
                 Dim i1 As New icici2(WebBrowser1, username, password, account1)
             ElseIf bank1 = "Axis Bank" Then

@@ -210,12 +210,13 @@ End Class
 ''' </summary>
 Public Class sbi3
     Public WebBrowser1 As WebBrowser
-    Public username, password, accounts As String
-    Public Sub New(ByVal wb1 As WebBrowser, ByVal username1 As String, ByVal password1 As String, ByVal accounts1 As String)
+    Public username, password, accounts, accountnumber As String
+    Public Sub New(ByVal wb1 As WebBrowser, ByVal username1 As String, ByVal password1 As String, ByVal accounts1 As String, ByVal accountnumber1 As String)
         WebBrowser1 = wb1
         username = username1
         password = password1
         accounts = accounts1
+        accountnumber = accountnumber1
         importsbi1()
     End Sub
 
@@ -226,21 +227,6 @@ Public Class sbi3
         ap1.setTextboxTextByName("password", password)
         ap1.clickelementbyid("Button2")
         ap1.clickLinkByIndex(18)
-        ' The account's row is found by the account number saved for it in tbalances1.
-        Dim accountnumber As String = ""
-        Using con1 As New SqlCeConnection()
-            con1.ConnectionString = My.Settings.Test11ConnectionString
-            con1.Open()
-            Dim cmd1 As New SqlCeCommand
-            cmd1.Connection = con1
-            cmd1.CommandText = "Select acctid from tbalances1 where name1=@name1"
-            cmd1.Parameters.AddWithValue("@name1", If(accounts, ""))
-            Dim read As SqlCeDataReader = cmd1.ExecuteReader()
-            While read.Read()
-                accountnumber = Convert.ToString(read.GetValue(0))
-            End While
-            read.Close()
-        End Using
         ap1.clicktableindex(accountnumber)
         Dim startdate As Date
         startdate = Date.Now.AddMonths(-3)
