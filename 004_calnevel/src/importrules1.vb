@@ -82,6 +82,8 @@ Public Class importrules1
         cmdl.Connection = con
         Dim cmd1 As New SqlServerCe.SqlCeCommand
         cmd1.Connection = con1
+        Dim cmd2 As New SqlServerCe.SqlCeCommand
+        cmd2.Connection = con1
 
         cmdl.CommandText = "Select payee,date1,amount,credit1,accounts,category,tax1,fitid from temptr12"
 
@@ -91,27 +93,35 @@ Public Class importrules1
 
             ' This deletes an existing tr1 entry with the same payee, date, amount and credit1, so
             ' the insert below replaces it rather than duplicating it.
-            cmd1.CommandText = "Delete from tr1 where payee=@payee and date='" & Convert.ToDateTime(ddr.GetValue(1)) & "' and amount='" & Convert.ToDouble(ddr.GetValue(2)) & "' and credit1='" & Convert.ToDouble(ddr.GetValue(3)) & "'"
-            cmd1.Parameters.Clear()
-            cmd1.Parameters.AddWithValue("@payee", ddr.GetString(0))
+            cmd2.CommandText = "Delete from tr1 where payee=@payee and date=@date and amount=@amount and credit1=@credit1"
+            cmd2.Parameters.Clear()
+            cmd2.Parameters.AddWithValue("@payee", ddr.GetString(0))
+            cmd2.Parameters.AddWithValue("@date", Convert.ToDateTime(ddr.GetValue(1)))
+            cmd2.Parameters.AddWithValue("@amount", Convert.ToDouble(ddr.GetValue(2)))
+            cmd2.Parameters.AddWithValue("@credit1", Convert.ToDouble(ddr.GetValue(3)))
 
-            cmd1.ExecuteNonQuery()
             Try
 
 
                 ' The tax1 value goes into the description column. Convert.ToString turns a NULL
                 ' tax1 into an empty string.
-                cmd1.CommandText = "Insert into tr1 (payee,date,amount,credit1,accounts1,category,description,fitid) values(@payee,'" & Convert.ToDateTime(ddr.GetValue(1)) & "','" & Convert.ToDouble(ddr.GetValue(2)) & "','" & Convert.ToDouble(ddr.GetValue(3)) & "',@accounts,@category,@description,@fitid)"
+                cmd1.CommandText = "Insert into tr1 (payee,date,amount,credit1,accounts1,category,description,fitid) values(@payee,@date,@amount,@credit1,@accounts,@category,@description,@fitid)"
                 cmd1.Parameters.Clear()
                 cmd1.Parameters.AddWithValue("@payee", ddr.GetString(0))
+                cmd1.Parameters.AddWithValue("@date", Convert.ToDateTime(ddr.GetValue(1)))
+                cmd1.Parameters.AddWithValue("@amount", Convert.ToDouble(ddr.GetValue(2)))
+                cmd1.Parameters.AddWithValue("@credit1", Convert.ToDouble(ddr.GetValue(3)))
                 cmd1.Parameters.AddWithValue("@accounts", ddr.GetString(4))
                 cmd1.Parameters.AddWithValue("@category", ddr.GetString(5))
                 cmd1.Parameters.AddWithValue("@description", Convert.ToString(ddr.GetValue(6)))
                 cmd1.Parameters.AddWithValue("@fitid", ddr.GetString(7))
 
+                ' The delete runs only after the row's values are read, so a row that cannot be read
+                ' leaves the existing entry in place.
+                cmd2.ExecuteNonQuery()
                 cmd1.ExecuteNonQuery()
             Catch ex As Exception
-
+                MsgBox(cmd1.CommandText & vbCrLf & ex.Message.ToString)
             End Try
         End While
         ddr.Close()

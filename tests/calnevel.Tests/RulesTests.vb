@@ -315,6 +315,33 @@ Public Class RulesTests
     End Sub
 
     <Fact>
+    Public Sub ImportRules_ARowThatCannotBeImportedKeepsTheExistingEntryAndIsShown()
+        TestDb.Fresh()
+        sql("insert into tr1(payee,accounts1,date,amount,credit1,category,fitid) values('Shell','Cash','3/5/2024','10','0','Fuel','7')")
+        ' The same transaction staged again without its fitid.
+        sql("insert into temptr12(payee,date1,amount,credit1,accounts) values('Shell','3/5/2024','10','0','Cash')")
+        Dim ir As New calnevel.importrules1
+        Dim seen As List(Of String) = answered(Sub() ir.updateall())
+        Assert.Single(seen)
+        Assert.Equal({"Shell|Fuel"}, rows("select payee,category from tr1"))
+    End Sub
+
+    <Fact>
+    Public Sub ImportRules_ReplaceAnEntryUnderADayFirstLocale()
+        TestDb.Fresh()
+        addtr1("Shell", "10.5")
+        sql("insert into temptr12(payee,date1,amount,credit1,accounts,fitid) values('Shell','3/5/2024','10.5','0','Cash','1')")
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim ir As New calnevel.importrules1
+            ir.updateall()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        End Try
+        Assert.Equal({"3/5/2024 12:00:00 AM|10.5"}, rows("select date,amount from tr1"))
+    End Sub
+
+    <Fact>
     Public Sub ImportRules_FirstContainsRuleWinsAndExactRuleOverridesIt()
         TestDb.Fresh()
         sql("insert into trules1(payee,category) values('AMAZON','Shopping')")
