@@ -104,6 +104,7 @@ Public Class bulkofxall1
         End If
         If str2 = "" Then
             _err1 += "Account not found for " & filename1 & "." & vbCrLf
+            Throw New Exception("Account not found for " & filename1 & ".")
         Else
             ' For an unknown id, name1 and acctid are both set to the id. _currentdt1 is not set
             ' in this branch and keeps the value from the previous file.
@@ -249,7 +250,7 @@ Public Class bulkofxall1
         Try
             cmd1.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub

@@ -268,6 +268,33 @@ Public Class ImportsTests
         Assert.Equal(1, rows1("Select name1 from tbalances1").Count)
     End Sub
 
+    ' processofx1 deletes a statement only when loadbal1 or readfile1 returns, so a file they could not
+    ' import must make them throw.
+    <Fact>
+    Public Sub AutomatedImportKeepsAStatementWithoutAnAccountId()
+        fresh1()
+        Dim ofx1 As String = text1("bank.ofx", File.ReadAllText(data1("statement.ofx")).Replace("<BANKACCTFROM><BANKID>121000248<ACCTID>1234567890<ACCTTYPE>CHECKING</BANKACCTFROM>", ""))
+        Dim b1 As New bulkofxall1
+        b1._err1 = ""
+        Assert.ThrowsAny(Of Exception)(Sub() b1.loadbal1(ofx1))
+        Assert.Equal("Account not found for " & ofx1 & "." & vbCrLf, b1._err1)
+    End Sub
+
+    <Fact>
+    Public Sub AutomatedImportKeepsAStatementWhoseRowTheDatabaseRefuses()
+        fresh1()
+        ' The database refuses one row, as SQL CE refuses a value its column cannot hold.
+        exec1("create trigger refuse1 before insert on temptr12 when new.payee='Water Works' begin select raise(abort,'refused'); end")
+        Dim b1 As New bulkofxall1
+        b1.con11.ConnectionString = calnevel.My.Settings.Test11ConnectionString
+        b1.con11.Open()
+        Try
+            Assert.ThrowsAny(Of Exception)(Sub() b1.readfile1(data1("statement.qif", "Savings-jan.qif"), "US", "Test"))
+        Finally
+            b1.con11.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub WrongFormatOrNoAccountImportsNothing()
         fresh1()
