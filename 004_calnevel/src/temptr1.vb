@@ -5,7 +5,7 @@ Public Class temptr1
 
     End Sub
 
-    Public Sub validateandload()
+    Public Function validateandload() As Boolean
         Dim k As Integer
 
         ' Rows.Count - 2 skips the grid's trailing new-row placeholder, which holds no data.
@@ -26,12 +26,13 @@ Public Class temptr1
 
         Try
 
-            ' If saving the grid fails, the method returns without importing or showing any
-            ' message.
+            ' If saving the grid fails, the message is shown and False is returned without
+            ' importing, so the caller keeps the form and its rows open.
             Temptr1TableAdapter.Update(Me.DataSet1.temptr1)
 
         Catch ex As Exception
-            Exit Sub
+            MsgBox("Database error." + ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            Return False
         End Try
         Try
             importall1()
@@ -55,7 +56,8 @@ Public Class temptr1
             MsgBox("Database error." + ex.Message.ToString, MsgBoxStyle.Information, "Information")
 
         End Try
-    End Sub
+        Return True
+    End Function
 
 
     Private Sub temptr1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -132,8 +134,7 @@ Public Class temptr1
             Next
 
         Next
-        validateandload()
-        Me.Close()
+        If validateandload() Then Me.Close()
     End Sub
 
     Private Sub DataGridView1_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DataGridView1.DataError
@@ -238,6 +239,10 @@ Public Class temptr1
         ' ChrW(13) is Enter. Pressing it adds the typed vendor the same way as the Add Vendor
         ' button.
         If e.KeyChar = ChrW(13) Then
+            If TextBox1.Text.Length = 0 Then
+                MsgBox("Please select vendor.", MsgBoxStyle.Information, "Information")
+                Exit Sub
+            End If
             Try
                 Dim dd As Class1 = New Class1
                 Dim ss As String = "Insert into tempvendor1(vendor1) values('" + TextBox1.Text.Replace("'", "''") + "')"

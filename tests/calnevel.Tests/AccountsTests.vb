@@ -286,6 +286,20 @@ Public Class AccountsTests
     End Sub
 
     <Fact>
+    Public Sub AddTransactionsThatCannotBeSavedStayOnTheScreenWithTheError()
+        AddAccount("Cash", 1000, Now.Date.AddDays(-1))
+        ' The database refuses the rows, as on a constraint error.
+        Run("create trigger refuse1 before insert on temptr1 begin select raise(abort,'refused'); end")
+        Dim f As New temptr1
+        Typed(f.Temptr1TableAdapter, f.DataSet1.temptr1, "payee", "Grocer", "accounts", "Cash", "category", "Grocery", "amount", 12.5, "date1", Now.Date)
+        Answer("OK", Sub() ShowTyped(f, f.Temptr1TableAdapter))
+        Dim m = Answer("OK", Sub() f.Button1.PerformClick())
+        Assert.Contains("Database error.", m.Single())
+        Assert.False(f.IsDisposed)
+        Assert.Equal("Grocer", f.DataGridView1.Rows(0).Cells(1).Value)
+    End Sub
+
+    <Fact>
     Public Sub TransactionDateCannotBeInTheFuture()
         AddAccount("Cash", 0, Now.Date)
         Dim f As New temptr1
