@@ -46,9 +46,9 @@ Public Class bulkofxall1
 
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(imppath1)
 
-            ' The test is a substring of the full upper-cased path. OFX is checked first, so a
-            ' path containing both goes to the OFX branch.
-            If foundFile.ToUpper.Contains("OFX") Then
+            ' The test is a substring of the upper-cased file name. OFX is checked first, so a
+            ' name containing both goes to the OFX branch.
+            If System.IO.Path.GetFileName(foundFile).ToUpper.Contains("OFX") Then
                 Try
                     loadbal1(foundFile)
                     ' The file is deleted only if loadbal1 returns without throwing; otherwise it
@@ -57,7 +57,7 @@ Public Class bulkofxall1
                 Catch ex As Exception
                     _err1 += "Could not process " & foundFile & ". Invalid format." & vbCrLf
                 End Try
-            ElseIf foundFile.ToUpper.Contains("QIF") Then
+            ElseIf System.IO.Path.GetFileName(foundFile).ToUpper.Contains("QIF") Then
                 ' readfile1 replaces "Test" with the account name taken from the file name.
                 Try
                     readfile1(foundFile, "US", "Test")

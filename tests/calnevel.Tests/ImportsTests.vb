@@ -268,6 +268,22 @@ Public Class ImportsTests
         Assert.Equal(1, rows1("Select name1 from tbalances1").Count)
     End Sub
 
+    <Fact>
+    Public Sub AutomatedImportLeavesOtherFilesOfAFolderNamedAfterAFormat()
+        fresh1()
+        account1("Savings", 500)
+        Dim dir1 As String = Path.Combine(Path.GetTempPath(), "qif" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(dir1)
+        File.WriteAllText(Path.Combine(dir1, "notes.txt"), "Notes on the January statements")
+        File.Copy(data1("statement.qif"), Path.Combine(dir1, "Savings-january.qif"))
+        Call New configuration1().save1(dir1)
+        Dim b1 As New bulkofxall1
+        b1.con11.ConnectionString = calnevel.My.Settings.Test11ConnectionString
+        b1.processofx1()
+        Assert.Equal(New String() {Path.Combine(dir1, "notes.txt")}, Directory.GetFiles(dir1))
+        Assert.Equal(3, tr1().Count)
+    End Sub
+
     ' processofx1 deletes a statement only when loadbal1 or readfile1 returns, so a file they could not
     ' import must make them throw.
     <Fact>
