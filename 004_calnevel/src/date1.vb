@@ -771,7 +771,11 @@ Public Class date1
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
         ' Enter in the search box opens the selected result.
         If e.KeyChar = ChrW(Keys.Enter) Then
-            showfirstitem()
+            Try
+                showfirstitem()
+            Catch ex As Exception
+
+            End Try
         Else
 
         End If
@@ -808,6 +812,7 @@ Public Class date1
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         search12.loaddgview1(DataGridView3, TextBox1.Text)
+        curtxtpos1 = 0
 
     End Sub
 

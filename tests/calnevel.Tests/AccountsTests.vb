@@ -447,6 +447,33 @@ Public Class AccountsTests
     ' ---- Dashboard ----
 
     <Fact>
+    Public Sub DashboardSearchUpAndDownWorkAfterANarrowerSearch()
+        For Each k As String In {"report", "rename", "receipt", "rent", "repeat", "record"}
+            Run("insert into searchall1(keyword1,title1,form1) values('" & k & "','" & k & "','accounts1')")
+        Next
+        Dim f As New date1
+        f.Show()
+        f.TextBox1.Text = "re"
+        For i As Integer = 1 To 5
+            Fire(f, "TextBox1_KeyUp", f.TextBox1, New KeyEventArgs(Keys.Down))
+        Next
+        f.TextBox1.Text = "ren"
+        Fire(f, "TextBox1_KeyUp", f.TextBox1, New KeyEventArgs(Keys.Down))
+        Assert.True(f.DataGridView3.Rows(1).Selected)
+    End Sub
+
+    <Fact>
+    Public Sub DashboardSearchEnterWithNoResultSelectedRaisesNothing()
+        Run("insert into searchall1(keyword1,title1,form1) values('report','Reports','report1')")
+        Dim f As New date1
+        f.Show()
+        f.TextBox1.Text = "re"
+        ' A Ctrl+click on the selected result clears the selection.
+        f.DataGridView3.ClearSelection()
+        Fire(f, "TextBox1_KeyPress", f.TextBox1, New KeyPressEventArgs(ChrW(Keys.Enter)))
+    End Sub
+
+    <Fact>
     Public Sub DashboardShowsTheMonthsTotalsAndItsSearchOpensAScreen()
         AddAccount("Cash", 500, Now.Date)
         AddAccount("Visa", -200, Now.Date, "Credit Card")
