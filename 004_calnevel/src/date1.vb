@@ -33,7 +33,8 @@ Public Class date1
     End Property
     Public Sub calctotal1(ByVal dt1 As Date, ByVal dt2 As Date)
         ' The 0.01 starting values stay when the sums come back NULL (no rows in range) or cannot
-        ' be converted. That keeps the divisor in calc1's % Expense column from ever being zero.
+        ' be converted, and a debit sum of zero (credits only) also becomes 0.01. That keeps the
+        ' divisor in calc1's % Expense column from ever being zero.
         tdebit1 = 0.01
         tcredit1 = 0.01
         Dim cmdstring1 As String = "Select sum(amount),sum(credit1) from tr1 where date between @dt1 and @dt2"
@@ -50,6 +51,7 @@ Public Class date1
             Do While dr.Read = True
                 Try
                     tdebit1 = Convert.ToDouble(dr.GetValue(0))
+                    If tdebit1 = 0 Then tdebit1 = 0.01
                 Catch ex As Exception
 
                 End Try
