@@ -325,7 +325,7 @@ Public Class date1
         Try
 
             If e.ColumnIndex = 0 Then
-                If DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString = "unassigned" Then
+                If DataGridView2.Rows(e.RowIndex).Cells(0).Value.ToString = "unassigned" Then
                     Try
                         rulesall1.Close()
                     Catch ex As Exception
