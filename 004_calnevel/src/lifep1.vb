@@ -58,26 +58,27 @@ Public Class lifep1
     End Sub
 
     Sub insert1()
-        Dim SQLconnection As New SqlServerCe.SqlCeConnection
+        Using SQLconnection As New SqlServerCe.SqlCeConnection
 
-        Dim SQLcommand As SqlServerCe.SqlCeCommand
-        SQLconnection.ConnectionString = My.Settings.Test11ConnectionString
-        SQLconnection.Open()
-        SQLcommand = New SqlServerCe.SqlCeCommand
-        SQLcommand.Connection = SQLconnection
-        Dim temp1 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
+            Dim SQLcommand As SqlServerCe.SqlCeCommand
+            SQLconnection.ConnectionString = My.Settings.Test11ConnectionString
+            SQLconnection.Open()
+            SQLcommand = New SqlServerCe.SqlCeCommand
+            SQLcommand.Connection = SQLconnection
+            Dim temp1 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
 
-        SQLcommand.CommandText = ("insert into tr11 (payee, date, amount, credit1,link) values (@payee,@date,@amount,@credit1,@link)")
-        SQLcommand.Parameters.AddWithValue("@payee", TextBox1.Text)
-        ' The date and the amounts are passed as strings in the current culture's format.
-        ' Convert.ToDecimal throws on non-numeric text, and Button1_Click reports that.
-        SQLcommand.Parameters.AddWithValue("@date", CStr(DateTimePicker1.Value.Date))
-        SQLcommand.Parameters.AddWithValue("@amount", CStr(Convert.ToDecimal(TextBox2.Text)))
-        SQLcommand.Parameters.AddWithValue("@credit1", CStr(Convert.ToDecimal(TextBox3.Text)))
-        SQLcommand.Parameters.AddWithValue("@link", temp1)
-        SQLcommand.ExecuteNonQuery()
+            SQLcommand.CommandText = ("insert into tr11 (payee, date, amount, credit1,link) values (@payee,@date,@amount,@credit1,@link)")
+            SQLcommand.Parameters.AddWithValue("@payee", TextBox1.Text)
+            ' The date and the amounts are passed as strings in the current culture's format.
+            ' Convert.ToDecimal throws on non-numeric text, and Button1_Click reports that.
+            SQLcommand.Parameters.AddWithValue("@date", CStr(DateTimePicker1.Value.Date))
+            SQLcommand.Parameters.AddWithValue("@amount", CStr(Convert.ToDecimal(TextBox2.Text)))
+            SQLcommand.Parameters.AddWithValue("@credit1", CStr(Convert.ToDecimal(TextBox3.Text)))
+            SQLcommand.Parameters.AddWithValue("@link", temp1)
+            SQLcommand.ExecuteNonQuery()
 
-        SQLconnection.Close()
+            SQLconnection.Close()
+        End Using
     End Sub
 
     ''' <summary>
@@ -98,24 +99,25 @@ Public Class lifep1
 
                 ' Each month opens its own connection and there is no transaction, so if an insert
                 ' fails, the rows already added stay.
-                Dim SQLconnection As New SqlServerCe.SqlCeConnection
+                Using SQLconnection As New SqlServerCe.SqlCeConnection
 
-                Dim SQLcommand As SqlServerCe.SqlCeCommand
-                SQLconnection.ConnectionString = My.Settings.Test11ConnectionString
-                SQLconnection.Open()
-                SQLcommand = New SqlServerCe.SqlCeCommand
-                SQLcommand.Connection = SQLconnection
-                Dim temp2 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
+                    Dim SQLcommand As SqlServerCe.SqlCeCommand
+                    SQLconnection.ConnectionString = My.Settings.Test11ConnectionString
+                    SQLconnection.Open()
+                    SQLcommand = New SqlServerCe.SqlCeCommand
+                    SQLcommand.Connection = SQLconnection
+                    Dim temp2 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
 
-                SQLcommand.CommandText = ("insert into tr11 (payee, date, amount, credit1,link) values (@payee,@date,@amount,@credit1,@link)")
-                SQLcommand.Parameters.AddWithValue("@payee", TextBox1.Text)
-                SQLcommand.Parameters.AddWithValue("@date", CStr(duedate))
-                SQLcommand.Parameters.AddWithValue("@amount", CStr(Convert.ToDecimal(TextBox2.Text)))
-                SQLcommand.Parameters.AddWithValue("@credit1", CStr(Convert.ToDecimal(TextBox3.Text)))
-                SQLcommand.Parameters.AddWithValue("@link", temp2)
-                SQLcommand.ExecuteNonQuery()
+                    SQLcommand.CommandText = ("insert into tr11 (payee, date, amount, credit1,link) values (@payee,@date,@amount,@credit1,@link)")
+                    SQLcommand.Parameters.AddWithValue("@payee", TextBox1.Text)
+                    SQLcommand.Parameters.AddWithValue("@date", CStr(duedate))
+                    SQLcommand.Parameters.AddWithValue("@amount", CStr(Convert.ToDecimal(TextBox2.Text)))
+                    SQLcommand.Parameters.AddWithValue("@credit1", CStr(Convert.ToDecimal(TextBox3.Text)))
+                    SQLcommand.Parameters.AddWithValue("@link", temp2)
+                    SQLcommand.ExecuteNonQuery()
 
-                SQLconnection.Close()
+                    SQLconnection.Close()
+                End Using
 
             End If
         Next i
