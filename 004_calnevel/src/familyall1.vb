@@ -60,8 +60,8 @@ Public Class familyall1
     Private Sub DataGridView1_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         Try
             ' Column 4 is the Delete button. The row is matched by name, relationship and birth
-            ' date, not by id.
-            If e.ColumnIndex = 4 Then
+            ' date, not by id. Row -1 is the header and the new-row line has no id.
+            If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 AndAlso DataGridView1.Rows(e.RowIndex).Cells(3).Value IsNot Nothing Then
                 Dim fam01 As New Class1
                 fam01.deletefam1(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString, DataGridView1.Rows(e.RowIndex).Cells(1).Value.ToString, Convert.ToDateTime(DataGridView1.Rows(e.RowIndex).Cells(2).Value))
                 ' ClearBeforeFill is set, so the refill discards any unsaved grid edits.
@@ -69,7 +69,7 @@ Public Class familyall1
 
             End If
         Catch ex As Exception
-
+            MsgBox("Error deleting family member", MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
