@@ -49,13 +49,14 @@ Public Class expense1
 
         Try
             ' Column 5 is the Delete button, removing the row by the hidden id in column 0. Fill
-            ' clears the table first, so unsaved edits elsewhere are lost.
-            If e.ColumnIndex = 5 Then
+            ' clears the table first, so unsaved edits elsewhere are lost. Row -1 is the header and
+            ' the new-row line has no id.
+            If e.ColumnIndex = 5 AndAlso e.RowIndex >= 0 AndAlso DataGridView1.Rows(e.RowIndex).Cells(0).Value IsNot Nothing Then
                 Call deletecol1(CInt(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString))
                 Tbletr1TableAdapter.Fill(DataSet1.tbletr1)
             End If
         Catch ex As Exception
-
+            MsgBox("Error deleting report", MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
