@@ -20,9 +20,9 @@ Public Class friendstrv1
         Try
             ' Index 5 is the Delete button column, the sixth column added to this grid; the order
             ' of Columns.AddRange sets this.
-            If e.ColumnIndex = 5 Then
-                ' Cell 0 is the hidden id column. A header click gives RowIndex -1, which throws
-                ' and is swallowed by the Catch below.
+            If e.ColumnIndex = 5 AndAlso e.RowIndex >= 0 Then
+                ' Cell 0 is the hidden id column. A header click gives RowIndex -1 and deletes
+                ' nothing.
                 deletecol1(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString())
 
                 Me.Friendstr1TableAdapter.Fill(Me.DataSet1.friendstr1)
@@ -30,7 +30,7 @@ Public Class friendstrv1
             End If
 
         Catch ex As Exception
-
+            MsgBox("Error deleting transaction", MsgBoxStyle.Information, "Information")
         End Try
 
 
@@ -56,7 +56,7 @@ Public Class friendstrv1
     Private Sub DataGridView2_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
         Try
             ' Index 6 is the Action column, the seventh added to this grid.
-            If e.ColumnIndex = 6 Then
+            If e.ColumnIndex = 6 AndAlso e.RowIndex >= 0 Then
                 deletecol1(DataGridView2.Rows(e.RowIndex).Cells(0).Value.ToString())
 
                 Me.Friendstr11TableAdapter.Fill(Me.DataSet1.friendstr11)
@@ -64,7 +64,7 @@ Public Class friendstrv1
             End If
 
         Catch ex As Exception
-
+            MsgBox("Error deleting transaction", MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
