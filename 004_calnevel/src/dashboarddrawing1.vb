@@ -22,7 +22,10 @@ Public Class dashboarddrawing1
             total = total + Convert.ToDouble(dg1.Rows(i).Cells(3).Value)
             key1 = key1 & dg1.Rows(i).Cells(0).Value & "=" & dg1.Rows(i).Cells(3).Value & ";"
         Next
-        If picturebox1.Image IsNot Nothing AndAlso CStr(picturebox1.Tag) = key1 Then Return
+        If picturebox1.Image IsNot Nothing AndAlso CStr(picturebox1.Tag) = key1 Then
+            g1.Dispose() : Font1.Dispose() : bmp.Dispose()
+            Return
+        End If
         picturebox1.Tag = key1
         picturebox1.Image = bmp
 
@@ -47,5 +50,6 @@ Public Class dashboarddrawing1
             g1.FillRectangle(defaultBrushes(4), 225, 160, 20, 20)
             g1.DrawString("Other", Font1, Brushes.Blue, 260, 160)
         End If
+        g1.Dispose() : Font1.Dispose()
     End Sub
 End Class
