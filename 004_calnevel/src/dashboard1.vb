@@ -26,7 +26,7 @@ Public Class dashboard1
         ' The aggregate returns one row. If several were read, the last one would win.
         While dr1.Read
             Try
-                label7.Text = dr1.GetValue(0).ToString
+                If Not dr1.IsDBNull(0) Then label7.Text = dr1.GetValue(0).ToString
             Catch ex As Exception
                 label7.Text = "Not available"
             End Try
@@ -37,7 +37,7 @@ Public Class dashboard1
         dr1 = com.ExecuteReader
         While dr1.Read
             Try
-                label5.Text = dr1.GetValue(0).ToString
+                If Not dr1.IsDBNull(0) Then label5.Text = dr1.GetValue(0).ToString
             Catch ex As Exception
                 label5.Text = "Not available"
             End Try
@@ -47,7 +47,7 @@ Public Class dashboard1
         dr1 = com.ExecuteReader
         While dr1.Read
             Try
-                label9.Text = dr1.GetValue(0).ToString
+                If Not dr1.IsDBNull(0) Then label9.Text = dr1.GetValue(0).ToString
             Catch ex As Exception
                 label9.Text = "Not Available"
             End Try
