@@ -3,13 +3,12 @@ Public Class calcallbal1
     Public texpense1, tcredit1 As Double
     Public acctid1 As String
     ''' <summary>
-    ''' Dates are inclusive at both ends. A NULL sum (no rows) leaves the total at 0.1; when both
-    ''' totals are 0.1 they cancel in updateaccts.
+    ''' Dates are inclusive at both ends. A NULL sum (no rows) leaves the total at 0.
     ''' </summary>
     Sub calc1(ByVal dt1 As Date, ByVal dt2 As Date)
         Dim con1 As New SqlCeConnection
-        texpense1 = 0.1
-        tcredit1 = 0.1
+        texpense1 = 0
+        tcredit1 = 0
         con1.ConnectionString = My.Settings.Test11ConnectionString()
         con1.Open()
 
@@ -23,7 +22,7 @@ Public Class calcallbal1
             Try
                 tcredit1 = Convert.ToDouble(dr1.GetValue(0).ToString)
             Catch ex As Exception
-                tcredit1 = 0.1
+                tcredit1 = 0
             End Try
 
 
@@ -35,7 +34,7 @@ Public Class calcallbal1
             Try
                 texpense1 = Convert.ToDouble(dr1.GetValue(0).ToString)
             Catch ex As Exception
-                texpense1 = 0.1
+                texpense1 = 0
             End Try
 
         End While

@@ -245,6 +245,18 @@ Public Class AccountsTests
     End Sub
 
     <Fact>
+    Public Sub RefreshAddsACreditExactlyWhenThePeriodHasNoExpense()
+        AddAccount("Cash", 100, Now.Date.AddDays(-2))
+        AddTr("Salary", "Cash", Now.Date.AddDays(-1), 0, 50)
+        ' The expense cell was left empty (as when cleared in View or Edit Transactions).
+        Run("update tr1 set amount=null")
+        Dim f As New ball1
+        f.Show()
+        f.Button2.PerformClick()
+        Assert.Equal(150.0, Scalar("select balance from tbalances1"))
+    End Sub
+
+    <Fact>
     Public Sub SetupWizardStartsFromAutomaticImportAndGoesOnToManualImport()
         ' Automatic import with no accounts opens the wizard's first page (w1 is ball12).
         Dim m = Answer("OK", Sub()
