@@ -60,7 +60,7 @@ Public Class calcallbal1
             Dim str1 As String
             ' acctid1 holds name1, which is matched against tr1.accounts1.
             acctid1 = dr1.GetValue(0).ToString
-            calc1(dr1.GetDateTime(2).AddDays(1), Now())
+            calc1(dr1.GetDateTime(2).Date.AddDays(1), Now())
             Dim amt1 As Double
             amt1 = Convert.ToDouble(dr1.GetValue(1).ToString) + tcredit1 - texpense1
             str1 = "update tbalances1 set balance='" & amt1 & "',date1='" & Now.Date & "' where name1=@p0"

@@ -257,6 +257,17 @@ Public Class AccountsTests
     End Sub
 
     <Fact>
+    Public Sub RefreshAddsTheDayAfterABalanceStampedWithATimeOfDay()
+        ' The automatic imports stamp the balance with the time they ran.
+        AddAccount("Cash", 100, Now.Date.AddDays(-2).AddHours(15))
+        AddTr("Grocer", "Cash", Now.Date.AddDays(-1), 30)
+        Dim f As New ball1
+        f.Show()
+        f.Button2.PerformClick()
+        Assert.Equal(70.0, Scalar("select balance from tbalances1"))
+    End Sub
+
+    <Fact>
     Public Sub SetupWizardStartsFromAutomaticImportAndGoesOnToManualImport()
         ' Automatic import with no accounts opens the wizard's first page (w1 is ball12).
         Dim m = Answer("OK", Sub()
