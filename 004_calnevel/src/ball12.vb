@@ -192,14 +192,16 @@ Public Class ball12
 
                 End Try
                 transall1.MdiParent = MDIParent1
+                transall1.Show()
             End If
 
         Catch ex As Exception
             MsgBox("Error connecting to database" & vbCrLf & ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            Exit Sub
         End Try
 
         Try
-            ' The form closes whether or not the save succeeded.
+            ' The form closes only after a successful save, so a failed one keeps the accounts entered.
             Me.Close()
         Catch ex3 As Exception
 
@@ -220,7 +222,7 @@ Public Class ball12
             End If
 
         Catch ex As Exception
-
+            MsgBox("Error connecting to database" & vbCrLf & ex.Message.ToString, MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
@@ -234,7 +236,9 @@ Public Class ball12
             ' Column 4 is the read-only date column, set only through this picker dialog.
             If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 Then
                 datetime1.StartPosition = FormStartPosition.CenterScreen
-                datetime1.ShowDialog()
+                datetime1.DialogResult = DialogResult.None ' Mono keeps the last opening's result
+                datetime1.Button1.DialogResult = DialogResult.OK
+                If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
                 DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = datetime1.DateTimePicker1.Value.Date
             End If
         Catch ex As Exception

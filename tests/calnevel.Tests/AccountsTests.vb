@@ -287,6 +287,37 @@ Public Class AccountsTests
         Assert.True(w.IsDisposed)
     End Sub
 
+    <Fact>
+    Public Sub SetupWizardStaysOpenWithItsAccountsWhenTheSaveFails()
+        Dim w As New ball12
+        Typed(w.Tbalances1TableAdapter, w.DataSet1.tbalances1, "name1", "Cash", "acctid", "12", "type1", "Savings", "bank1", "Other", "state1", "NY")
+        ShowTyped(w, w.Tbalances1TableAdapter)
+        ' Meanwhile an account of the same name is added in Add Accounts.
+        AddAccount("Cash", 5, Now.Date)
+        Dim m = Answer("OK", Sub() w.Button1.PerformClick())
+        Assert.Contains("Error connecting to database", m.Single())
+        Assert.False(w.IsDisposed)
+        Assert.Equal("Cash", w.DataGridView1.Rows(0).Cells(0).Value)
+    End Sub
+
+    ' Closing the date dialog without OK (its window's close box) leaves the date as it was.
+    Private Shared Sub CloseDateDialog(ByVal f As Form, ByVal grid As DataGridView, ByVal column As Integer, ByVal ok As Boolean)
+        WithModal(Sub() Fire(f, "DataGridView1_CellMouseClick", grid, New DataGridViewCellMouseEventArgs(column, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))),
+                  Sub(d)
+                      CType(d, datetime1).DateTimePicker1.Value = New Date(2024, 6, 1)
+                      If ok Then Click(d, "OK") Else d.Close()
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SetupWizardDateDialogClosedWithoutOkKeepsTheDate()
+        AddAccount("Cash", 0, New Date(2024, 3, 5))
+        Dim w As New ball12
+        w.Show()
+        CloseDateDialog(w, w.DataGridView1, 4, False)
+        Assert.Equal(New Date(2024, 3, 5), w.DataGridView1.Rows(0).Cells(4).Value)
+    End Sub
+
     ' ---- Transactions ----
 
     <Fact>
