@@ -12,6 +12,8 @@ Public Class transall1
             m.loadtrtax1()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MsgBox("error connecting to database. " + ex.Message.ToString(), MsgBoxStyle.Information, "Information")
         End Try
 
     End Sub
@@ -48,17 +50,20 @@ Public Class transall1
 
             ' Column indexes follow the order of Columns.AddRange in the designer; 12 is the
             ' Delete button and 0 the hidden id.
-            If e.ColumnIndex = 12 Then
+            If e.ColumnIndex = 12 AndAlso e.RowIndex >= 0 Then
                 Dim cls1 = New Class1
+                ' Edits to other rows are saved first, as on closing, because the refill below
+                ' (ClearBeforeFill is True) would drop them.
+                Tr1TableAdapter.Update(DataSet1.tr1)
                 cls1.deletecol(CInt(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString))
 
-                ' Refill so the deleted row leaves the grid. ClearBeforeFill is True, so unsaved
-                ' edits to other rows are dropped too.
+                ' Refill so the deleted row leaves the grid.
                 Tr1TableAdapter.Fill(DataSet1.tr1)
 
             End If
 
         Catch ex As Exception
+            MsgBox("error connecting to database. " + ex.Message.ToString(), MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
@@ -218,7 +223,9 @@ Public Class transall1
     Private Sub DataGridView1_CellMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
         ' Column 6 is the date; RowIndex -1 is the header row.
         If e.ColumnIndex = 6 AndAlso e.RowIndex >= 0 Then
-            datetime1.ShowDialog()
+            datetime1.DialogResult = DialogResult.None ' Mono keeps the last opening's result
+            datetime1.Button1.DialogResult = DialogResult.OK
+            If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim a = datetime1.DateTimePicker1.Value
             ' Future dates are replaced with today.
             If a.Date > Now.Date Then

@@ -380,6 +380,42 @@ Public Class AccountsTests
     End Sub
 
     <Fact>
+    Public Sub ViewOrEditDateDialogSetsTheDateOnlyOnOk()
+        AddTr("Grocer", "Cash", New Date(2024, 3, 5), 9)
+        Dim f As New transall1
+        f.Show()
+        CloseDateDialog(f, f.DataGridView1, 6, False)
+        Assert.Equal(New Date(2024, 3, 5), f.DataGridView1.Rows(0).Cells(6).Value)
+        CloseDateDialog(f, f.DataGridView1, 6, True)
+        Assert.Equal(New Date(2024, 6, 1), f.DataGridView1.Rows(0).Cells(6).Value)
+    End Sub
+
+    <Fact>
+    Public Sub ViewOrEditTellsWhenClosingCannotSaveTheEdits()
+        AddTr("Grocer", "Cash", Now.Date, 9)
+        Dim f As New transall1
+        f.Show()
+        f.DataGridView1.Rows(0).Cells(1).Value = "Baker"
+        ' Meanwhile the transaction is deleted from its statement.
+        Run("delete from tr1")
+        Dim m = Answer("OK", Sub() f.Close())
+        Assert.Contains("error connecting to database", m.Single())
+    End Sub
+
+    <Fact>
+    Public Sub ViewOrEditDeleteKeepsTheEditsOfOtherRows()
+        AddTr("Grocer", "Cash", Now.Date, 9)
+        AddTr("Rent", "Cash", Now.Date, 500)
+        Dim f As New transall1
+        f.Show()
+        Dim rows = f.DataGridView1.Rows.Cast(Of DataGridViewRow)()
+        rows.Single(Function(r) CStr(r.Cells(1).Value) = "Grocer").Cells(1).Value = "Baker"
+        Fire(f, "DataGridView1_CellClick", f.DataGridView1, New DataGridViewCellEventArgs(12, rows.Single(Function(r) CStr(r.Cells(1).Value) = "Rent").Index))
+        Assert.Equal("Baker", Scalar("select group_concat(payee) from tr1"))
+        Assert.Equal("Baker", f.DataGridView1.Rows(0).Cells(1).Value)
+    End Sub
+
+    <Fact>
     Public Sub AttachmentCellOffersViewOrAttach()
         AddTr("Grocer", "Cash", Now.Date, 9)
         Dim f As New transall1
