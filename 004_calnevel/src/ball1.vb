@@ -307,7 +307,7 @@ Public Class ball1
                 Tbalances1TableAdapter.Fill(Me.DataSet1.tbalances1)
             End If
         Catch ex As Exception
-
+            MsgBox("Error connecting to database" + vbCrLf + ex.Message.ToString, MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
@@ -334,11 +334,12 @@ Public Class ball1
     Private Sub DataGridView1_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
         Try
             ' The date column is read-only, so this dialog is the only way to change the date in
-            ' the grid. Whatever date the picker holds when it closes is written, even if the
-            ' dialog was dismissed.
+            ' the grid. The picked date is written only when the dialog is closed with OK.
             If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 Then
                 datetime1.StartPosition = FormStartPosition.CenterScreen
-                datetime1.ShowDialog()
+                datetime1.DialogResult = DialogResult.None ' Mono keeps the last opening's result
+                datetime1.Button1.DialogResult = DialogResult.OK
+                If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
                 DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = datetime1.DateTimePicker1.Value.Date
             End If
         Catch ex As Exception
@@ -446,6 +447,7 @@ Public Class ball1
         e.CellStyle.BackColor = Color.LightBlue
         ' The Enter key is swallowed inside the editing control so that committing a cell does not
         ' move to the next row.
+        RemoveHandler e.Control.KeyDown, AddressOf DataGridView1cell_KeyDown
         AddHandler e.Control.KeyDown, AddressOf DataGridView1cell_KeyDown
     End Sub
 
