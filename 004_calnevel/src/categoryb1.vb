@@ -50,10 +50,13 @@ Public Class categoryb1
     Private Sub DataGridView1_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         Try
             ' Column 2 is the Delete button column.
-            If e.ColumnIndex = 2 Then
+            If e.ColumnIndex = 2 AndAlso e.RowIndex >= 0 Then
                 If e.RowIndex < 20 Then
                     MsgBox("Default categories cannot be deleted.", MsgBoxStyle.Information, "Information")
                     Exit Sub
+                ElseIf DataSet1.category1.GetChanges() IsNot Nothing Then
+                    ' The refill below would drop edits not yet saved with Update.
+                    MsgBox("Please press Update to save your changes before deleting a category.", MsgBoxStyle.Information, "Information")
                 Else
                     Dim cbal1 As New Class1
                     ' Deletes by the category name in cell 0, then refills so the grid matches the

@@ -89,6 +89,18 @@ Public Class RulesTests
     End Sub
 
     <Fact>
+    Public Sub CategoriesAndBudget_DeleteKeepsBudgetsNotYetUpdated()
+        TestDb.Fresh()
+        sql("insert into category1(category,budget) values('Pets',300)")
+        Dim f As New calnevel.categoryb1
+        f.Show()
+        f.DataSet1.category1.Rows(0)("budget") = 500
+        answered(Sub() raise(f, "DataGridView1_CellClick", New DataGridViewCellEventArgs(2, 20)))
+        Assert.Equal(500.0, CDbl(f.DataSet1.category1.Rows(0)("budget")))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub SpendingCategoryRule_GivesTheVendorsTransactionsItsCategory()
         TestDb.Fresh()
         addtr1("Starbucks", "4")
