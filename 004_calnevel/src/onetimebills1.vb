@@ -32,7 +32,12 @@ Public Class onetimebills1
         Try
             ' Index 4 is the Delete button column, the fifth one added, and Cells(0) is the hidden
             ' id column.
-            If e.ColumnIndex = 4 Then
+            If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 Then
+                ' The refill below would drop edits not yet saved with Update.
+                If DataSet1.billesotf1.GetChanges() IsNot Nothing Then
+                    MsgBox("Please press Update to save your changes before deleting a bill.", MsgBoxStyle.Information, "Information")
+                    Exit Sub
+                End If
                 deletecol1(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString)
 
                 Billesotf1TableAdapter.Fill(DataSet1.billesotf1)
@@ -49,8 +54,10 @@ Public Class onetimebills1
     Private Sub DataGridView1_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
         ' The date column is read-only in the grid, so dates change only through this dialog;
         ' .Date drops the time of day.
-        If e.ColumnIndex = 2 Then
-            datetime1.ShowDialog()
+        If e.ColumnIndex = 2 AndAlso e.RowIndex >= 0 Then
+            datetime1.DialogResult = DialogResult.None ' Mono keeps the last opening's result
+            datetime1.Button1.DialogResult = DialogResult.OK
+            If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
             DataGridView1.Rows(e.RowIndex).Cells(2).Value = datetime1.DateTimePicker1.Value.Date
         End If
     End Sub

@@ -287,6 +287,38 @@ Public Class BuddyTests
     End Sub
 
     <Fact>
+    Public Sub OneTimeBillDeleteKeepsEditsNotYetUpdated()
+        TestDb.Fresh()
+        Sql("insert into billesotf1(payee,billdate,amount) values('Power Co','3/5/2024',45)")
+        Sql("insert into billesotf1(payee,billdate,amount) values('Gym','3/6/2024',20)")
+        Dim f As New onetimebills1
+        f.Show()
+        f.DataSet1.billesotf1.Rows(0)("amount") = 99
+        Messages(Sub() Raise(f, "DataGridView1_CellClick", New DataGridViewCellEventArgs(4, 1)))
+        Assert.Equal(99.0, CDbl(f.DataSet1.billesotf1.Rows(0)("amount")))
+        f.Close()
+        Assert.Equal(99.0, CDbl(Query("select amount from billesotf1 where payee = 'Power Co'").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub OneTimeBillDateHeaderClickIsIgnored()
+        TestDb.Fresh()
+        Dim f As New onetimebills1
+        f.Show()
+        ' Closes the date dialog should one open.
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub() If calnevel.My.MyProject.Forms.datetime1.Visible Then calnevel.My.MyProject.Forms.datetime1.Close()
+        t.Start()
+        Try
+            Raise(f, "DataGridView1_CellMouseClick", New DataGridViewCellMouseEventArgs(2, -1, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub RecurringBillIsSavedAndABadDayIsRefused()
         TestDb.Fresh()
         Dim f As New billsr1
