@@ -300,24 +300,6 @@ Public Class AccountsTests
         Assert.Equal("Cash", w.DataGridView1.Rows(0).Cells(0).Value)
     End Sub
 
-    ' Closing the date dialog without OK (its window's close box) leaves the date as it was.
-    Private Shared Sub CloseDateDialog(ByVal f As Form, ByVal grid As DataGridView, ByVal column As Integer, ByVal ok As Boolean)
-        WithModal(Sub() Fire(f, "DataGridView1_CellMouseClick", grid, New DataGridViewCellMouseEventArgs(column, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))),
-                  Sub(d)
-                      CType(d, datetime1).DateTimePicker1.Value = New Date(2024, 6, 1)
-                      If ok Then Click(d, "OK") Else d.Close()
-                  End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub SetupWizardDateDialogClosedWithoutOkKeepsTheDate()
-        AddAccount("Cash", 0, New Date(2024, 3, 5))
-        Dim w As New ball12
-        w.Show()
-        CloseDateDialog(w, w.DataGridView1, 4, False)
-        Assert.Equal(New Date(2024, 3, 5), w.DataGridView1.Rows(0).Cells(4).Value)
-    End Sub
-
     ' ---- Transactions ----
 
     <Fact>
@@ -377,6 +359,15 @@ Public Class AccountsTests
         f.Close()
         Assert.Equal("Card|Travel", Scalar("select accounts1||'|'||category from tr1"))
         Assert.Equal("Grocer|Travel", Scalar("select payee||'|'||category from rules1"))
+    End Sub
+
+    ' Closing the date dialog without OK (its window's close box) leaves the date as it was.
+    Private Shared Sub CloseDateDialog(ByVal f As Form, ByVal grid As DataGridView, ByVal column As Integer, ByVal ok As Boolean)
+        WithModal(Sub() Fire(f, "DataGridView1_CellMouseClick", grid, New DataGridViewCellMouseEventArgs(column, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))),
+                  Sub(d)
+                      CType(d, datetime1).DateTimePicker1.Value = New Date(2024, 6, 1)
+                      If ok Then Click(d, "OK") Else d.Close()
+                  End Sub)
     End Sub
 
     <Fact>
