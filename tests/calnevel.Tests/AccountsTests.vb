@@ -245,6 +245,29 @@ Public Class AccountsTests
     End Sub
 
     <Fact>
+    Public Sub RefreshAddsACreditExactlyWhenThePeriodHasNoExpense()
+        AddAccount("Cash", 100, Now.Date.AddDays(-2))
+        AddTr("Salary", "Cash", Now.Date.AddDays(-1), 0, 50)
+        ' The expense cell was left empty (as when cleared in View or Edit Transactions).
+        Run("update tr1 set amount=null")
+        Dim f As New ball1
+        f.Show()
+        f.Button2.PerformClick()
+        Assert.Equal(150.0, Scalar("select balance from tbalances1"))
+    End Sub
+
+    <Fact>
+    Public Sub RefreshAddsTheDayAfterABalanceStampedWithATimeOfDay()
+        ' The automatic imports stamp the balance with the time they ran.
+        AddAccount("Cash", 100, Now.Date.AddDays(-2).AddHours(15))
+        AddTr("Grocer", "Cash", Now.Date.AddDays(-1), 30)
+        Dim f As New ball1
+        f.Show()
+        f.Button2.PerformClick()
+        Assert.Equal(70.0, Scalar("select balance from tbalances1"))
+    End Sub
+
+    <Fact>
     Public Sub SetupWizardStartsFromAutomaticImportAndGoesOnToManualImport()
         ' Automatic import with no accounts opens the wizard's first page (w1 is ball12).
         Dim m = Answer("OK", Sub()
@@ -262,6 +285,19 @@ Public Class AccountsTests
         Assert.Equal(1L, Scalar("select count(*) from tbalances1"))
         Assert.Same(Main(), calnevel.My.MyProject.Forms.importall1.MdiParent)
         Assert.True(w.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub SetupWizardStaysOpenWithItsAccountsWhenTheSaveFails()
+        Dim w As New ball12
+        Typed(w.Tbalances1TableAdapter, w.DataSet1.tbalances1, "name1", "Cash", "acctid", "12", "type1", "Savings", "bank1", "Other", "state1", "NY")
+        ShowTyped(w, w.Tbalances1TableAdapter)
+        ' Meanwhile an account of the same name is added in Add Accounts.
+        AddAccount("Cash", 5, Now.Date)
+        Dim m = Answer("OK", Sub() w.Button1.PerformClick())
+        Assert.Contains("Error connecting to database", m.Single())
+        Assert.False(w.IsDisposed)
+        Assert.Equal("Cash", w.DataGridView1.Rows(0).Cells(0).Value)
     End Sub
 
     ' ---- Transactions ----
@@ -337,6 +373,51 @@ Public Class AccountsTests
         f.Close()
         Assert.Equal("Card|Travel", Scalar("select accounts1||'|'||category from tr1"))
         Assert.Equal("Grocer|Travel", Scalar("select payee||'|'||category from rules1"))
+    End Sub
+
+    ' Closing the date dialog without OK (its window's close box) leaves the date as it was.
+    Private Shared Sub CloseDateDialog(ByVal f As Form, ByVal grid As DataGridView, ByVal column As Integer, ByVal ok As Boolean)
+        WithModal(Sub() Fire(f, "DataGridView1_CellMouseClick", grid, New DataGridViewCellMouseEventArgs(column, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))),
+                  Sub(d)
+                      CType(d, datetime1).DateTimePicker1.Value = New Date(2024, 6, 1)
+                      If ok Then Click(d, "OK") Else d.Close()
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ViewOrEditDateDialogSetsTheDateOnlyOnOk()
+        AddTr("Grocer", "Cash", New Date(2024, 3, 5), 9)
+        Dim f As New transall1
+        f.Show()
+        CloseDateDialog(f, f.DataGridView1, 6, False)
+        Assert.Equal(New Date(2024, 3, 5), f.DataGridView1.Rows(0).Cells(6).Value)
+        CloseDateDialog(f, f.DataGridView1, 6, True)
+        Assert.Equal(New Date(2024, 6, 1), f.DataGridView1.Rows(0).Cells(6).Value)
+    End Sub
+
+    <Fact>
+    Public Sub ViewOrEditTellsWhenClosingCannotSaveTheEdits()
+        AddTr("Grocer", "Cash", Now.Date, 9)
+        Dim f As New transall1
+        f.Show()
+        f.DataGridView1.Rows(0).Cells(1).Value = "Baker"
+        ' Meanwhile the transaction is deleted from its statement.
+        Run("delete from tr1")
+        Dim m = Answer("OK", Sub() f.Close())
+        Assert.Contains("error connecting to database", m.Single())
+    End Sub
+
+    <Fact>
+    Public Sub ViewOrEditDeleteKeepsTheEditsOfOtherRows()
+        AddTr("Grocer", "Cash", Now.Date, 9)
+        AddTr("Rent", "Cash", Now.Date, 500)
+        Dim f As New transall1
+        f.Show()
+        Dim rows = f.DataGridView1.Rows.Cast(Of DataGridViewRow)()
+        rows.Single(Function(r) CStr(r.Cells(1).Value) = "Grocer").Cells(1).Value = "Baker"
+        Fire(f, "DataGridView1_CellClick", f.DataGridView1, New DataGridViewCellEventArgs(12, rows.Single(Function(r) CStr(r.Cells(1).Value) = "Rent").Index))
+        Assert.Equal("Baker", Scalar("select group_concat(payee) from tr1"))
+        Assert.Equal("Baker", f.DataGridView1.Rows(0).Cells(1).Value)
     End Sub
 
     <Fact>
