@@ -208,8 +208,8 @@ Public Class shares1
  
 
     Private Sub DataGridView1_CellBeginEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DataGridView1.CellBeginEdit
-        ' Any edit marks the grid unsaved. Split writes straight to the database and then refills,
-        ' which would drop edits not yet saved.
+        ' Any edit marks the grid unsaved. Split and delete write straight to the database and then
+        ' refill, which would drop edits not yet saved.
         updated1 = False
     End Sub
 
@@ -218,10 +218,14 @@ Public Class shares1
         ''deletes securities
         Try
             If e.ColumnIndex = 10 AndAlso e.RowIndex >= 0 Then
-                Dim sv1 As New spv1
-                sv1.deletecol1(CInt(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString()))
-                Me.Securities1TableAdapter.Fill(Me.DataSet1.securities1)
-                calcallt1()
+                If updated1 Then
+                    Dim sv1 As New spv1
+                    sv1.deletecol1(CInt(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString()))
+                    Me.Securities1TableAdapter.Fill(Me.DataSet1.securities1)
+                    calcallt1()
+                Else
+                    MsgBox("Please click update to update your stocks before you delete.", MsgBoxStyle.Information, "Information")
+                End If
 
             ElseIf e.ColumnIndex = 13 AndAlso e.RowIndex >= 0 Then
                 'add a row in securities1 table
@@ -248,9 +252,11 @@ Public Class shares1
         If e.ColumnIndex = 6 AndAlso e.RowIndex >= 0 Then
             datetime1.ShowDialog()
             DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = datetime1.DateTimePicker1.Value.Date
+            updated1 = False
         ElseIf e.ColumnIndex = 7 AndAlso e.RowIndex >= 0 Then
             datetime1.ShowDialog()
             DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = datetime1.DateTimePicker1.Value.Date
+            updated1 = False
         ElseIf e.ColumnIndex = 2 AndAlso e.RowIndex >= 0 Then
 
             ' Buy price, commission and buy date are read-only in the grid, so these dialogs are
@@ -260,6 +266,7 @@ Public Class shares1
                 If sharesbuy1.close1 = 0 Then
                     Exit Sub
                 End If
+                updated1 = False
 
                 DataGridView1.Rows(e.RowIndex).Cells(2).Value = sharesbuy1.TextBox1.Text
                 ' Commission per share is the dialog's commission divided by its quantity, rounded
@@ -278,6 +285,7 @@ Public Class shares1
                 If sharesbuy1.close1 = 0 Then
                     Exit Sub
                 End If
+                updated1 = False
 
                 DataGridView1.Rows(e.RowIndex).Cells(2).Value = sharesbuy1.TextBox1.Text
                 DataGridView1.Rows(e.RowIndex).Cells(3).Value = (Math.Round((Convert.ToDouble(sharesbuy1.TextBox2.Text) / Convert.ToDouble(sharesbuy1.TextBox3.Text)), 2)).ToString

@@ -35,6 +35,39 @@ Public Class StocksTests
         Return New calnevel.spv1().gettable1(q)
     End Function
 
+    ''' <summary>Runs act; a message box it opens is closed and its text returned, any other modal form goes to onModal.</summary>
+    Private Shared Function modals(ByVal act As Action, Optional ByVal onModal As Action(Of Form) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each g As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If Not (g.Modal AndAlso g.Visible) Then Continue For
+                                   Dim fi As FieldInfo = g.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                   If fi IsNot Nothing Then
+                                       seen.Add(CStr(fi.GetValue(g)))
+                                       g.Close()
+                                   ElseIf onModal IsNot Nothing Then
+                                       onModal(g)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ''' <summary>Runs one of shares1's grid handlers on a cell: CellClick (Delete, Split) or CellMouseClick (the dialogs).</summary>
+    Private Shared Sub cell(ByVal f As calnevel.shares1, ByVal handler As String, ByVal col As Integer, ByVal row As Integer)
+        Dim e As Object = If(handler = "DataGridView1_CellClick", New DataGridViewCellEventArgs(col, row),
+                             New DataGridViewCellMouseEventArgs(col, row, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+        GetType(calnevel.shares1).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f.DataGridView1, e})
+    End Sub
+
     <Fact>
     Public Sub SharesScreenSavesBoughtLotsAndDeletesOne()
         TestDb.Fresh()
@@ -54,6 +87,49 @@ Public Class StocksTests
         click.Invoke(f, New Object() {f.DataGridView1, New DataGridViewCellEventArgs(10, 0)})
         Assert.Equal("TATA STEEL LTD", sql1("select sec1 from securities1").Rows(0)(0))
         Assert.Equal(1, f.DataSet1.securities1.Select("sec1 is not null").Length)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SharesScreenDeleteKeepsUnsavedEdits()
+        TestDb.Fresh()
+        threelots()
+        Dim f As New calnevel.shares1
+        f.Show()
+        ' A typed Security not saved yet, then Delete on another row.
+        f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(1)
+        f.DataGridView1.BeginEdit(False)
+        f.DataGridView1.EditingControl.Text = "INFY"
+        f.DataGridView1.EndEdit()
+        Assert.Equal({"Please click update to update your stocks before you delete."}, modals(Sub() cell(f, "DataGridView1_CellClick", 10, 1)))
+        Assert.Equal("INFY", f.DataGridView1.Rows(0).Cells(1).Value)
+        Assert.Equal(3L, sql1("select count(*) from securities1").Rows(0)(0))
+        ' A buy price set through the buy dialog (1450, commission 20 on 10 shares) is unsaved too.
+        f.Button1.PerformClick()
+        modals(Sub() cell(f, "DataGridView1_CellMouseClick", 2, 0), Sub(d)
+                                                                      Dim b As calnevel.sharesbuy1 = CType(d, calnevel.sharesbuy1)
+                                                                      b.TextBox1.Text = "1450" : b.TextBox2.Text = "20" : b.TextBox3.Text = "10"
+                                                                      b.Button1.PerformClick()
+                                                                  End Sub)
+        Assert.Equal({"Please click update to update your stocks before you delete."}, modals(Sub() cell(f, "DataGridView1_CellClick", 10, 1)))
+        Assert.Equal(1450.0, CDbl(f.DataGridView1.Rows(0).Cells(2).Value))
+        Assert.Equal(3L, sql1("select count(*) from securities1").Rows(0)(0))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BuyDialogClosedWithoutUpdateChangesNothing()
+        TestDb.Fresh()
+        threelots()
+        Dim f As New calnevel.shares1
+        f.Show()
+        ' Values typed, then the window closed (Alt+F4 or the window manager) rather than Update.
+        modals(Sub() cell(f, "DataGridView1_CellMouseClick", 2, 0), Sub(d)
+                                                                      Dim b As calnevel.sharesbuy1 = CType(d, calnevel.sharesbuy1)
+                                                                      b.TextBox1.Text = "1" : b.TextBox2.Text = "x" : b.TextBox3.Text = ""
+                                                                      b.Close()
+                                                                  End Sub)
+        Assert.Equal(1400.0, CDbl(f.DataGridView1.Rows(0).Cells(2).Value))
         f.Close()
     End Sub
 
