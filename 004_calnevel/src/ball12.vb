@@ -236,8 +236,6 @@ Public Class ball12
             ' Column 4 is the read-only date column, set only through this picker dialog.
             If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 Then
                 datetime1.StartPosition = FormStartPosition.CenterScreen
-                datetime1.DialogResult = DialogResult.None ' Mono keeps the last opening's result
-                datetime1.Button1.DialogResult = DialogResult.OK
                 If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
                 DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = datetime1.DateTimePicker1.Value.Date
             End If

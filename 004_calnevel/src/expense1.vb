@@ -81,7 +81,7 @@ Public Class expense1
         ' the header.
         If e.ColumnIndex = 3 AndAlso e.RowIndex >= 0 Then
 
-            datetime1.ShowDialog()
+            If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
             DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = datetime1.DateTimePicker1.Value.Date
         End If
     End Sub

@@ -84,7 +84,7 @@ Public Class familyall1
             ' it. Taking .Date drops the time part.
             If e.ColumnIndex = 2 Then
                 datetime1.StartPosition = FormStartPosition.CenterScreen
-                datetime1.ShowDialog()
+                If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
                 DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = datetime1.DateTimePicker1.Value.Date
             End If
         Catch ex As Exception

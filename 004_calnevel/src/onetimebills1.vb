@@ -55,8 +55,6 @@ Public Class onetimebills1
         ' The date column is read-only in the grid, so dates change only through this dialog;
         ' .Date drops the time of day.
         If e.ColumnIndex = 2 AndAlso e.RowIndex >= 0 Then
-            datetime1.DialogResult = DialogResult.None ' Mono keeps the last opening's result
-            datetime1.Button1.DialogResult = DialogResult.OK
             If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
             DataGridView1.Rows(e.RowIndex).Cells(2).Value = datetime1.DateTimePicker1.Value.Date
         End If

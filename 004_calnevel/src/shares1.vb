@@ -250,11 +250,11 @@ Public Class shares1
 
     Private Sub DataGridView1_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
         If e.ColumnIndex = 6 AndAlso e.RowIndex >= 0 Then
-            datetime1.ShowDialog()
+            If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
             DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = datetime1.DateTimePicker1.Value.Date
             updated1 = False
         ElseIf e.ColumnIndex = 7 AndAlso e.RowIndex >= 0 Then
-            datetime1.ShowDialog()
+            If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
             DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = datetime1.DateTimePicker1.Value.Date
             updated1 = False
         ElseIf e.ColumnIndex = 2 AndAlso e.RowIndex >= 0 Then

@@ -94,7 +94,7 @@ Public Class temptr1
         ' picker dialog.
         If e.ColumnIndex = 6 AndAlso e.RowIndex >= 0 Then
 
-            datetime1.ShowDialog()
+            If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim d As Date = datetime1.DateTimePicker1.Value
             ' A future date is reset to today and the row gets today's date instead.
             If d.Date > Now.Date Then

@@ -223,8 +223,6 @@ Public Class transall1
     Private Sub DataGridView1_CellMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
         ' Column 6 is the date; RowIndex -1 is the header row.
         If e.ColumnIndex = 6 AndAlso e.RowIndex >= 0 Then
-            datetime1.DialogResult = DialogResult.None ' Mono keeps the last opening's result
-            datetime1.Button1.DialogResult = DialogResult.OK
             If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim a = datetime1.DateTimePicker1.Value
             ' Future dates are replaced with today.
