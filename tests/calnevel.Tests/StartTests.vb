@@ -63,6 +63,14 @@ Public Class StartTests
         Return Scalar(S.Test12ConnectionString, sql)
     End Function
 
+    Private Sub Run12(sql As String)
+        Using con As New SqlCeConnection With {.ConnectionString = S.Test12ConnectionString}
+            con.Open()
+            Dim cmd As New SqlCeCommand With {.Connection = con, .CommandText = sql}
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
     ' An account and a transaction written the way the importers write them.
     Private Shared Sub AddAccountAndTransaction(account As String, payee As String)
         Dim c As New calnevel.Class1
@@ -183,11 +191,7 @@ Public Class StartTests
     Public Sub LogInFailsWhenARowOfTheProfileCannotBeCopied()
         TestDb.Fresh()
         NewProfile("anna")
-        Using con As New SqlCeConnection With {.ConnectionString = S.Test12ConnectionString}
-            con.Open()
-            Dim cmd As New SqlCeCommand With {.Connection = con, .CommandText = "insert into category1(category,budget,profile) values('Gifts',0,'anna'),('Gifts',5,'anna')"}
-            cmd.ExecuteNonQuery()
-        End Using
+        Run12("insert into category1(category,budget,profile) values('Gifts',0,'anna'),('Gifts',5,'anna')")
         Assert.ThrowsAny(Of Exception)(Function() New calnevel.profilesform1().login1("anna", "pw"))
     End Sub
 
@@ -294,11 +298,7 @@ Public Class StartTests
     Public Sub AFailedProfileSaveKeepsTheSessionOpen()
         TestDb.Fresh()
         NewProfile("anna")
-        Using con As New SqlCeConnection With {.ConnectionString = S.Test12ConnectionString}
-            con.Open()
-            Dim cmd As New SqlCeCommand With {.Connection = con, .CommandText = "drop table tax"}
-            cmd.ExecuteNonQuery()
-        End Using
+        Run12("drop table tax")
         Dim m As New calnevel.MDIParent1
         Dim a As New Answers(DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.OK, DialogResult.Cancel)
         m.GetType().GetMethod("ShowNewForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, {m, EventArgs.Empty})
