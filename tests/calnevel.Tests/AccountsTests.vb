@@ -10,7 +10,7 @@ Public Class AccountsTests
 
     ' Runs act; every modal window that opens meanwhile (message box or dialog) is handed to onModal,
     ' which answers it. Returns the texts of the windows answered.
-    Private Shared Function WithModal(ByVal act As Action, ByVal onModal As Action(Of Form)) As List(Of String)
+    Friend Shared Function WithModal(ByVal act As Action, ByVal onModal As Action(Of Form)) As List(Of String)
         Dim seen As New List(Of String)
         Dim busy As Boolean = False
         Dim t As New Timer With {.Interval = 100}

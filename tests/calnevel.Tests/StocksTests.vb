@@ -35,32 +35,6 @@ Public Class StocksTests
         Return New calnevel.spv1().gettable1(q)
     End Function
 
-    ''' <summary>Runs act; a message box it opens is closed and its text returned, any other modal form goes to onModal.</summary>
-    Private Shared Function modals(ByVal act As Action, Optional ByVal onModal As Action(Of Form) = Nothing) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each g As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If Not (g.Modal AndAlso g.Visible) Then Continue For
-                                   Dim fi As FieldInfo = g.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                   If fi IsNot Nothing Then
-                                       seen.Add(CStr(fi.GetValue(g)))
-                                       g.Close()
-                                   ElseIf onModal IsNot Nothing Then
-                                       onModal(g)
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        Return seen
-    End Function
-
     ''' <summary>Runs one of shares1's grid handlers on a cell: CellClick (Delete, Split) or CellMouseClick (the dialogs).</summary>
     Private Shared Sub cell(ByVal f As calnevel.shares1, ByVal handler As String, ByVal col As Integer, ByVal row As Integer)
         Dim e As Object = If(handler = "DataGridView1_CellClick", New DataGridViewCellEventArgs(col, row),
@@ -101,17 +75,17 @@ Public Class StocksTests
         f.DataGridView1.BeginEdit(False)
         f.DataGridView1.EditingControl.Text = "INFY"
         f.DataGridView1.EndEdit()
-        Assert.Equal({"Please click update to update your stocks before you delete."}, modals(Sub() cell(f, "DataGridView1_CellClick", 10, 1)))
+        Assert.Equal({"Please click update to update your stocks before you delete."}, AccountsTests.WithModal(Sub() cell(f, "DataGridView1_CellClick", 10, 1), Sub(d) d.Close()))
         Assert.Equal("INFY", f.DataGridView1.Rows(0).Cells(1).Value)
         Assert.Equal(3L, sql1("select count(*) from securities1").Rows(0)(0))
         ' A buy price set through the buy dialog (1450, commission 20 on 10 shares) is unsaved too.
         f.Button1.PerformClick()
-        modals(Sub() cell(f, "DataGridView1_CellMouseClick", 2, 0), Sub(d)
-                                                                      Dim b As calnevel.sharesbuy1 = CType(d, calnevel.sharesbuy1)
-                                                                      b.TextBox1.Text = "1450" : b.TextBox2.Text = "20" : b.TextBox3.Text = "10"
-                                                                      b.Button1.PerformClick()
-                                                                  End Sub)
-        Assert.Equal({"Please click update to update your stocks before you delete."}, modals(Sub() cell(f, "DataGridView1_CellClick", 10, 1)))
+        AccountsTests.WithModal(Sub() cell(f, "DataGridView1_CellMouseClick", 2, 0), Sub(d)
+                                                                                       Dim b As calnevel.sharesbuy1 = CType(d, calnevel.sharesbuy1)
+                                                                                       b.TextBox1.Text = "1450" : b.TextBox2.Text = "20" : b.TextBox3.Text = "10"
+                                                                                       b.Button1.PerformClick()
+                                                                                   End Sub)
+        Assert.Equal({"Please click update to update your stocks before you delete."}, AccountsTests.WithModal(Sub() cell(f, "DataGridView1_CellClick", 10, 1), Sub(d) d.Close()))
         Assert.Equal(1450.0, CDbl(f.DataGridView1.Rows(0).Cells(2).Value))
         Assert.Equal(3L, sql1("select count(*) from securities1").Rows(0)(0))
         f.Close()
@@ -124,11 +98,11 @@ Public Class StocksTests
         Dim f As New calnevel.shares1
         f.Show()
         ' Values typed, then the window closed (Alt+F4 or the window manager) rather than Update.
-        modals(Sub() cell(f, "DataGridView1_CellMouseClick", 2, 0), Sub(d)
-                                                                      Dim b As calnevel.sharesbuy1 = CType(d, calnevel.sharesbuy1)
-                                                                      b.TextBox1.Text = "1" : b.TextBox2.Text = "x" : b.TextBox3.Text = ""
-                                                                      b.Close()
-                                                                  End Sub)
+        AccountsTests.WithModal(Sub() cell(f, "DataGridView1_CellMouseClick", 2, 0), Sub(d)
+                                                                                       Dim b As calnevel.sharesbuy1 = CType(d, calnevel.sharesbuy1)
+                                                                                       b.TextBox1.Text = "1" : b.TextBox2.Text = "x" : b.TextBox3.Text = ""
+                                                                                       b.Close()
+                                                                                   End Sub)
         Assert.Equal(1400.0, CDbl(f.DataGridView1.Rows(0).Cells(2).Value))
         f.Close()
     End Sub

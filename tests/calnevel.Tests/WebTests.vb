@@ -126,13 +126,22 @@ Public Class WebTests
     End Function
 
     <Fact>
-    Public Sub SbiWebImportWritesEveryRowOfTheStatementTable()
+    Public Sub SbiImportsTakeEveryRowOfTheStatementTable()
+        Const statement1 As String = "Statement^x~Date^Description^Ref^Debit^Credit^Balance~05/03/2024<BR>^ATM WDL^x^500^0^1500~06/03/2024<BR>^SALARY^x^0^2,000.00^3,500.00~"
         TestDb.Fresh()
         AddAccount("SBI savings", "State Bank of India", "Yes", "me")
-        Dim s As calnevel.sbi3 = Importer(Of calnevel.sbi3)()
-        s.accounts = "SBI savings"
-        s.insert1("Statement^x~Date^Description^Ref^Debit^Credit^Balance~05/03/2024<BR>^ATM WDL^x^500^0^1500~06/03/2024<BR>^SALARY^x^0^2,000.00^3,500.00~")
+        ' The web import (sbi3) writes tr1.
+        Dim s3 As calnevel.sbi3 = Importer(Of calnevel.sbi3)()
+        s3.accounts = "SBI savings"
+        s3.insert1(statement1)
         Assert.Equal("ATM WDL|0;SALARY|2000", T11("select group_concat(payee||'|'||printf('%g',credit1), ';') from (select * from tr1 order by id)"))
+        Assert.Equal(3500.0, T11("select balance from tbalances1"))
+        ' The automatic import (sbi2) stages temptr12.
+        Sql("update tbalances1 set balance=0")
+        Dim s2 As calnevel.sbi2 = Importer(Of calnevel.sbi2)()
+        s2.accounts = "SBI savings" : s2.id1 = 1
+        s2.insert1(statement1)
+        Assert.Equal("ATM WDL|0;SALARY|2000", T11("select group_concat(payee||'|'||printf('%g',credit1), ';') from temptr12"))
         Assert.Equal(3500.0, T11("select balance from tbalances1"))
     End Sub
 
@@ -249,17 +258,6 @@ Public Class WebTests
         o.accounts = "Visa" : o.id1 = 1
         o.insert1("Date^Description^Type^Amount~<A href=""#"">+</A>03/05/2024^<A href=""#"">PAYMENT</A>^x^1,042.10~")
         Assert.Equal(1042.1, T11("select amount from temptr12"))
-    End Sub
-
-    <Fact>
-    Public Sub SbiAutomaticImportStagesEveryRowOfTheStatementTable()
-        TestDb.Fresh()
-        AddAccount("SBI savings", "State Bank of India", "Yes", "me")
-        Dim s As calnevel.sbi2 = Importer(Of calnevel.sbi2)()
-        s.accounts = "SBI savings" : s.id1 = 1
-        s.insert1("Statement^x~Date^Description^Ref^Debit^Credit^Balance~05/03/2024<BR>^ATM WDL^x^500^0^1500~06/03/2024<BR>^SALARY^x^0^2,000.00^3,500.00~")
-        Assert.Equal("ATM WDL|0;SALARY|2000", T11("select group_concat(payee||'|'||printf('%g',credit1), ';') from temptr12"))
-        Assert.Equal(3500.0, T11("select balance from tbalances1"))
     End Sub
 
     <Fact>
