@@ -65,7 +65,7 @@ Public Class Axis12
         insert1(axis1.parseTable(27))
         Dim rt As New importrules1
         rt.updateall()
-        Dim db As New Class1
+        Dim db As New database1
         Dim str1 As String
         ' Clearing must stay after rt.updateall(), the last step that sees the staged rows.
         str1 = "Delete from temptr12"

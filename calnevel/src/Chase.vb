@@ -53,7 +53,7 @@ Public Class Chase
         ' leave the rules nothing to work on.
         Dim ir1 As New importrules1()
         ir1.updateall()
-        Dim cl1 As New Class1()
+        Dim cl1 As New database1()
         Dim strsql1 As String = "Delete from temptr12"
         cl1.insertdata1(strsql1)
         If error1 IsNot Nothing Then Throw error1

@@ -44,7 +44,7 @@ Public Class WF
         End Try
         Dim ir1 As New importrules1()
         ir1.updateall()
-        Dim cl1 As New Class1()
+        Dim cl1 As New database1()
         cl1.insertdata1("Delete from temptr12")
     End Sub
 

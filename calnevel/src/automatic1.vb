@@ -51,7 +51,7 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.PictureBox1.Visible = True
 
 
-        Dim c11 As New Class1
+        Dim c11 As New database1
         If c11.checkaccounts() > 0 Then
             
         Else

@@ -68,7 +68,7 @@ Public Class boa1
 
         i1.updateall()
 
-        Dim classobj1 As New Class1
+        Dim classobj1 As New database1
         Dim str1 As String = "Delete from temptr12"
 
 

@@ -70,7 +70,7 @@ Public Class date1
     Public Sub calc1(ByVal dt1 As Date, ByVal dt2 As Date)
         ' calctotal1 must run first because the % Expense query embeds the tdebit1 it sets.
         calctotal1(dt1, dt2)
-        Dim cls1 As New Class1
+        Dim cls1 As New database1
         Dim dr1 As Integer = DateDiff(DateInterval.Day, dt1, dt2)
         Dim dd As Decimal
         dd = dr1 / 30
@@ -405,7 +405,7 @@ Public Class date1
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        Dim cls1 As New Class1
+        Dim cls1 As New database1
         If cls1.checkaccounts > 0 Then
         Else
             MsgBox("Please add accounts.", MsgBoxStyle.Information, "Information")

@@ -4,11 +4,11 @@
 Public Class defaultcategories1
 
     ''' <summary>
-    ''' Empties category1 (Class31.adddefault1) and inserts the 20 defaults again, so they are the
+    ''' Empties category1 (categorydefaults1.adddefault1) and inserts the 20 defaults again, so they are the
     ''' first 20 rows that categoryb1 locks.
     ''' </summary>
     Public Sub resetcategories1()
-        Dim c1 As New Class31
+        Dim c1 As New categorydefaults1
         c1.adddefault1()
         c1.adddefaultcategories()
     End Sub

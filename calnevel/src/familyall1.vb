@@ -62,7 +62,7 @@ Public Class familyall1
             ' Column 4 is the Delete button. The row is matched by name, relationship and birth
             ' date, not by id. Row -1 is the header and the new-row line has no id.
             If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 AndAlso DataGridView1.Rows(e.RowIndex).Cells(3).Value IsNot Nothing Then
-                Dim fam01 As New Class1
+                Dim fam01 As New database1
                 fam01.deletefam1(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString, DataGridView1.Rows(e.RowIndex).Cells(1).Value.ToString, Convert.ToDateTime(DataGridView1.Rows(e.RowIndex).Cells(2).Value))
                 ' ClearBeforeFill is set, so the refill discards any unsaved grid edits.
                 Me.Tblfam1TableAdapter.Fill(Me.DataSet1.tblfam1)

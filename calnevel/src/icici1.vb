@@ -71,7 +71,7 @@ Public Class icici1
         ' Otherwise they are lost.
         Dim a1 As New importrules1
         a1.updateall()
-        Dim ao1 As New Class1
+        Dim ao1 As New database1
         Dim st11 As String
         st11 = "Delete from temptr12"
         ao1.insertdata1(st11)

@@ -49,7 +49,7 @@ Public Class sbi2
         ' empties temptr12 only afterwards; a failure in insert1 is then thrown to the caller.
         Dim ir1 As New importrules1
         ir1.updateall()
-        Dim c1 As New Class1
+        Dim c1 As New database1
         Dim cmdtxt1 As String
         cmdtxt1 = "Delete from temptr12"
         c1.insertdata1(cmdtxt1)

@@ -52,7 +52,7 @@ Public Class ofxmall1
         ir1.updateall()
         Dim cb1 As New calcallbal1
         cb1.updateaccts()
-        Dim c1 As New Class1
+        Dim c1 As New database1
         c1.insertdata1("Delete from temptr12")
         Return cnt1 & " transactions imported into " & account1 & "."
     End Function
@@ -74,7 +74,7 @@ Public Class ofxmall1
         If pt3 = -1 Then pt3 = content.IndexOf("<ACCTTYPE>", pt2)
         If pt3 = -1 Then Return invalid1
 
-        Dim c1 As New Class1
+        Dim c1 As New database1
         c1.insertdata1("Delete from temptr12")
         Using con1 As New SqlCeConnection
             con1.ConnectionString = My.Settings.Test11ConnectionString

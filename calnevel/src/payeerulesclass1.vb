@@ -9,7 +9,7 @@ Public Class payeerulesclass1
             cmd2.CommandText = "Select payee,renameto from tblprules1"
             Dim dr As SqlCeDataReader
             dr = cmd2.ExecuteReader
-            Dim obj As New Class1
+            Dim obj As New database1
             Dim str As String
             While dr.Read
                 ' Every tr1 payee containing the rule text becomes renameto, so rule AMZ to Amazon

@@ -52,7 +52,7 @@ Public Class profilesform1
         Finally
             pa.closecon1()
         End Try
-        Dim c31 As New Class31
+        Dim c31 As New categorydefaults1
         c31.adddefaultcategories()
         My.Settings.Save()
         Return ""

@@ -71,7 +71,7 @@ Public Class proj1
         End If
 
 
-        Dim sc1 As New Class1
+        Dim sc1 As New database1
         sc1.loaddgview1(DataGridView1, sql)
 
     End Sub
@@ -90,7 +90,7 @@ Public Class proj1
             sql = "SELECT payee as Vendor, date as Date, amount as [Estimated Expense], credit1 as [Estimated Credit] FROM tr11 WHERE (date BETWEEN '" & DateTimePicker1.Value.Date & "' AND '" & DateTimePicker2.Value.Date & "') AND (payee LIKE '%" & TextBox2.Text.Replace("'", "''") & "%')"
         End If
 
-        Dim sc1 As New Class1
+        Dim sc1 As New database1
         sc1.loaddgview1(DataGridView1, sql)
     End Sub
 
@@ -107,7 +107,7 @@ Public Class proj1
             sql = "SELECT Round(SUM(amount),2) AS Expense, Round(SUM(credit1),2) AS Credit FROM tr11 WHERE (date BETWEEN '" & DateTimePicker1.Value.Date & "' AND '" & DateTimePicker2.Value.Date & "') AND (payee LIKE '%" & TextBox2.Text.Replace("'", "''") & "%')"
         End If
 
-        Dim sc1 As New Class1
+        Dim sc1 As New database1
         sc1.loaddgview1(DataGridView1, sql)
     End Sub
 

@@ -16,7 +16,7 @@ Public Class qifmall1
         ' A QIF file starts with its !Type: header.
         If Not My.Computer.FileSystem.ReadAllText(file1).TrimStart().StartsWith("!Type:") Then Return invalid1
 
-        Dim c1 As New Class1
+        Dim c1 As New database1
         c1.insertdata1("Delete from temptr12")
         Dim b1 As New bulkofxall1
         Try

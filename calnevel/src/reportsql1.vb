@@ -33,7 +33,7 @@ Public Class reportsql1
             For i As Integer = 0 To values.Length - 1
                 com.Parameters.AddWithValue("@p" & i, values(i))
             Next
-            t = Class1.readtable1(com)
+            t = database1.readtable1(com)
             con.Close()
         End Using
         Return t

@@ -6,7 +6,7 @@ Public Class setupf1
     Sub reset1()
         Dim d1 As New defaultcategories1
         d1.resetcategories1()
-        Dim c3 As New Class3
+        Dim c3 As New defaultrules1
         c3.install1()
     End Sub
 

@@ -45,7 +45,7 @@ Public Class spv1
     ''' <summary>The rows of a query on Test11 (values as @p0, @p1, ...).</summary>
     Public Function gettable1(ByVal sql1 As String, ByVal ParamArray values() As Object) As DataTable
         Using con1 As SqlCeConnection = open1()
-            Return Class1.readtable1(command1(con1, sql1, values))
+            Return database1.readtable1(command1(con1, sql1, values))
         End Using
     End Function
 

@@ -48,7 +48,7 @@ Public Class statementsall1
         Using con1 As New SqlCeConnection
             con1.ConnectionString = My.Settings.Test11ConnectionString
             con1.Open()
-            tbl1 = Class1.readtable1(newcommand1(con1, "Select id, date as [Date], payee as Vendor, category as Category, amount as Expense, credit1 as Credit from tr1 where accounts1=@accounts1 and date >= @dt1 and date < @dt2 order by date, id"))
+            tbl1 = database1.readtable1(newcommand1(con1, "Select id, date as [Date], payee as Vendor, category as Category, amount as Expense, credit1 as Credit from tr1 where accounts1=@accounts1 and date >= @dt1 and date < @dt2 order by date, id"))
             Dim dr1 As SqlCeDataReader = newcommand1(con1, "Select balance, date1 from tbalances1 where name1=@accounts1").ExecuteReader
             While dr1.Read
                 balance1 = "Account balance: " & dr1.GetValue(0).ToString & " (last updated " & Convert.ToDateTime(dr1.GetValue(1)).ToShortDateString & ")"

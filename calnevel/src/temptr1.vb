@@ -68,7 +68,7 @@ Public Class temptr1
         Try
             ' temptr1 is emptied before it is filled, so the grid always opens with no rows.
             Dim aaa As String = "Delete from temptr1"
-            Dim ccc As Class1 = New Class1
+            Dim ccc As database1 = New database1
             ccc.insertdata1(aaa)
 
 
@@ -150,7 +150,7 @@ Public Class temptr1
         ' fitid numbering starts one past getidcnt1 and goes up per row. For example, 10 gives 11,
         ' 12, 13.
         Dim k As Integer = rr1.getidcnt1() + 1
-        Dim dd As Class1 = New Class1
+        Dim dd As database1 = New database1
         ' temptr12 is cleared first so that updateall sees only this batch.
         dd.insertdata1(aa)
 
@@ -183,7 +183,7 @@ Public Class temptr1
 
         End If
         Try
-            Dim dd As Class1 = New Class1
+            Dim dd As database1 = New database1
             Dim ss As String = "Insert into tempvendor1(vendor1) values('" + TextBox1.Text.Replace("'", "''") + "')"
             dd.insertdata1(ss)
             ' The refill is needed for the Vendor combo column to offer the new name.
@@ -215,7 +215,7 @@ Public Class temptr1
 
             Dim cmd1 As SqlCeCommand = New SqlCeCommand()
             cmd1.Connection = conn1
-            Dim cc As Class1 = New Class1
+            Dim cc As database1 = New database1
             Dim aaa As String
 
             Dim reader1 As SqlCeDataReader = cmd.ExecuteReader()
@@ -244,7 +244,7 @@ Public Class temptr1
                 Exit Sub
             End If
             Try
-                Dim dd As Class1 = New Class1
+                Dim dd As database1 = New database1
                 Dim ss As String = "Insert into tempvendor1(vendor1) values('" + TextBox1.Text.Replace("'", "''") + "')"
                 dd.insertdata1(ss)
                 Me.Tempvendor1TableAdapter.Fill(Me.DataSet1.tempvendor1)

@@ -51,7 +51,7 @@ Public Class transall1
             ' Column indexes follow the order of Columns.AddRange in the designer; 12 is the
             ' Delete button and 0 the hidden id.
             If e.ColumnIndex = 12 AndAlso e.RowIndex >= 0 Then
-                Dim cls1 = New Class1
+                Dim cls1 = New database1
                 ' Edits to other rows are saved first, as on closing, because the refill below
                 ' (ClearBeforeFill is True) would drop them.
                 Tr1TableAdapter.Update(DataSet1.tr1)

@@ -22,7 +22,7 @@ Public Class transcal1
             cmd1.CommandText = "Select date as [Date], payee as Vendor, accounts1 as Account, category as Category, amount as Expense, credit1 as Credit from tr1 where date >= @dt1 and date < @dt2 order by date, id"
             cmd1.Parameters.AddWithValue("@dt1", month1)
             cmd1.Parameters.AddWithValue("@dt2", month1.AddMonths(1))
-            tbl1 = Class1.readtable1(cmd1)
+            tbl1 = database1.readtable1(cmd1)
             con1.Close()
         End Using
         DataGridView1.DataSource = tbl1

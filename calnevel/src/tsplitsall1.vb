@@ -34,7 +34,7 @@ Public Class tsplitsall1
             Dim cmd1 As SqlCeCommand = newcommand1(con1, "Select id, date as [Date], payee as Vendor, accounts1 as Account, category as Category, amount as Expense from tr1 where date >= @dt1 and date < @dt2 and amount > 0 and (credit1 = 0 or credit1 is null) order by date, id")
             cmd1.Parameters.AddWithValue("@dt1", DateTimePicker1.Value.Date)
             cmd1.Parameters.AddWithValue("@dt2", DateTimePicker2.Value.Date.AddDays(1))
-            tbl1 = Class1.readtable1(cmd1)
+            tbl1 = database1.readtable1(cmd1)
             Dim vendor1 As String = ComboBox1.Text
             ComboBox1.Items.Clear()
             Dim dr1 As SqlCeDataReader = newcommand1(con1, "Select distinct payee from tr1 order by payee").ExecuteReader

@@ -27,7 +27,7 @@ Public Class viewetr1
     Sub showreport1(ByVal report1 As String)
         Dim rep1 As New expenser1
         rep1.loadreports(report1)
-        Dim obj1 As New Class1
+        Dim obj1 As New database1
         obj1.loaddgview1(DataGridView1, "Select name1 as Report,payee as Vendor,category as Category,date as Date,amount as Expense,credit1 as Credit from temptblerep1 order by date")
         Using cn As New SqlCeConnection
             cn.ConnectionString = My.Settings.Test11ConnectionString

@@ -64,7 +64,7 @@ Public Class AccountsTests
     End Function
 
     Private Shared Sub Run(ByVal sql As String)
-        Dim c As New Class1
+        Dim c As New database1
         c.insertdata1(sql)
     End Sub
 

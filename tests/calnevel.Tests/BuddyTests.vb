@@ -41,12 +41,12 @@ Public Class BuddyTests
     End Sub
 
     Private Shared Sub Sql(ByVal text As String)
-        Call New Class1().insertdata1(text)
+        Call New database1().insertdata1(text)
     End Sub
 
     Private Shared Function Query(ByVal text As String) As DataTable
         Dim g As New DataGridView
-        Call New Class1().loaddgview1(g, text)
+        Call New database1().loaddgview1(g, text)
         Return CType(g.DataSource, DataTable)
     End Function
 

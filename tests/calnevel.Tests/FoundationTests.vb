@@ -3,7 +3,7 @@ Public Class FoundationTests
     <Fact>
     Public Sub Class1RunsStatementsAndCountsAccounts()
         TestDb.Fresh()
-        Dim c As New calnevel.Class1
+        Dim c As New calnevel.database1
         Assert.Equal(0, c.checkaccounts())
         c.insertdata1("insert into tbalances1(name1,balance,date1) values('Cash','100','1/1/2024')")
         Assert.Equal(1, c.checkaccounts())
@@ -33,7 +33,7 @@ Public Class FoundationTests
     <Fact>
     Public Sub DatesWrittenAsTextCompareAsDatesBothWays()
         TestDb.Fresh()
-        Dim c As New calnevel.Class1
+        Dim c As New calnevel.database1
         ' 10/2 sorts before 9/30 as text; as dates it is later.
         c.insertdata1("insert into tr1(payee,accounts1,date,amount,credit1) values('a','Cash','9/30/2024','5','0')")
         c.insertdata1("insert into tr1(payee,accounts1,date,amount,credit1) values('b','Cash','10/2/2024','7','0')")

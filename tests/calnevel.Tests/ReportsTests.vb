@@ -7,7 +7,7 @@ Public Class ReportsTests
 
     Private Shared Sub Fixture()
         TestDb.Fresh()
-        Dim c As New calnevel.Class1
+        Dim c As New calnevel.database1
         c.insertdata1("insert into tbalances1(name1,balance,date1) values('Cash',500,'1/1/2024')")
         c.insertdata1("insert into tax(taxp1,short1) values('Section 80C','Deductions')")
         c.insertdata1("insert into essentials1(payee,category) values('Cafe','Non Essential')")
@@ -29,7 +29,7 @@ Public Class ReportsTests
 
     ''' <summary>Salary 1000 on 31 Jan, 29 Feb and 31 Mar 2024 and a 300 vacation on 15 Jun 2024.</summary>
     Private Shared Sub Plan()
-        Dim c As New calnevel.Class1
+        Dim c As New calnevel.database1
         c.insertdata1("insert into tblfam1(name,relationship,bdate1) values('Ann','Self','1/1/1980')")
         Dim s As New calnevel.insertsalaryall1
         s.Show()

@@ -8,7 +8,7 @@ Imports System.Reflection
 Public Class RulesTests
 
     Private Shared Sub sql(ByVal text As String)
-        Dim c As New calnevel.Class1
+        Dim c As New calnevel.database1
         c.insertdata1(text)
     End Sub
 
@@ -276,7 +276,7 @@ Public Class RulesTests
     Public Sub ResetRules_ReplacesTheContainsRulesWithTheDefaults()
         TestDb.Fresh()
         sql("insert into trules1(payee,category) values('MY GYM','Healthcare')")
-        Dim c As New calnevel.Class3
+        Dim c As New calnevel.defaultrules1
         c.install1()
         c.install1()
         Dim r = rows("select payee,category from trules1 order by id")

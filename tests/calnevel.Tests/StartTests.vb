@@ -73,7 +73,7 @@ Public Class StartTests
 
     ' An account and a transaction written the way the importers write them.
     Private Shared Sub AddAccountAndTransaction(account As String, payee As String)
-        Dim c As New calnevel.Class1
+        Dim c As New calnevel.database1
         c.insertdata1("insert into tbalances1(name1,acctid,type1,balance,date1) values('" & account & "','1','Savings','100','1/1/2024')")
         c.insertdata1("insert into tr1(payee,date,amount,credit1,accounts1,fitid) values('" & payee & "','3/5/2024','12.5','0','" & account & "','1')")
     End Sub
@@ -132,7 +132,7 @@ Public Class StartTests
         Dim b As New calnevel.backupall1
         Dim zip As String = Path.Combine(dir, "backup.zip")
         b.backup1(zip)
-        Dim c As New calnevel.Class1
+        Dim c As New calnevel.database1
         c.insertdata1("delete from tr1")
         c.insertdata1("delete from tbalances1")
         Assert.Equal(1L, T12("select count(*) from tblprofilesall1"))
@@ -229,7 +229,7 @@ Public Class StartTests
         TestDb.Fresh()
         NewProfile("anna")
         AddAccountAndTransaction("Cash", "Grocer")
-        Dim c As New calnevel.Class1
+        Dim c As New calnevel.database1
         For Each sql As String In {
             "insert into tr11(payee,date,amount,credit1,description,category,essentials1,link) values('Plan','1/1/2025','5','0','d','Misc','e','son-school')",
             "insert into rules1(payee,category) values('Grocer','Grocery')",

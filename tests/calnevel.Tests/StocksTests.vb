@@ -13,7 +13,7 @@ Public Class StocksTests
         "500325,RELIANCE INDUSTRIES LTD.,A ,Q,2940.00,2960.00,2930.00,2950.00,2951.00,2935.00,800,10000,29500000.00," & vbCrLf
 
     Private Shared Sub lot(ByVal sec1 As String, ByVal buy1 As Double, ByVal bcom1 As Double, ByVal qty As Integer, ByVal buydate1 As String, ByVal sale1 As Object, ByVal scom1 As Object, ByVal saledate1 As Object)
-        Dim c As New calnevel.Class1
+        Dim c As New calnevel.database1
         c.insertdata1("insert into securities1(sec1,buy1,bcom1,sale1,scom1,buydate1,saledate1,qty,comments) values('" & sec1 & "'," & buy1 & "," & bcom1 & "," &
                       If(sale1, "NULL") & "," & If(scom1, "NULL") & "," & buydate1 & "," & If(saledate1, "NULL") & "," & qty & ",'BSE')")
     End Sub

@@ -76,7 +76,7 @@ Public Class WebTests
     End Function
 
     Private Shared Sub Sql(ByVal text As String)
-        Dim c As New calnevel.Class1
+        Dim c As New calnevel.database1
         c.insertdata1(text)
     End Sub
 

@@ -4,7 +4,7 @@ Imports System.Data.SqlServerCe
 ''' that importrules1.updatetempall1 applies in id order, the first match winning, so the more
 ''' specific texts come first.
 ''' </summary>
-Public Class Class3
+Public Class defaultrules1
     Private defaults1 As String(,) = { _
         {"RESTAURANT", "Dining Out"}, {"CAFE", "Dining Out"}, {"PIZZA", "Dining Out"}, _
         {"AUTOMOBILE", "Automobile"}, {"CAR SERVICE", "Automobile"}, _

@@ -168,7 +168,7 @@ Partial Public Class MDIParent1
 
     Private Sub AddTransactionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddTransactionsToolStripMenuItem.Click
 
-        Dim balla As New Class1
+        Dim balla As New database1
         ' Transactions need at least one account. Without one, the accounts window is shown first.
         If (balla.checkaccounts > 0) Then
 
@@ -283,7 +283,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub OFXFormatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OFXFormatToolStripMenuItem.Click
-        Dim ball As New Class1
+        Dim ball As New database1
         ' Importing a statement needs at least one account, the same rule as adding transactions.
         If (ball.checkaccounts > 0) Then
             Try

@@ -10,8 +10,8 @@ Partial Public Class MDIParent1
     ''' is closed, and the accounts window is opened instead so the user can add one.
     ''' </summary>
     Private Sub QIFFormatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QIFFormatToolStripMenuItem.Click
-        Dim else1 As Class1
-        else1 = New Class1
+        Dim else1 As database1
+        else1 = New database1
         If else1.checkaccounts > 0 Then
             Try
                 ' Each opener follows the same pattern: close any open copy, ignore errors from

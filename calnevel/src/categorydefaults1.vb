@@ -1,5 +1,5 @@
 Imports System.Data.SqlServerCe
-Partial Public Class Class31
+Partial Public Class categorydefaults1
 
 
 

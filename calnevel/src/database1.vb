@@ -4,7 +4,7 @@ Imports System.Data.SqlServerCe
 ''' Data helper over the working database (Test11): counts accounts, runs a statement, binds a
 ''' query to a grid and deletes single rows for the screens that list them.
 ''' </summary>
-Public Class Class1
+Public Class database1
 
     Public Function checkaccounts() As Integer
         Using con As New SqlCeConnection()

@@ -93,7 +93,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub ExcelOrCSVFormatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcelOrCSVFormatToolStripMenuItem.Click
-        Dim c As New Class1
+        Dim c As New database1
         If c.checkaccounts > 0 Then
 
         Else
@@ -299,7 +299,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MicrosoftMoneyExportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MicrosoftMoneyExportToolStripMenuItem.Click
-        Dim c As New Class1
+        Dim c As New database1
         If c.checkaccounts > 0 Then
             Try
                 moneyimportall1.Close()
