@@ -1,7 +1,4 @@
-Imports System
 Imports System.IO
-Imports Microsoft.Win32
-Imports System.Security.Permissions
 Public Class Form1
     Public wc1 As System.Net.WebClient
     Private Sub button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button1.Click
@@ -9,11 +6,11 @@ Public Class Form1
         Try
             updateall1()
         Catch ex As Exception
-            MsgBox("Error." + vbCrLf + ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Error." + vbCrLf + ex.Message, MsgBoxStyle.Information, "Information")
         End Try
         Me.Cursor = Cursors.Default
     End Sub
-    Public Function getwindow() As Boolean
+    Public Function appwindowclosed() As Boolean
         Dim p As System.Diagnostics.Process
         Dim procs() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcesses
         For Each p In procs
@@ -26,21 +23,21 @@ Public Class Form1
         Return True
     End Function
     Sub updateall1()
-        Dim str1 As String = System.IO.Path.GetTempFileName()
-        wc1.DownloadFile(My.Settings.updatesite1 & "version2.txt", str1)
+        Dim versionfile1 As String = System.IO.Path.GetTempFileName()
+        wc1.DownloadFile(My.Settings.updatesite1 & "version2.txt", versionfile1)
         Dim verinfo1() As String
-        verinfo1 = System.IO.File.ReadAllLines(str1)
+        verinfo1 = System.IO.File.ReadAllLines(versionfile1)
         If Convert.ToDouble(verinfo1(0)) <= My.Settings.curver1 Then
             MsgBox("No update available.Please check again later.", MsgBoxStyle.Information, "Information")
         Else
-            If getwindow() = False Then
+            If appwindowclosed() = False Then
                 MsgBox("Please close SolteVik and then try again", MsgBoxStyle.Information, "Information")
                 label1.Visible = True
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
             label1.Visible = False
-            If File.ReadAllText(str1).Contains("sdf") Then
+            If File.ReadAllText(versionfile1).Contains("sdf") Then
                 If MsgBox("Since this is a new upgrade, your current data files will be lost. Press yes to continue.", MsgBoxStyle.YesNo, "Alert") = MsgBoxResult.No Then
                     Exit Sub
                 End If
@@ -58,7 +55,7 @@ Public Class Form1
                     End While
                     download1.GetAwaiter().GetResult()
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString, MsgBoxStyle.OkOnly, Nothing)
+                    MsgBox(ex.Message, MsgBoxStyle.OkOnly, Nothing)
                     Exit Sub
                 End Try
             Next
@@ -69,7 +66,7 @@ Public Class Form1
                     System.IO.File.Copy(strtempfilepath, pathinsidefolder(System.IO.Path.GetDirectoryName(Application.ExecutablePath), verinfo1(f)), True)
                     System.IO.File.Delete(strtempfilepath)
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString, MsgBoxStyle.OkOnly, Nothing)
+                    MsgBox(ex.Message, MsgBoxStyle.OkOnly, Nothing)
                     Exit Sub
                 End Try
             Next
@@ -102,7 +99,7 @@ Public Class Form1
             My.Settings.curver1 = 0.09
             My.Settings.Save()
         End If
-        label1.visible = False
+        label1.Visible = False
     End Sub
     Private Sub webClient_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs)
         ToolStripProgressBar1.Value = e.ProgressPercentage
