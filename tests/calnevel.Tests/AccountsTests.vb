@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports calnevel
 
 ''' <summary>
-''' Accounts and transactions (issue 4): each screen is shown under Xvfb and driven through its own
+''' Accounts and transactions: each screen is shown under Xvfb and driven through its own
 ''' buttons and grid events; message boxes and dialogs are answered by a timer while they are open.
 ''' </summary>
 Public Class AccountsTests

@@ -5,7 +5,7 @@ Imports System.Threading
 Imports Xunit
 Imports calnevel
 
-' Issue 5: every import job through its own screen's worker, with statements under data/imports.
+' Every import job through its own screen's worker, with statements under data/imports.
 Public Class ImportsTests
 
     ' A fresh database, the program's en-US culture, an account dated before the statements and two
