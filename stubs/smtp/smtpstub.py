@@ -26,15 +26,15 @@ class Session(socketserver.StreamRequestHandler):
             line = self.rfile.readline()
             if not line:
                 return
-            verb = line.decode("utf-8", "replace").strip()
-            word = verb[:4].upper()
+            command = line.decode("utf-8", "replace").strip()
+            word = command[:4].upper()
             if word in ("HELO", "EHLO"):
                 self.reply("250 127.0.0.1")
             elif word == "MAIL":
-                mail_from, rcpt = verb[10:].strip(), []
+                mail_from, rcpt = command[10:].strip(), []
                 self.reply("250 OK")
             elif word == "RCPT":
-                rcpt.append(verb[8:].strip())
+                rcpt.append(command[8:].strip())
                 self.reply("250 OK")
             elif word == "DATA":
                 self.reply("354 End data with <CR><LF>.<CR><LF>")
