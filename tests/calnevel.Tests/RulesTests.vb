@@ -333,8 +333,7 @@ Public Class RulesTests
         ' The same transaction staged again without its fitid.
         sql("insert into temptr12(payee,date1,amount,credit1,accounts) values('Shell','3/5/2024','10','0','Cash')")
         Dim ir As New calnevel.importrules1
-        Dim seen As List(Of String) = answered(Sub() ir.updateall())
-        Assert.Single(seen)
+        Assert.Single(answered(Sub() ir.updateall()))
         Assert.Equal({"Shell|Fuel"}, rows("select payee,category from tr1"))
     End Sub
 

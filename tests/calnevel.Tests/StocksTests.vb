@@ -57,8 +57,7 @@ Public Class StocksTests
         Assert.Equal(14020.0, CDbl(f.DataGridView1.Rows(0).Cells(11).Value))      ' (1400 + 2) * 10
 
         ' The Delete button (column 10) of the first row.
-        Dim click As MethodInfo = GetType(calnevel.shares1).GetMethod("DataGridView1_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance)
-        click.Invoke(f, New Object() {f.DataGridView1, New DataGridViewCellEventArgs(10, 0)})
+        GetType(calnevel.shares1).GetMethod("DataGridView1_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f.DataGridView1, New DataGridViewCellEventArgs(10, 0)})
         Assert.Equal("TATA STEEL LTD", sql1("select sec1 from securities1").Rows(0)(0))
         Assert.Equal(1, f.DataSet1.securities1.Select("sec1 is not null").Length)
         f.Close()
