@@ -14,7 +14,7 @@ Public Class autoupdateri1
             Try
                 System.Diagnostics.Process.Start(exepath)
             Catch ex2 As Exception
-                MsgBox("Error:" & vbCrLf & ex2.Message.ToString, MsgBoxStyle.Information, "Information")
+                MsgBox("Error:" & vbCrLf & ex2.Message, MsgBoxStyle.Information, "Information")
             End Try
             
         End Try

@@ -13,7 +13,7 @@ Public Class categoryb1
                 DataGridView1.Rows(intR).Cells(0).ReadOnly = True
             Next
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         Try
             ' Sorting is turned off so the default categories stay at row indexes 0 to 19.

@@ -121,7 +121,7 @@ Public Class importrules1
                 cmd2.ExecuteNonQuery()
                 cmd1.ExecuteNonQuery()
             Catch ex As Exception
-                MsgBox(cmd1.CommandText & vbCrLf & ex.Message.ToString)
+                MsgBox(cmd1.CommandText & vbCrLf & ex.Message)
             End Try
         End While
         ddr.Close()
@@ -171,7 +171,7 @@ Public Class importrules1
 
                 cmdup.ExecuteNonQuery()
             Catch ex As Exception
-                MsgBox(cmdup.CommandText & vbCrLf & ex.Message.ToString)
+                MsgBox(cmdup.CommandText & vbCrLf & ex.Message)
             End Try
 
         End While

@@ -457,7 +457,7 @@ Public Class profilesall11
             While reader1.Read
 
                 str12 = "insert into tblfam1 (name,relationship,bdate1) values(@p0,@p1,@p2)"
-                Me.insertvalues(str12, reader1.GetValue(0).ToString, Convert.ToString(reader1.GetValue(1).ToString), Convert.ToDateTime(reader1.GetValue(2)))
+                Me.insertvalues(str12, reader1.GetValue(0).ToString, reader1.GetValue(1).ToString, Convert.ToDateTime(reader1.GetValue(2)))
             End While
             reader1.Close()
 

@@ -122,8 +122,8 @@ Public Class shares1
             ' from column 0.
             Me.Securities1TableAdapter.Fill(Me.DataSet1.securities1)
             updated1 = True
-        Catch msg As Exception
-            MsgBox("error updating table. " & msg.Message.ToString, MsgBoxStyle.Information, "Information")
+        Catch ex As Exception
+            MsgBox("error updating table. " & ex.Message, MsgBoxStyle.Information, "Information")
         End Try
 
         calcallt1()
@@ -239,7 +239,7 @@ Public Class shares1
                 End If
             End If
         Catch ex As Exception
-            MsgBox(ex.Message.ToString())
+            MsgBox(ex.Message)
         End Try
     End Sub
 

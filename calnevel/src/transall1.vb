@@ -13,7 +13,7 @@ Public Class transall1
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
-            MsgBox("error connecting to database. " + ex.Message.ToString(), MsgBoxStyle.Information, "Information")
+            MsgBox("error connecting to database. " + ex.Message, MsgBoxStyle.Information, "Information")
         End Try
 
     End Sub
@@ -37,7 +37,7 @@ Public Class transall1
             Tr1TableAdapter.Update(DataSet1.tr1)
 
         Catch ex As Exception
-            MsgBox("error connecting to database. " + ex.Message.ToString(), MsgBoxStyle.Information, "Information")
+            MsgBox("error connecting to database. " + ex.Message, MsgBoxStyle.Information, "Information")
 
 
         End Try
@@ -63,7 +63,7 @@ Public Class transall1
             End If
 
         Catch ex As Exception
-            MsgBox("error connecting to database. " + ex.Message.ToString(), MsgBoxStyle.Information, "Information")
+            MsgBox("error connecting to database. " + ex.Message, MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
