@@ -58,10 +58,10 @@ Public Class categoryb1
                     ' The refill below would drop edits not yet saved with Update.
                     MsgBox("Please press Update to save your changes before deleting a category.", MsgBoxStyle.Information, "Information")
                 Else
-                    Dim cbal1 As New database1
+                    Dim db1 As New database1
                     ' Deletes by the category name in cell 0, then refills so the grid matches the
                     ' table.
-                    cbal1.deletecategory1(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString)
+                    db1.deletecategory1(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString)
                     Category1TableAdapter.Fill(DataSet1.category1)
                 End If
             End If

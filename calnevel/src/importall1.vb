@@ -23,10 +23,10 @@ Public Class importall1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' If no option is checked, the click does nothing.
         If RadioButton1.Checked = True Then
-            Dim cls1 As New database1
+            Dim db1 As New database1
             ' With zero accounts or fewer, the user is sent to add one before the import screen
             ' opens.
-            If cls1.checkaccounts > 0 Then
+            If db1.checkaccounts > 0 Then
                 Try
                     ofxmall1.Close()
                 Catch ex As Exception
@@ -51,8 +51,8 @@ Public Class importall1
                 ofxmall1.Show()
             End If
         ElseIf RadioButton2.Checked = True Then
-            Dim cls1 As New database1
-            If cls1.checkaccounts > 0 Then
+            Dim db1 As New database1
+            If db1.checkaccounts > 0 Then
                 Try
                     qifmall1.Close()
                 Catch ex As Exception

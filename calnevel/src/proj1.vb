@@ -71,8 +71,8 @@ Public Class proj1
         End If
 
 
-        Dim sc1 As New database1
-        sc1.loaddgview1(DataGridView1, sql)
+        Dim db1 As New database1
+        db1.loaddgview1(DataGridView1, sql)
 
     End Sub
 
@@ -90,8 +90,8 @@ Public Class proj1
             sql = "SELECT payee as Vendor, date as Date, amount as [Estimated Expense], credit1 as [Estimated Credit] FROM tr11 WHERE (date BETWEEN '" & DateTimePicker1.Value.Date & "' AND '" & DateTimePicker2.Value.Date & "') AND (payee LIKE '%" & TextBox2.Text.Replace("'", "''") & "%')"
         End If
 
-        Dim sc1 As New database1
-        sc1.loaddgview1(DataGridView1, sql)
+        Dim db1 As New database1
+        db1.loaddgview1(DataGridView1, sql)
     End Sub
 
     ''' <summary>
@@ -107,8 +107,8 @@ Public Class proj1
             sql = "SELECT Round(SUM(amount),2) AS Expense, Round(SUM(credit1),2) AS Credit FROM tr11 WHERE (date BETWEEN '" & DateTimePicker1.Value.Date & "' AND '" & DateTimePicker2.Value.Date & "') AND (payee LIKE '%" & TextBox2.Text.Replace("'", "''") & "%')"
         End If
 
-        Dim sc1 As New database1
-        sc1.loaddgview1(DataGridView1, sql)
+        Dim db1 As New database1
+        db1.loaddgview1(DataGridView1, sql)
     End Sub
 
     ''' <summary>

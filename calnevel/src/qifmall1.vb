@@ -16,8 +16,8 @@ Public Class qifmall1
         ' A QIF file starts with its !Type: header.
         If Not My.Computer.FileSystem.ReadAllText(file1).TrimStart().StartsWith("!Type:") Then Return invalid1
 
-        Dim c1 As New database1
-        c1.insertdata1("Delete from temptr12")
+        Dim db1 As New database1
+        db1.insertdata1("Delete from temptr12")
         Dim b1 As New bulkofxall1
         Try
             b1.con11.ConnectionString = My.Settings.Test11ConnectionString
@@ -25,7 +25,7 @@ Public Class qifmall1
             b1._err1 = ""
             b1.readfile1(file1, "US", account1)
         Catch ex As Exception
-            c1.insertdata1("Delete from temptr12")
+            db1.insertdata1("Delete from temptr12")
             Return invalid1
         Finally
             b1.con11.Close()

@@ -51,11 +51,11 @@ Public Class transall1
             ' Column indexes follow the order of Columns.AddRange in the designer; 12 is the
             ' Delete button and 0 the hidden id.
             If e.ColumnIndex = 12 AndAlso e.RowIndex >= 0 Then
-                Dim cls1 = New database1
+                Dim db1 = New database1
                 ' Edits to other rows are saved first, as on closing, because the refill below
                 ' (ClearBeforeFill is True) would drop them.
                 Tr1TableAdapter.Update(DataSet1.tr1)
-                cls1.deletecol(CInt(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString))
+                db1.deletecol(CInt(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString))
 
                 ' Refill so the deleted row leaves the grid.
                 Tr1TableAdapter.Fill(DataSet1.tr1)
