@@ -4,12 +4,12 @@ Public Class autoupdateri1
         ' The updater is expected in the same folder as this executable.
         Dim exepath As String = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath()), "autoupdater12.exe")
         Try
-            Dim myProcess As New System.Diagnostics.ProcessStartInfo()
+            Dim startinfo1 As New System.Diagnostics.ProcessStartInfo()
             ' "runas" asks Windows for elevation. If that start fails, for instance because the
             ' prompt is declined, a plain start is tried next.
-            myProcess.Verb = "runas"
-            myProcess.FileName = exepath
-            System.Diagnostics.Process.Start(myProcess)
+            startinfo1.Verb = "runas"
+            startinfo1.FileName = exepath
+            System.Diagnostics.Process.Start(startinfo1)
         Catch ex As Exception
             Try
                 System.Diagnostics.Process.Start(exepath)

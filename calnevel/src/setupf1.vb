@@ -6,8 +6,8 @@ Public Class setupf1
     Sub reset1()
         Dim d1 As New defaultcategories1
         d1.resetcategories1()
-        Dim c3 As New defaultrules1
-        c3.install1()
+        Dim defrules1 As New defaultrules1
+        defrules1.install1()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -298,7 +298,7 @@ Public Class wcia1
 
     '----------Start Date variables on 2.2.2015--------------------------------------
 
-    Public Sub recurringf1(ByVal emi1 As Double, ByVal downp1 As Double, ByVal curbal1 As Double, ByVal months As Double, ByVal label1 As Label, ByVal startdt1 As Date, ByVal endddt2 As Date)
+    Public Sub recurringf1(ByVal emi1 As Double, ByVal downp1 As Double, ByVal curbal1 As Double, ByVal months As Double, ByVal label1 As Label, ByVal startdt1 As Date, ByVal enddt2 As Date)
 
         Dim currdate1 As Date
         Dim landdd1 As Date
@@ -310,11 +310,11 @@ Public Class wcia1
         Dim s1 As Integer
         Dim avg1 As Double
 
-        calc11(startdt1, endddt2)
+        calc11(startdt1, enddt2)
         
         ' DateDiff by month counts calendar-month boundaries crossed, so dates in the same month
         ' give 0 and 31 Jan to 1 Feb gives 1.
-        tmon1 = DateDiff(DateInterval.Month, startdt1, endddt2)
+        tmon1 = DateDiff(DateInterval.Month, startdt1, enddt2)
         ' avg1 is the mean monthly net. Example: 6000 credit minus 3600 expense over 12 months
         ' gives 200, so 6 months adds 1200.
         avg1 = (tcredit1 - texpense1) / tmon1
