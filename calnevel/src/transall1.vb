@@ -224,9 +224,8 @@ Public Class transall1
         ' Column 6 is the date; RowIndex -1 is the header row.
         If e.ColumnIndex = 6 AndAlso e.RowIndex >= 0 Then
             If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
-            Dim a = datetime1.DateTimePicker1.Value
             ' Future dates are replaced with today.
-            If a.Date > Now.Date Then
+            If datetime1.DateTimePicker1.Value.Date > Now.Date Then
                 MsgBox("Only Past transactions can be entered into transaction register.", MsgBoxStyle.Information, "Information")
                 datetime1.DateTimePicker1.Value = Now.Date
             End If
