@@ -13,7 +13,7 @@ Public Class transall1
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
-            MsgBox("error connecting to database. " + ex.Message.ToString(), MsgBoxStyle.Information, "Information")
+            MsgBox("error connecting to database. " + ex.Message, MsgBoxStyle.Information, "Information")
         End Try
 
     End Sub
@@ -37,7 +37,7 @@ Public Class transall1
             Tr1TableAdapter.Update(DataSet1.tr1)
 
         Catch ex As Exception
-            MsgBox("error connecting to database. " + ex.Message.ToString(), MsgBoxStyle.Information, "Information")
+            MsgBox("error connecting to database. " + ex.Message, MsgBoxStyle.Information, "Information")
 
 
         End Try
@@ -51,11 +51,11 @@ Public Class transall1
             ' Column indexes follow the order of Columns.AddRange in the designer; 12 is the
             ' Delete button and 0 the hidden id.
             If e.ColumnIndex = 12 AndAlso e.RowIndex >= 0 Then
-                Dim cls1 = New database1
+                Dim db1 = New database1
                 ' Edits to other rows are saved first, as on closing, because the refill below
                 ' (ClearBeforeFill is True) would drop them.
                 Tr1TableAdapter.Update(DataSet1.tr1)
-                cls1.deletecol(CInt(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString))
+                db1.deletecol(CInt(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString))
 
                 ' Refill so the deleted row leaves the grid.
                 Tr1TableAdapter.Fill(DataSet1.tr1)
@@ -63,7 +63,7 @@ Public Class transall1
             End If
 
         Catch ex As Exception
-            MsgBox("error connecting to database. " + ex.Message.ToString(), MsgBoxStyle.Information, "Information")
+            MsgBox("error connecting to database. " + ex.Message, MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
@@ -224,9 +224,8 @@ Public Class transall1
         ' Column 6 is the date; RowIndex -1 is the header row.
         If e.ColumnIndex = 6 AndAlso e.RowIndex >= 0 Then
             If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
-            Dim a = datetime1.DateTimePicker1.Value
             ' Future dates are replaced with today.
-            If a.Date > Now.Date Then
+            If datetime1.DateTimePicker1.Value.Date > Now.Date Then
                 MsgBox("Only Past transactions can be entered into transaction register.", MsgBoxStyle.Information, "Information")
                 datetime1.DateTimePicker1.Value = Now.Date
             End If
