@@ -171,7 +171,7 @@ Public Class Axis12
                 Try
                     command.ExecuteNonQuery()
                 Catch ex As Exception
-                    MsgBox(command.CommandText & vbNewLine & ex.Message.ToString)
+                    MsgBox(command.CommandText & vbNewLine & ex.Message)
                 End Try
 
 
@@ -179,7 +179,7 @@ Public Class Axis12
                 id = getidcnt1() + 1
                 Try
                 Catch ex As Exception
-                    MsgBox(command.CommandText & vbNewLine & ex.Message.ToString)
+                    MsgBox(command.CommandText & vbNewLine & ex.Message)
                 End Try
 
             Next
@@ -405,7 +405,7 @@ Public Class AxisBank
                 Try
                     command.ExecuteNonQuery()
                 Catch ex As Exception
-                    MsgBox(command.CommandText & vbNewLine & ex.Message.ToString)
+                    MsgBox(command.CommandText & vbNewLine & ex.Message)
                 End Try
 
 
@@ -413,7 +413,7 @@ Public Class AxisBank
                 id = getidcnt1() + 1
                 Try
                 Catch ex As Exception
-                    MsgBox(command.CommandText & vbNewLine & ex.Message.ToString)
+                    MsgBox(command.CommandText & vbNewLine & ex.Message)
                 End Try
 
             Next
