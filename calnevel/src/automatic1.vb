@@ -51,8 +51,8 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.PictureBox1.Visible = True
 
 
-        Dim c11 As New database1
-        If c11.checkaccounts() > 0 Then
+        Dim db1 As New database1
+        If db1.checkaccounts() > 0 Then
             
         Else
             MsgBox("Please add accounts.", MsgBoxStyle.Information, "Information")
@@ -83,14 +83,14 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         dbcommand = New SqlCeCommand
         dbcommand.Connection = dbconnection
 
-        Dim autoid As Integer = 0
+        Dim count1 As Integer = 0
         dbcommand.CommandText = "Select count(*) from tr1"
 
         dbreader1 = dbcommand.ExecuteReader()
         Do While dbreader1.Read()
             Try
                 ' If the value cannot be converted, the count stays 0.
-                autoid = Convert.ToInt32(dbreader1.GetValue(0))
+                count1 = Convert.ToInt32(dbreader1.GetValue(0))
             Catch ex As Exception
 
             End Try
@@ -99,17 +99,17 @@ ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Loop
         dbreader1.Close()
         dbconnection.Close()
-        Return autoid
+        Return count1
 
     End Function
     Public Sub autoimport12()
         ' autoimport1 reports per-bank errors itself. Any other failure is shown here and the
         ' thread ends.
         Try
-            Dim a1 As New autoimportallaccounts1
-            a1.autoimport1()
+            Dim importall1 As New autoimportallaccounts1
+            importall1.autoimport1()
         Catch ex As Exception
-            MsgBox("Error importing. " & ex.Message.ToString(), MsgBoxStyle.Information, "Information")
+            MsgBox("Error importing. " & ex.Message, MsgBoxStyle.Information, "Information")
         End Try
 
     End Sub
