@@ -5,8 +5,8 @@ Partial Public Class MDIParent1
     Private Sub ShowNewForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click, NewToolStripButton.Click
         ' Yes saves the current profile before moving on, No moves on without saving, and Cancel
         ' leaves everything open. A failed save shows its message and leaves everything open too.
-        Dim t As MsgBoxResult = MsgBox("Press yes to save your current profile and continue.", MsgBoxStyle.YesNoCancel, "Information")
-        If (t = MsgBoxResult.Yes) Then
+        Dim answer1 As MsgBoxResult = MsgBox("Press yes to save your current profile and continue.", MsgBoxStyle.YesNoCancel, "Information")
+        If (answer1 = MsgBoxResult.Yes) Then
             Try
                 If saveprofiles1() = False Then Exit Sub
 
@@ -16,7 +16,7 @@ Partial Public Class MDIParent1
             End Try
 
 
-        ElseIf (t = MsgBoxResult.Cancel) Then
+        ElseIf (answer1 = MsgBoxResult.Cancel) Then
             Exit Sub
 
         End If
@@ -168,9 +168,9 @@ Partial Public Class MDIParent1
 
     Private Sub AddTransactionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddTransactionsToolStripMenuItem.Click
 
-        Dim balla As New database1
+        Dim db1 As New database1
         ' Transactions need at least one account. Without one, the accounts window is shown first.
-        If (balla.checkaccounts > 0) Then
+        If (db1.checkaccounts > 0) Then
 
             Try
                 temptr1.Close()
@@ -202,9 +202,9 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub EditTransactionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditTransactionsToolStripMenuItem.Click
-        Dim USERCLASS As New intall1
+        Dim is1 As New intall1
         ' With no accounts, only the accounts window opens. The transaction list is not shown.
-        If (USERCLASS.getaccounts() = 0) Then
+        If (is1.getaccounts() = 0) Then
             MsgBox("Please add accounts.", MsgBoxStyle.Information, "Information")
             Try
                 ball1.Close()
@@ -213,7 +213,7 @@ Partial Public Class MDIParent1
             End Try
             ball1.MdiParent = Me
             ball1.Show()
-        ElseIf (USERCLASS.gettransall1() = 0) Then
+        ElseIf (is1.gettransall1() = 0) Then
             ' Yes opens transaction entry and stops here. No still opens the transaction list,
             ' which has no transactions to show.
             If (MsgBox("There is no transaction. Would you like to add transactions?", MsgBoxStyle.YesNo, "Information") = MsgBoxResult.Yes) Then
@@ -283,9 +283,9 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub OFXFormatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OFXFormatToolStripMenuItem.Click
-        Dim ball As New database1
+        Dim db1 As New database1
         ' Importing a statement needs at least one account, the same rule as adding transactions.
-        If (ball.checkaccounts > 0) Then
+        If (db1.checkaccounts > 0) Then
             Try
                 ofxmall1.Close()
             Catch ex As Exception
