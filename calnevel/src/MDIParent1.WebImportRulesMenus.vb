@@ -154,16 +154,16 @@ Partial Public Class MDIParent1
     ''' failed save shows its message and leaves everything open too.
     ''' </summary>
     Private Sub ToolStripMenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem30.Click
-        Dim a1 As MsgBoxResult
-        a1 = MsgBox("Press yes to save your current profile and continue.", MsgBoxStyle.YesNoCancel, "Information")
-        If a1 = MsgBoxResult.Yes Then
+        Dim answer1 As MsgBoxResult
+        answer1 = MsgBox("Press yes to save your current profile and continue.", MsgBoxStyle.YesNoCancel, "Information")
+        If answer1 = MsgBoxResult.Yes Then
             Try
                 If saveprofiles1() = False Then Exit Sub
             Catch ex As Exception
                 MsgBox("Profile save error.", MsgBoxStyle.Information, "Information")
                 Exit Sub
             End Try
-        ElseIf a1 = MsgBoxResult.Cancel Then
+        ElseIf answer1 = MsgBoxResult.Cancel Then
             Exit Sub
         End If
         Try
