@@ -11,63 +11,63 @@ Public Class checkbank1
     Function check1(ByVal DataGridView1 As DataGridView) As Boolean
         Dim allb As Boolean = True
         Dim strmsg As String = ""
-        Dim bankname As String = ""
-        Dim banktype As String
+        Dim name1 As String = ""
+        Dim bank1 As String
         For tmp As Integer = 0 To DataGridView1.Rows.Count - 2
-            banktype = DataGridView1.Rows(tmp).Cells(7).Value.ToString
-            Dim banktype1 As String = DataGridView1.Rows(tmp).Cells(2).Value.ToString
-            bankname = DataGridView1.Rows(tmp).Cells(0).Value.ToString
+            bank1 = DataGridView1.Rows(tmp).Cells(7).Value.ToString
+            Dim type1 As String = DataGridView1.Rows(tmp).Cells(2).Value.ToString
+            name1 = DataGridView1.Rows(tmp).Cells(0).Value.ToString
             ' The first two bank names must match exactly, and the rest match as substrings. Bank
             ' names are case-sensitive, while the account type is upper-cased first, so "savings"
             ' also matches. The first matching branch wins.
-            If (banktype = "State Bank of India") Then
-                If (banktype1.ToUpper.Contains("SAVINGS")) Then
-                    strmsg = bankname + " is supported for automatic import." + vbCrLf
+            If (bank1 = "State Bank of India") Then
+                If (type1.ToUpper.Contains("SAVINGS")) Then
+                    strmsg = name1 + " is supported for automatic import." + vbCrLf
                     DataGridView1.Rows(tmp).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(tmp).Cells(10).Value = "No"
-                    strmsg = bankname + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
+                    strmsg = name1 + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
                 End If
-            ElseIf (banktype = "ICICI Bank") Then
-                If (banktype1.ToUpper.Contains("SAVINGS")) Then
-                    strmsg = bankname + " is supported for automatic import." + vbCrLf
+            ElseIf (bank1 = "ICICI Bank") Then
+                If (type1.ToUpper.Contains("SAVINGS")) Then
+                    strmsg = name1 + " is supported for automatic import." + vbCrLf
                     DataGridView1.Rows(tmp).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(tmp).Cells(10).Value = "No"
-                    strmsg = bankname + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
+                    strmsg = name1 + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
                 End If
-            ElseIf (banktype.Contains("Axis")) Then
-                If (banktype1.ToUpper.Contains("OPERATIVE") OrElse banktype1.ToUpper.Contains("TERM")) Then
-                    strmsg = bankname + " is supported for automatic import." + vbCrLf
+            ElseIf (bank1.Contains("Axis")) Then
+                If (type1.ToUpper.Contains("OPERATIVE") OrElse type1.ToUpper.Contains("TERM")) Then
+                    strmsg = name1 + " is supported for automatic import." + vbCrLf
                     DataGridView1.Rows(tmp).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(tmp).Cells(10).Value = "No"
-                    strmsg = bankname + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
+                    strmsg = name1 + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
                 End If
-            ElseIf (banktype.Contains("America")) Then
-                If (banktype1.ToUpper.Contains("CREDIT")) Then
-                    strmsg = bankname + " is supported for automatic import." + vbCrLf
+            ElseIf (bank1.Contains("America")) Then
+                If (type1.ToUpper.Contains("CREDIT")) Then
+                    strmsg = name1 + " is supported for automatic import." + vbCrLf
                     DataGridView1.Rows(tmp).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(tmp).Cells(10).Value = "No"
-                    strmsg = bankname + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
+                    strmsg = name1 + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
                 End If
-            ElseIf (banktype.Contains("Fargo")) Then
+            ElseIf (bank1.Contains("Fargo")) Then
                 ' Every account type under this bank is supported.
-                strmsg = bankname + " is supported for automatic import." + vbCrLf
+                strmsg = name1 + " is supported for automatic import." + vbCrLf
                 DataGridView1.Rows(tmp).Cells(10).Value = "Yes"
-            ElseIf (banktype.Contains("Chase")) Then
-                If (banktype1.ToUpper.Contains("CREDIT")) Then
-                    strmsg = bankname + " is supported for automatic import." + vbCrLf
+            ElseIf (bank1.Contains("Chase")) Then
+                If (type1.ToUpper.Contains("CREDIT")) Then
+                    strmsg = name1 + " is supported for automatic import." + vbCrLf
                     DataGridView1.Rows(tmp).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(tmp).Cells(10).Value = "No"
-                    strmsg = bankname + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
+                    strmsg = name1 + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
                 End If
             Else
                 ' Any bank not listed above is marked "No".
                 DataGridView1.Rows(tmp).Cells(10).Value = "No"
-                strmsg = bankname + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
+                strmsg = name1 + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
             End If
 
         Next
@@ -162,58 +162,58 @@ Public Class checkbank1
     Function check121(ByVal DataGridView1 As DataGridView) As Boolean
         Dim allb As Boolean = True
         Dim strmsg As String = ""
-        Dim bankname As String = ""
-        Dim banktype As String
+        Dim name1 As String = ""
+        Dim bank1 As String
         For tmp As Integer = 0 To DataGridView1.Rows.Count - 2
-            banktype = DataGridView1.Rows(tmp).Cells(7).Value.ToString
-            Dim banktype1 As String = DataGridView1.Rows(tmp).Cells(2).Value.ToString
-            bankname = DataGridView1.Rows(tmp).Cells(0).Value.ToString
-            If (banktype = "State Bank of India") Then
-                If (banktype1.ToUpper.Contains("SAVINGS")) Then
-                    strmsg = bankname + " is supported for automatic import." + vbCrLf
+            bank1 = DataGridView1.Rows(tmp).Cells(7).Value.ToString
+            Dim type1 As String = DataGridView1.Rows(tmp).Cells(2).Value.ToString
+            name1 = DataGridView1.Rows(tmp).Cells(0).Value.ToString
+            If (bank1 = "State Bank of India") Then
+                If (type1.ToUpper.Contains("SAVINGS")) Then
+                    strmsg = name1 + " is supported for automatic import." + vbCrLf
                     DataGridView1.Rows(tmp).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(tmp).Cells(10).Value = "No"
-                    strmsg = bankname + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
+                    strmsg = name1 + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
                 End If
-            ElseIf (banktype = "ICICI Bank") Then
-                If (banktype1.ToUpper.Contains("SAVINGS")) Then
-                    strmsg = bankname + " is supported for automatic import." + vbCrLf
+            ElseIf (bank1 = "ICICI Bank") Then
+                If (type1.ToUpper.Contains("SAVINGS")) Then
+                    strmsg = name1 + " is supported for automatic import." + vbCrLf
                     DataGridView1.Rows(tmp).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(tmp).Cells(10).Value = "No"
-                    strmsg = bankname + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
+                    strmsg = name1 + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
                 End If
-            ElseIf (banktype.Contains("Axis")) Then
-                If (banktype1.ToUpper.Contains("OPERATIVE") OrElse banktype1.ToUpper.Contains("TERM")) Then
-                    strmsg = bankname + " is supported for automatic import." + vbCrLf
+            ElseIf (bank1.Contains("Axis")) Then
+                If (type1.ToUpper.Contains("OPERATIVE") OrElse type1.ToUpper.Contains("TERM")) Then
+                    strmsg = name1 + " is supported for automatic import." + vbCrLf
                     DataGridView1.Rows(tmp).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(tmp).Cells(10).Value = "No"
-                    strmsg = bankname + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
+                    strmsg = name1 + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
                 End If
-            ElseIf (banktype.Contains("America")) Then
-                If (banktype1.ToUpper.Contains("CREDIT")) Then
-                    strmsg = bankname + " is supported for automatic import." + vbCrLf
+            ElseIf (bank1.Contains("America")) Then
+                If (type1.ToUpper.Contains("CREDIT")) Then
+                    strmsg = name1 + " is supported for automatic import." + vbCrLf
                     DataGridView1.Rows(tmp).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(tmp).Cells(10).Value = "No"
-                    strmsg = bankname + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
+                    strmsg = name1 + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
                 End If
-            ElseIf (banktype.Contains("Fargo")) Then
-                strmsg = bankname + " is supported for automatic import." + vbCrLf
+            ElseIf (bank1.Contains("Fargo")) Then
+                strmsg = name1 + " is supported for automatic import." + vbCrLf
                 DataGridView1.Rows(tmp).Cells(10).Value = "Yes"
-            ElseIf (banktype.Contains("Chase")) Then
-                If (banktype1.ToUpper.Contains("CREDIT")) Then
-                    strmsg = bankname + " is supported for automatic import." + vbCrLf
+            ElseIf (bank1.Contains("Chase")) Then
+                If (type1.ToUpper.Contains("CREDIT")) Then
+                    strmsg = name1 + " is supported for automatic import." + vbCrLf
                     DataGridView1.Rows(tmp).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(tmp).Cells(10).Value = "No"
-                    strmsg = bankname + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
+                    strmsg = name1 + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
                 End If
             Else
                 DataGridView1.Rows(tmp).Cells(10).Value = "No"
-                strmsg = bankname + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
+                strmsg = name1 + " is not supported for automatic import.Please try manual import or automated import." + vbCrLf
             End If
 
         Next
