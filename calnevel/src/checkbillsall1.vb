@@ -8,38 +8,38 @@ Imports System.Data.SqlServerCe
 Public Class checkbillsall1
     Function checkbillsotf1() As Integer
         Dim astr1 As String = Now.Date.Month & "/" & Now.Date.Day & "/" & Now.Date.Year
-        Dim mq1 As Integer = 0
+        Dim count1 As Integer = 0
 
 
         Using con As New SqlCeConnection
             con.ConnectionString = My.Settings.Test11ConnectionString
             con.Open()
-            Dim ssq1 As New SqlCeCommand
-            ssq1.Connection = con
-            ssq1.CommandText = "Select payee from billesotf1 where billdate between @d1 and @d2"
-            ssq1.Parameters.AddWithValue("@d1", Now.Date)
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = con
+            cmd1.CommandText = "Select payee from billesotf1 where billdate between @d1 and @d2"
+            cmd1.Parameters.AddWithValue("@d1", Now.Date)
             ' The upper bound keeps the current time of day. At 10:00 on the 5th, the range
             ' runs from the 5th 00:00 to the 8th 10:00.
-            ssq1.Parameters.AddWithValue("@d2", Now.AddDays(3))
-            Dim din As SqlCeDataReader = ssq1.ExecuteReader
-            Do While din.Read
-                mq1 += 1
+            cmd1.Parameters.AddWithValue("@d2", Now.AddDays(3))
+            Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
+            Do While dr1.Read
+                count1 += 1
 
             Loop
-            din.Close()
+            dr1.Close()
 
         End Using
-        Return mq1
+        Return count1
     End Function
     Function checkrbills1() As Integer
         Dim astr1 As String = Now.Date.Month & "/" & Now.Date.Day & "/" & Now.Date.Year
-        Dim mq1 As Integer = 0
+        Dim count1 As Integer = 0
 
         Using con As New SqlCeConnection
             con.ConnectionString = My.Settings.Test11ConnectionString
             con.Open()
-            Dim ssq1 As New SqlCeCommand
-            ssq1.Connection = con
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = con
             ' Recurring bills store only a day of the month, so the window is compared by day
             ' number.
             Dim dayfrom As Integer = Now.Date.Day
@@ -47,44 +47,44 @@ Public Class checkbillsall1
             ' Near month end the window wraps and dayto is smaller. From day 30 to day 2, the
             ' OR form matches days 30, 31, 1 and 2.
             If dayto >= dayfrom Then
-                ssq1.CommandText = "Select payee from billsr1 where day between @d1 and @d2"
+                cmd1.CommandText = "Select payee from billsr1 where day between @d1 and @d2"
             Else
-                ssq1.CommandText = "Select payee from billsr1 where day >= @d1 or day <= @d2"
+                cmd1.CommandText = "Select payee from billsr1 where day >= @d1 or day <= @d2"
             End If
-            ssq1.Parameters.AddWithValue("@d1", dayfrom)
-            ssq1.Parameters.AddWithValue("@d2", dayto)
-            Dim din As SqlCeDataReader = ssq1.ExecuteReader
-            Do While din.Read
-                mq1 += 1
+            cmd1.Parameters.AddWithValue("@d1", dayfrom)
+            cmd1.Parameters.AddWithValue("@d2", dayto)
+            Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
+            Do While dr1.Read
+                count1 += 1
 
             Loop
-            din.Close()
+            dr1.Close()
 
         End Using
 
-        Return mq1
+        Return count1
     End Function
     Sub New()
 
-        Dim jh1 As Integer = 0
-        Dim jh2 As Integer = 0
-        jh1 = checkbillsotf1()
-        jh2 = checkrbills1()
+        Dim onetime1 As Integer = 0
+        Dim recurring1 As Integer = 0
+        onetime1 = checkbillsotf1()
+        recurring1 = checkrbills1()
         ' No message is shown when both counts are zero. The three branches exclude each
         ' other, so exactly one sentence is appended.
-        If (jh1 + jh2) > 0 Then
-            Dim astr1 As String = "You have "
-            If jh1 > 0 AndAlso jh2 = 0 Then
-                astr1 &= jh1 & " one time bills due."
+        If (onetime1 + recurring1) > 0 Then
+            Dim msg1 As String = "You have "
+            If onetime1 > 0 AndAlso recurring1 = 0 Then
+                msg1 &= onetime1 & " one time bills due."
 
             End If
-            If jh2 > 0 AndAlso jh1 = 0 Then
-                astr1 &= jh2 & " recurring bills due for payment."
+            If recurring1 > 0 AndAlso onetime1 = 0 Then
+                msg1 &= recurring1 & " recurring bills due for payment."
             End If
-            If jh1 > 0 AndAlso jh2 > 0 Then
-                astr1 &= jh1 & " one time bills and " & jh2 & " recurring bills due for payment."
+            If onetime1 > 0 AndAlso recurring1 > 0 Then
+                msg1 &= onetime1 & " one time bills and " & recurring1 & " recurring bills due for payment."
             End If
-            MsgBox(astr1, MsgBoxStyle.Information, "Information")
+            MsgBox(msg1, MsgBoxStyle.Information, "Information")
         End If
     End Sub
 End Class
