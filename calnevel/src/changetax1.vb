@@ -5,7 +5,7 @@ Public Class changetax1
     ''' category.
     ''' </summary>
     Public Sub loadtrrules1()
-        Dim intpl As Integer = 0
+        Dim failed1 As Integer = 0
         Dim connec1 As New SqlCeConnection
         connec1.ConnectionString = My.Settings.Test11ConnectionString
         connec1.Open()
@@ -31,9 +31,9 @@ Public Class changetax1
                 cmd2.Parameters.AddWithValue("@category", readr1.GetValue(1).ToString)
                 cmd2.ExecuteNonQuery()
             Catch ex As Exception
-                ' A failed insert is skipped and counted in intpl, and the loop moves on to the
+                ' A failed insert is skipped and counted in failed1, and the loop moves on to the
                 ' next pair.
-                intpl = intpl + 1
+                failed1 = failed1 + 1
             End Try
         End While
         readr1.Close()
@@ -45,7 +45,7 @@ Public Class changetax1
     ''' Same rebuild for tax1, with the tr1 description stored in the tax column.
     ''' </summary>
     Public Sub loadtrtax1()
-        Dim intpl As Integer = 0
+        Dim failed1 As Integer = 0
         Dim connec1 As New SqlCeConnection
         connec1.ConnectionString = My.Settings.Test11ConnectionString
         connec1.Open()
@@ -68,7 +68,7 @@ Public Class changetax1
                 cmd2.Parameters.AddWithValue("@tax", readr1.GetValue(1).ToString)
                 cmd2.ExecuteNonQuery()
             Catch ex As Exception
-                intpl = intpl + 1
+                failed1 = failed1 + 1
             End Try
         End While
         readr1.Close()
