@@ -70,20 +70,20 @@ Public Class date1
     Public Sub calc1(ByVal dt1 As Date, ByVal dt2 As Date)
         ' calctotal1 must run first because the % Expense query embeds the tdebit1 it sets.
         calctotal1(dt1, dt2)
-        Dim cls1 As New database1
-        Dim dr1 As Integer = DateDiff(DateInterval.Day, dt1, dt2)
+        Dim db1 As New database1
+        Dim days1 As Integer = DateDiff(DateInterval.Day, dt1, dt2)
         Dim dd As Decimal
-        dd = dr1 / 30
+        dd = days1 / 30
         ' tdebit1 is joined into the SQL as text, and so are the dates. This relies on the en-US
         ' culture set in date1_Load so they render with a "." decimal point and month/day/year
         ' order. Each % Expense is that category's share of the debit total; for example 450 of
         ' 1800 gives 25. Sorting descending puts the largest share in row 0, which the chart and
         ' LinkLabel15 read.
         Dim cmdstring1 As String = "SELECT CASE category WHEN '' THEN 'unassigned' ELSE category END AS Category, ROUND(SUM(amount), 2) AS Expense, Round(SUM(credit1),2) AS Credit, ROUND(SUM(amount) / " & tdebit1 & " * 100, 2) AS [% Expense] FROM tr1 WHERE (date BETWEEN '" & dt1 & "' AND '" & dt2 & "') GROUP BY category order by [% Expense] desc"
-        cls1.loaddgview1(DataGridView1, cmdstring1)
+        db1.loaddgview1(DataGridView1, cmdstring1)
         ' The left join keeps categories that have no category1 row; their Budget is null.
         Dim cmdstring2 As String = "SELECT tbl1.Category, tbl1.debit AS [Actual Expense], CASE category1.budget WHEN '' THEN 'unassigned' ELSE category1.budget END AS Budget FROM (SELECT CASE category WHEN '' THEN 'unassigned' ELSE category END AS Category, ROUND(SUM(amount), 2) AS debit, SUM(credit1) AS Expr1 FROM tr1 WHERE (date BETWEEN '" & dt1 & "' AND '" & dt2 & "') GROUP BY category) AS tbl1 LEFT OUTER JOIN category1 ON tbl1.Category = category1.category order by [Actual Expense] desc"
-        cls1.loaddgview1(DataGridView2, cmdstring2)
+        db1.loaddgview1(DataGridView2, cmdstring2)
     End Sub
     Public Sub load1()
         Dim cls2 As New calcallbal1
@@ -149,19 +149,19 @@ Public Class date1
         Dim cmd1 As New SqlServerCe.SqlCeCommand
 
         cmd1.Connection = cn1
-        Dim idcnt1123 As Integer = 0
+        Dim count1 As Integer = 0
         cmd1.CommandText = "Select count(*) from tr1"
         Dim dr1 As SqlServerCe.SqlCeDataReader = cmd1.ExecuteReader
         Do While dr1.Read = True
             Try
-                idcnt1123 = Convert.ToInt32(dr1.GetValue(0))
+                count1 = Convert.ToInt32(dr1.GetValue(0))
             Catch ex As Exception
 
             End Try
         Loop
         dr1.Close()
         cn1.Close()
-        Return idcnt1123
+        Return count1
     End Function
 
     Public Sub loadls1()
@@ -405,8 +405,8 @@ Public Class date1
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        Dim cls1 As New database1
-        If cls1.checkaccounts > 0 Then
+        Dim db1 As New database1
+        If db1.checkaccounts > 0 Then
         Else
             MsgBox("Please add accounts.", MsgBoxStyle.Information, "Information")
             Exit Sub
@@ -456,7 +456,7 @@ Public Class date1
         Catch ex As Exception
             ' Errors must be caught on this thread. An unhandled exception on a worker thread ends
             ' the whole process.
-            MsgBox("Import error." & vbCrLf & ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Import error." & vbCrLf & ex.Message, MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
@@ -824,7 +824,7 @@ Public Class date1
             autoupdateri1.Close()
         Catch ex As Exception
 
-            MsgBox("Error:" & vbCrLf & ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Error:" & vbCrLf & ex.Message, MsgBoxStyle.Information, "Information")
         End Try
         autoupdateri1.MdiParent = MDIParent1
         autoupdateri1.Show()
@@ -849,20 +849,20 @@ Public Class date1
     End Sub
 
     Private Sub LinkLabel15_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel15.LinkClicked
-        Dim stc2 As String
-        stc2 = "http://www.finance-tools.example/myoffers1.aspx?category="
+        Dim url1 As String
+        url1 = "http://www.finance-tools.example/myoffers1.aspx?category="
         Try
             If DataGridView1.RowCount > 0 Then
                 ' Row 0 holds the category with the largest expense share. Its text is appended to
                 ' the query string as it stands.
-                stc2 += DataGridView1.Rows(0).Cells(0).Value.ToString
+                url1 += DataGridView1.Rows(0).Cells(0).Value.ToString
             Else
-                stc2 += "none"
+                url1 += "none"
             End If
         Catch ex As Exception
 
         End Try
-        WebBrowser1.Navigate(stc2)
+        WebBrowser1.Navigate(url1)
     End Sub
 
 End Class
