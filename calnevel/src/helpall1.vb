@@ -24,8 +24,7 @@ Public Class helpall1
         Return st
     End Function
     Public Function importprofile() As String
-        Dim st As String = "You can import/merge a profile to the currently logged in profile by selecting the profile that you want to import from the dropdown and providing the password. You can import/merge profiles to have a holistic view of your financial health."
-        Return st
+        Return "You can import/merge a profile to the currently logged in profile by selecting the profile that you want to import from the dropdown and providing the password. You can import/merge profiles to have a holistic view of your financial health."
     End Function
     Public Function newaccounts() As String
         Dim st As String = "To add an account, enter the desired username, account id, balance, and click Add. "
@@ -35,8 +34,7 @@ Public Class helpall1
     Public Function editaccounts() As String
         ' The cut-off by last updated date is only described here. If that import rule changes,
         ' this paragraph has to be edited by hand to match.
-        Dim st As String = "Change the details of your account by simply clicking on the detail and entering the new detail. Please note that when you import any statement, only the transactions in the statement which occurred later than the last updated date of the account will be added to the account you are importing into. Other transactions occurring prior to the last updated date will not be reflected in the balance."
-        Return st
+        Return "Change the details of your account by simply clicking on the detail and entering the new detail. Please note that when you import any statement, only the transactions in the statement which occurred later than the last updated date of the account will be added to the account you are importing into. Other transactions occurring prior to the last updated date will not be reflected in the balance."
     End Function
     Public Function addtransactions() As String
         Dim st As String = "To add a transaction, select the account that the transaction belongs to, select the vendor, and enter the desired amount and the date of transaction. If the vendor is not present, add a vendor by entering the vendor name in the Add Vendor text box and click Add."
@@ -46,8 +44,7 @@ Public Class helpall1
         Return st
     End Function
     Public Function edittransactions() As String
-        Dim st As String = "Simply double click on the category to change the account and category details. Select the transaction detail and enter the new data to change other details of the account."
-        Return st
+        Return "Simply double click on the category to change the account and category details. Select the transaction detail and enter the new data to change other details of the account."
     End Function
     Public Function mergesplittransall1() As String
         Dim st As String = "You can split a transaction to keep a better track of your expenses. Imagine yourself taking out cash from ATM and spending it on three different vendors. On the flip side, you can merge transactions as well. Imagine yourself buying the same item from the same store multiple times and you want to track those transactions as one transaction."
