@@ -9,13 +9,13 @@ Public Class payeerulesclass1
             cmd2.CommandText = "Select payee,renameto from tblprules1"
             Dim dr As SqlCeDataReader
             dr = cmd2.ExecuteReader
-            Dim obj As New database1
+            Dim db1 As New database1
             Dim str As String
             While dr.Read
                 ' Every tr1 payee containing the rule text becomes renameto, so rule AMZ to Amazon
                 ' renames AMZ Mktp. Quotes are doubled, and rules run in read order.
                 str = "Update tr1 set payee='" & dr.GetString(1).Replace("'", "''") & "' where payee like '%" & dr.GetString(0).Replace("'", "''") & "%'"
-                obj.insertdata1(str)
+                db1.insertdata1(str)
             End While
             dr.Close()
             con1.Close()

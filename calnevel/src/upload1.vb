@@ -110,8 +110,8 @@ Public Class upload1
             Return invalid1
         End Try
 
-        Dim c1 As New database1
-        c1.insertdata1("Delete from temptr12")
+        Dim db1 As New database1
+        db1.insertdata1("Delete from temptr12")
         Dim m1 As New moneyimport1
         Dim seq1 As Integer = m1.getidcnt1() + 1
         Dim first1 As Integer = seq1
