@@ -20,15 +20,15 @@ Public Class viewetr1
         Try
             showreport1(ComboBox1.Text)
         Catch ex As Exception
-            MsgBox("Error loading report" & vbCrLf & ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Error loading report" & vbCrLf & ex.Message, MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
     Sub showreport1(ByVal report1 As String)
         Dim rep1 As New expenser1
         rep1.loadreports(report1)
-        Dim obj1 As New database1
-        obj1.loaddgview1(DataGridView1, "Select name1 as Report,payee as Vendor,category as Category,date as Date,amount as Expense,credit1 as Credit from temptblerep1 order by date")
+        Dim db1 As New database1
+        db1.loaddgview1(DataGridView1, "Select name1 as Report,payee as Vendor,category as Category,date as Date,amount as Expense,credit1 as Credit from temptblerep1 order by date")
         Using cn As New SqlCeConnection
             cn.ConnectionString = My.Settings.Test11ConnectionString
             cn.Open()
