@@ -28,12 +28,9 @@ Public Class familyall1
             ' RowCount - 2 stops before the grid's empty new-row placeholder, which would
             ' otherwise fail the empty check.
             For rowi = 0 To Me.DataGridView1.RowCount - 2
-                Dim row As Integer = rowi
-
                 ' Columns 0 to 2 are name, relationship and birth date. The hidden id (3) and the
                 ' Delete button (4) are not checked.
                 For coli = 0 To 2
-                    Dim col As Integer = coli
                     If DataGridView1.Rows(rowi).Cells(coli).Value.ToString = "" Then
                         MsgBox("Name,relationship or birthday should not be empty.", MsgBoxStyle.Information, "Information")
                         Exit Sub
@@ -62,8 +59,8 @@ Public Class familyall1
             ' Column 4 is the Delete button. The row is matched by name, relationship and birth
             ' date, not by id. Row -1 is the header and the new-row line has no id.
             If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 AndAlso DataGridView1.Rows(e.RowIndex).Cells(3).Value IsNot Nothing Then
-                Dim fam01 As New database1
-                fam01.deletefam1(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString, DataGridView1.Rows(e.RowIndex).Cells(1).Value.ToString, Convert.ToDateTime(DataGridView1.Rows(e.RowIndex).Cells(2).Value))
+                Dim db1 As New database1
+                db1.deletefam1(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString, DataGridView1.Rows(e.RowIndex).Cells(1).Value.ToString, Convert.ToDateTime(DataGridView1.Rows(e.RowIndex).Cells(2).Value))
                 ' ClearBeforeFill is set, so the refill discards any unsaved grid edits.
                 Me.Tblfam1TableAdapter.Fill(Me.DataSet1.tblfam1)
 
