@@ -13,7 +13,7 @@ Public Class search1
     ''' </summary>
     Public Sub loadkeywordsall1()
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\ccs51.csv") Then
-            Dim ans1() As String
+            Dim fields1() As String
             Dim cmdtxt1 As String
             cmdtxt1 = "Delete from searchall1"
             insertdata1(cmdtxt1)
@@ -21,8 +21,8 @@ Public Class search1
             For i As Integer = 0 To lines1.Length - 1 Step 1
                 ' Splits on every comma with no quoting, so a comma inside a field shifts the
                 ' columns. Fields after the third are ignored.
-                ans1 = lines1(i).Split(Chr(44))
-                cmdtxt1 = "Insert into searchall1(keyword1,title1,form1) values('" & Replace(ans1(0), "'", "''") & "','" & Replace(ans1(1), "'", "''") & "','" & Replace(ans1(2), "'", "''") & "')"
+                fields1 = lines1(i).Split(Chr(44))
+                cmdtxt1 = "Insert into searchall1(keyword1,title1,form1) values('" & Replace(fields1(0), "'", "''") & "','" & Replace(fields1(1), "'", "''") & "','" & Replace(fields1(2), "'", "''") & "')"
                 insertdata1(cmdtxt1)
             Next i
             Try
@@ -72,26 +72,26 @@ Public Class search12
             Dim cmd1 As New SqlCeCommand
             cmd1.Connection = con1
             cmd1.CommandText = "Select keyword1, title1,form1 from searchall1"
-            Dim read As SqlCeDataReader = cmd1.ExecuteReader()
-            While read.Read()
-                ls1.Items.Add(read.GetString(0))
-                ls2.Items.Add(read.GetString(1))
-                ls3.Items.Add(read.GetString(2))
+            Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader()
+            While dr1.Read()
+                ls1.Items.Add(dr1.GetString(0))
+                ls2.Items.Add(dr1.GetString(1))
+                ls3.Items.Add(dr1.GetString(2))
             End While
-            read.Close()
+            dr1.Close()
             con1.Close()
         End Using
     End Sub
 
     Public Sub loaddgview1(ByVal DataGridView1 As DataGridView, ByVal searchstr1 As String)
         Try
-            Dim ans() As String
+            Dim words1() As String
             Dim tbl As New DataTable
             Dim colname1 As New DataColumn("Name", GetType(String))
             Dim colmatch1 As New DataColumn("Matches", GetType(Integer))
             Dim colmul1 As New DataColumn("Occurences", GetType(Integer))
             Dim colform1 As New DataColumn("Form", GetType(String))
-            Dim ii1, jj1, b As Integer
+            Dim ii1, jj1, matches1 As Integer
             tbl.Columns.Add(colname1) : tbl.Columns.Add(colmatch1) : tbl.Columns.Add(colmul1) : tbl.Columns.Add(colform1)
             ii1 = 0
             jj1 = 0 'cnt occurences for pattern
@@ -99,16 +99,16 @@ Public Class search12
             ' '(' act as pattern syntax. An invalid pattern throws into the outer Catch and leaves
             ' the grid unchanged. Two spaces in a row give an empty pattern, which matches at
             ' every position: 5 times in "loan".
-            ans = searchstr1.Split(Chr(32))
+            words1 = searchstr1.Split(Chr(32))
             For i As Integer = 0 To ls1.Items.Count - 1 Step 1
-                For j As Integer = 0 To ans.Length - 1 Step 1
-                    Dim rg1 As New Regex(ans(j), RegexOptions.IgnoreCase)
-                    b = rg1.Matches(ls1.Items(i).ToString).Count
+                For j As Integer = 0 To words1.Length - 1 Step 1
+                    Dim rg1 As New Regex(words1(j), RegexOptions.IgnoreCase)
+                    matches1 = rg1.Matches(ls1.Items(i).ToString).Count
                     ' ii1 counts search words that matched at least once, and jj1 counts all
                     ' matches. For "tax pay" against "tax tax payment", Matches is 2 and
                     ' Occurences is 3.
-                    If b > 0 Then ii1 += 1
-                    jj1 += b
+                    If matches1 > 0 Then ii1 += 1
+                    jj1 += matches1
                 Next j
                 If ii1 > 0 And jj1 > 0 Then 'atleast one keyword match
                     Dim rownew1 As DataRow = tbl.NewRow
