@@ -54,8 +54,7 @@ Public Class Chase
         Dim ir1 As New importrules1()
         ir1.updateall()
         Dim cl1 As New database1()
-        Dim strsql1 As String = "Delete from temptr12"
-        cl1.insertdata1(strsql1)
+        cl1.insertdata1("Delete from temptr12")
         If error1 IsNot Nothing Then Throw error1
     End Sub
     Sub updatebalance1(ByVal str1 As String)
@@ -73,8 +72,8 @@ Public Class Chase
             Dim strarr1() As String = str1.Split("~")
 
 
-            For tmp As Integer = 1 To 1
-                Dim templn1 As String = strarr1(tmp)
+            For i As Integer = 1 To 1
+                Dim templn1 As String = strarr1(i)
                 Dim strarr2() As String = templn1.Split("^")
                 Dim balance1 As String = strarr2(3).Replace("$", "")
 
@@ -94,10 +93,10 @@ Public Class Chase
                     cmd2.ExecuteNonQuery()
 
                 Catch es As Exception
-                    MsgBox(cmd2.CommandText + vbNewLine + es.Message.ToString)
+                    MsgBox(cmd2.CommandText + vbNewLine + es.Message)
                 End Try
 
-            Next tmp
+            Next i
             con.Close()
 
         End Using
@@ -116,8 +115,8 @@ Public Class Chase
             Dim amount1 As String
             ' Starts at 1, so the first "~" segment is skipped, and stops before the empty piece
             ' after the last "~". An input with no "~" stages nothing.
-            For tmp As Integer = 1 To strarr1.Length - 2
-                Dim templn1 As String = strarr1(tmp)
+            For i As Integer = 1 To strarr1.Length - 2
+                Dim templn1 As String = strarr1(i)
                 Dim strarr2() As String = templn1.Split("^")
                 Dim posteddate1 As String = strarr2(0)
                 Dim payee1 As String = strarr2(3).Replace("'", "").Replace("&nbsp", "").Replace("<BR>", "")
@@ -157,7 +156,7 @@ Public Class Chase
                 End If
                 cmd.ExecuteNonQuery()
                 id1 = id1 + 1
-            Next tmp
+            Next i
             con.Close()
 
         End Using

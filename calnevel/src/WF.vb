@@ -88,8 +88,8 @@ Public Class WF
             cmd.Connection = con
             cmd.CommandText = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@payee,@date1,@amount,@credit1,@accounts,@fitid)"
             Dim rows1() As String = str1.Split("~")
-            For tmp As Integer = 1 To rows1.Length - 1
-                Dim cells1() As String = rows1(tmp).Split("^")
+            For i As Integer = 1 To rows1.Length - 1
+                Dim cells1() As String = rows1(i).Split("^")
                 If cells1.Length < 4 Then Continue For
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@payee", cells1(1).Replace("&nbsp;", "").Replace("<BR>", "").Replace("'", "").Trim)
