@@ -184,7 +184,7 @@ Public Class autoimportallaccounts1
             Dim s1 As New sbi2(username, password, accounts, acctid)
         Catch ex As Exception
 
-            Me.error1 = Me.error1 & "Error importing State Bank of India. " & ex.Message.ToString() & vbCrLf
+            Me.error1 = Me.error1 & "Error importing State Bank of India. " & ex.Message & vbCrLf
             error2 = error2 & "Error importing State Bank of India. " & vbCrLf
         End Try
         
@@ -194,7 +194,7 @@ Public Class autoimportallaccounts1
         Try
             Dim axis1 As New Axis12(username, password, accounts, acctid, type1)
         Catch ex As Exception
-            Me.error1 = Me.error1 & "Error importing Axis Bank. " & ex.Message.ToString() & vbCrLf
+            Me.error1 = Me.error1 & "Error importing Axis Bank. " & ex.Message & vbCrLf
             error2 = error2 & "Error importing Axis Bank. " & vbCrLf
         End Try
         
@@ -204,7 +204,7 @@ Public Class autoimportallaccounts1
         Try
             Dim icici12 As New icici1(username, password, accounts, acctid)
         Catch ex As Exception
-            Me.error1 = Me.error1 & "Error importing ICICI Bank. " & ex.Message.ToString() & vbCrLf
+            Me.error1 = Me.error1 & "Error importing ICICI Bank. " & ex.Message & vbCrLf
             error2 = error2 & "Error importing ICICI Bank. " & vbCrLf
         End Try
         
@@ -214,7 +214,7 @@ Public Class autoimportallaccounts1
             ' WF takes acctid before the account name, unlike the other importers.
             Dim wells As New WF(username, password, acctid, accounts, type1)
         Catch ex As Exception
-            Me.error1 = Me.error1 & "Error importing Wells Fargo. " & ex.Message.ToString() & vbCrLf
+            Me.error1 = Me.error1 & "Error importing Wells Fargo. " & ex.Message & vbCrLf
             error2 = error2 & "Error importing Wells Fargo. " & vbCrLf
         End Try
         
@@ -226,7 +226,7 @@ Public Class autoimportallaccounts1
                 Dim boa12 As New boa1(username, password, accounts, acctid, type1, Me.state1, i1)
             Next
         Catch ex As Exception
-            Me.error1 = Me.error1 & "Error importing Bank of America. " & ex.Message.ToString() & vbCrLf
+            Me.error1 = Me.error1 & "Error importing Bank of America. " & ex.Message & vbCrLf
 
             error2 = error2 & "Error importing Bank of America. " & vbCrLf
         End Try
@@ -237,7 +237,7 @@ Public Class autoimportallaccounts1
         Try
             Dim chase12 As New Chase(username, password, accounts, acctid, type1)
         Catch ex As Exception
-            Me.error1 = Me.error1 & "Error importing Chase. " & ex.Message.ToString() & vbCrLf
+            Me.error1 = Me.error1 & "Error importing Chase. " & ex.Message & vbCrLf
             error2 = error2 & "Error importing Chase. " & vbCrLf
         End Try
 
