@@ -46,7 +46,7 @@ Public Class ball12
             Exit Sub
         End If
 
-        Dim r As String = ""
+        Dim errors1 As String = ""
 
         ' These defaults let balance, date, user ID and password pass the required-field scan
         ' below. State is not defaulted, so it stays required.
@@ -69,32 +69,32 @@ Public Class ball12
             ' The last column (supported) is left out because it is filled only after this check.
             For j As Integer = 0 To DataGridView1.ColumnCount - 2
                 If DataGridView1.Rows(i).Cells(j).Value.ToString = "" Then
-                    r = r + "Row " & i + 1 & " Column " & j + 1 & vbCrLf
+                    errors1 = errors1 + "Row " & i + 1 & " Column " & j + 1 & vbCrLf
                 End If
             Next
         Next
 
 
-        If r.Length > 0 Then
-            r = "All fields marked with * are required. Error in following cells." & vbCrLf & r
-            MsgBox(r, MsgBoxStyle.Information, "Information")
+        If errors1.Length > 0 Then
+            errors1 = "All fields marked with * are required. Error in following cells." & vbCrLf & errors1
+            MsgBox(errors1, MsgBoxStyle.Information, "Information")
             Exit Sub
         End If
 
 
         Dim output As String = ""
 
-        Dim banka As String = ""
+        Dim bank1 As String = ""
         Dim acctype As String
 
         For i As Integer = 0 To DataGridView1.Rows.Count - 2
-            banka = DataGridView1.Rows(i).Cells(7).Value.ToString
+            bank1 = DataGridView1.Rows(i).Cells(7).Value.ToString
             acctype = DataGridView1.Rows(i).Cells(2).Value.ToString
             Dim acctname As String = DataGridView1.Rows(i).Cells(0).Value.ToString
             ' Exact names are matched first, then substrings, and the first matching branch wins,
             ' so a bank name containing two of these words is judged by the earlier branch.
             ' Account types are compared upper-cased, so "Savings Account" matches "SAVINGS".
-            If banka = "State Bank of India" Then
+            If bank1 = "State Bank of India" Then
                 If acctype.ToUpper.Contains("SAVINGS") Then
                     output = acctname & " is supported for automatic import." & vbCrLf
                     ' The Yes/No flag is set before the Update below, so it is saved with the row.
@@ -103,7 +103,7 @@ Public Class ball12
                     DataGridView1.Rows(i).Cells(10).Value = "No"
                     output = acctname & " is not supported for automatic import.Please try manual import or automated import." & vbCrLf
                 End If
-            ElseIf banka = "ICICI Bank" Then
+            ElseIf bank1 = "ICICI Bank" Then
                 If acctype.ToUpper.Contains("SAVINGS") Then
                     output = acctname & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(i).Cells(10).Value = "Yes"
@@ -111,7 +111,7 @@ Public Class ball12
                     DataGridView1.Rows(i).Cells(10).Value = "No"
                     output = acctname & " is not supported for automatic import.Please try manual import or automated import." & vbCrLf
                 End If
-            ElseIf banka.Contains("Axis") Then
+            ElseIf bank1.Contains("Axis") Then
                 If acctype.ToUpper.Contains("OPERATIVE") OrElse acctype.ToUpper.Contains("TERM") Then
                     output = acctname & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(i).Cells(10).Value = "Yes"
@@ -119,7 +119,7 @@ Public Class ball12
                     DataGridView1.Rows(i).Cells(10).Value = "No"
                     output = acctname & " is not supported for automatic import.Please try manual import or automated import." & vbCrLf
                 End If
-            ElseIf banka.Contains("America") Then
+            ElseIf bank1.Contains("America") Then
                 If acctype.ToUpper.Contains("CREDIT") Then
                     output = acctname & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(i).Cells(10).Value = "Yes"
@@ -127,12 +127,12 @@ Public Class ball12
                     DataGridView1.Rows(i).Cells(10).Value = "No"
                     output = acctname & " is not supported for automatic import.Please try manual import or automated import." & vbCrLf
                 End If
-            ElseIf banka.Contains("Fargo") Then
+            ElseIf bank1.Contains("Fargo") Then
                 output = acctname & " is supported for automatic import." & vbCrLf
                 DataGridView1.Rows(i).Cells(10).Value = "Yes"
 
 
-            ElseIf banka.Contains("Chase") Then
+            ElseIf bank1.Contains("Chase") Then
                 If acctype.ToUpper.Contains("CREDIT") Then
                     output = acctname & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(i).Cells(10).Value = "Yes"
@@ -153,8 +153,8 @@ Public Class ball12
             ' The grid edits are saved before loadaccounts runs and the table is refilled, so both
             ' see the new rows.
             Tbalances1TableAdapter.Update(DataSet1.tbalances1)
-            Dim cls1 As New classacc1
-            cls1.loadaccounts()
+            Dim acc1 As New classacc1
+            acc1.loadaccounts()
 
             Tbalances1TableAdapter.Fill(Me.DataSet1.tbalances1)
 
@@ -196,7 +196,7 @@ Public Class ball12
             End If
 
         Catch ex As Exception
-            MsgBox("Error connecting to database" & vbCrLf & ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Error connecting to database" & vbCrLf & ex.Message, MsgBoxStyle.Information, "Information")
             Exit Sub
         End Try
 
@@ -222,7 +222,7 @@ Public Class ball12
             End If
 
         Catch ex As Exception
-            MsgBox("Error connecting to database" & vbCrLf & ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Error connecting to database" & vbCrLf & ex.Message, MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
