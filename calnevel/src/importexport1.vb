@@ -50,17 +50,15 @@ Public Class sbi2
         Dim ir1 As New importrules1
         ir1.updateall()
         Dim c1 As New database1
-        Dim cmdtxt1 As String
-        cmdtxt1 = "Delete from temptr12"
-        c1.insertdata1(cmdtxt1)
+        c1.insertdata1("Delete from temptr12")
         If error1 IsNot Nothing Then Throw error1
     End Sub
     Public Sub insert1(ByVal str1 As String)
         ' Rows are separated by '~' and cells by '^'. The loop starts at index 2, so the first two
         ' '~' segments are never stored, and stops before the empty piece after the last '~'.
-        Dim ans1() As String = str1.Split(Chr(126))
+        Dim rows1() As String = str1.Split(Chr(126))
         Dim cnt1 As Integer
-        cnt1 = ans1.Length
+        cnt1 = rows1.Length
         Dim amount1 As String = ""
         Dim amount12 As Double
         Using con1 As New SqlCeConnection()
@@ -69,23 +67,23 @@ Public Class sbi2
             Dim cmd1 As New SqlCeCommand
             cmd1.Connection = con1
             For i1 As Integer = 2 To cnt1 - 2 Step 1
-                Dim ans12() As String = ans1(i1).Split(Chr(94))
+                Dim cells1() As String = rows1(i1).Split(Chr(94))
                 Dim date1 As Date
                 ' The date is the text before the first '<' once "&nbsp; " is removed, parsed in
                 ' the current culture. A cell with no '<' makes Substring throw, and nothing
                 ' inside insert1 catches it, so the rows after it are not stored.
-                date1 = Convert.ToDateTime(ans12(0).Replace("&nbsp; ", "").Substring(0, ans12(0).Replace("&nbsp; ", "").IndexOf("<")))
+                date1 = Convert.ToDateTime(cells1(0).Replace("&nbsp; ", "").Substring(0, cells1(0).Replace("&nbsp; ", "").IndexOf("<")))
                 Dim payee1, amount, credit1 As String
-                payee1 = ans12(1).Replace("&nbsp; ", "").Replace("<BR>", "")
+                payee1 = cells1(1).Replace("&nbsp; ", "").Replace("<BR>", "")
                 ' Cells 3, 4 and 5 hold amount, credit and balance. Cell 2 is never read. Amount and
                 ' credit lose their thousands separators.
-                amount = ans12(3).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
-                credit1 = ans12(4).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
-                amount1 = ans12(5).Replace("&nbsp; ", "").Replace("<BR>", "")
+                amount = cells1(3).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
+                credit1 = cells1(4).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
+                amount1 = cells1(5).Replace("&nbsp; ", "").Replace("<BR>", "")
                 cmd1.CommandText = "Delete from tr1 where accounts1='" & Replace(accounts, "'", "''") & "' and payee='" & Replace(payee1, "'", "''") & "' and date='" & date1 & "' and amount='" & Replace(amount, "'", "''") & "' and credit1='" & Replace(credit1, "'", "''") & "'"
                 Try
                 Catch ex As Exception
-                    MsgBox(cmd1.CommandText & vbNewLine & ex.Message.ToString)
+                    MsgBox(cmd1.CommandText & vbNewLine & ex.Message)
                 End Try
                 Dim idnew1 As Integer
                 idnew1 = getidcnt1() + 1
@@ -123,14 +121,14 @@ Public Class sbi2
         cmd1.Connection = con1
         Dim cnt1 As Integer = 0
         cmd1.CommandText = "Select max(id) from tr1"
-        Dim read As SqlCeDataReader = cmd1.ExecuteReader()
-        While read.Read()
+        Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader()
+        While dr1.Read()
             Try
-                cnt1 = Convert.ToInt32((read.GetValue(0)))
+                cnt1 = Convert.ToInt32((dr1.GetValue(0)))
             Catch ex As Exception
             End Try
         End While
-        read.Close()
+        dr1.Close()
         con1.Close()
         Return cnt1
     End Function
@@ -179,10 +177,8 @@ Public Class sbi2
         firstpos = 0
         secondpos = 0
         Dim ts1 As String = ""
-        Dim amount, c1 As String
-        Dim date1 As DateTime
-        Dim amount12 As Double
-        Dim a1 As Integer = 0
+        Dim joined1 As String
+        Dim col1 As Integer = 0
         For i As Integer = 0 To 5 Step 1
             secondpos = str1.IndexOf("<TD", firstpos + 1)
             firstpos = (secondpos + 1)
@@ -191,16 +187,16 @@ Public Class sbi2
             secondpos = str1.IndexOf("</TD>", firstpos + 1)
             ts1 = str1.Substring(firstpos + 1, secondpos - firstpos - 1)
             firstpos = secondpos
-            If a1 = 5 Then
+            If col1 = 5 Then
                 ts1 = ts1.Substring(1)
-            ElseIf a1 = 4 Then
+            ElseIf col1 = 4 Then
                 ts1 = ts1.Replace("<BR>", "")
             End If
-            amount &= ts1 & ","
-            a1 += 1
+            joined1 &= ts1 & ","
+            col1 += 1
         Next i
 
-        MsgBox(amount)
+        MsgBox(joined1)
     End Sub
 End Class
 
@@ -242,9 +238,9 @@ Public Class sbi3
         End Try
     End Sub
     Public Sub insert1(ByVal str1 As String)
-        Dim ans1() As String = str1.Split(Chr(126))
+        Dim rows1() As String = str1.Split(Chr(126))
         Dim cnt1 As Integer
-        cnt1 = ans1.Length
+        cnt1 = rows1.Length
         Dim amount1 As String = ""
         Dim amount12 As Double
         Using con1 As New SqlCeConnection()
@@ -253,14 +249,14 @@ Public Class sbi3
             Dim cmd1 As New SqlCeCommand
             cmd1.Connection = con1
             For i1 As Integer = 2 To cnt1 - 2 Step 1
-                Dim ans12() As String = ans1(i1).Split(Chr(94))
+                Dim cells1() As String = rows1(i1).Split(Chr(94))
                 Dim date1 As Date
-                date1 = Convert.ToDateTime(ans12(0).Replace("&nbsp; ", "").Substring(0, ans12(0).Replace("&nbsp; ", "").IndexOf("<")))
+                date1 = Convert.ToDateTime(cells1(0).Replace("&nbsp; ", "").Substring(0, cells1(0).Replace("&nbsp; ", "").IndexOf("<")))
                 Dim payee1, amount, credit1 As String
-                payee1 = ans12(1).Replace("&nbsp; ", "").Replace("<BR>", "")
-                amount = ans12(3).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
-                credit1 = ans12(4).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
-                amount1 = ans12(5).Replace("&nbsp; ", "").Replace("<BR>", "")
+                payee1 = cells1(1).Replace("&nbsp; ", "").Replace("<BR>", "")
+                amount = cells1(3).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
+                credit1 = cells1(4).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
+                amount1 = cells1(5).Replace("&nbsp; ", "").Replace("<BR>", "")
                 ' The delete runs before the insert, so importing an overlapping date range
                 ' replaces rows that match on account, payee, date, amount and credit instead of
                 ' adding them twice.
@@ -268,7 +264,7 @@ Public Class sbi3
                 Try
                     cmd1.ExecuteNonQuery()
                 Catch ex As Exception
-                    MsgBox(cmd1.CommandText & vbNewLine & ex.Message.ToString)
+                    MsgBox(cmd1.CommandText & vbNewLine & ex.Message)
                 End Try
                 Dim id1 As Integer
                 ' The fitid is one above tr1's largest id at the moment this row is written. It is
@@ -297,14 +293,14 @@ Public Class sbi3
         cmd1.Connection = con1
         Dim cnt1 As Integer = 0
         cmd1.CommandText = "Select max(id) from tr1"
-        Dim read As SqlCeDataReader = cmd1.ExecuteReader()
-        While read.Read()
+        Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader()
+        While dr1.Read()
             Try
-                cnt1 = Convert.ToInt32((read.GetValue(0)))
+                cnt1 = Convert.ToInt32((dr1.GetValue(0)))
             Catch ex As Exception
             End Try
         End While
-        read.Close()
+        dr1.Close()
         con1.Close()
         Return cnt1
     End Function
@@ -342,10 +338,8 @@ Public Class sbi3
         firstpos = 0
         secondpos = 0
         Dim ts1 As String = ""
-        Dim amount, c1 As String
-        Dim date1 As DateTime
-        Dim amount12 As Double
-        Dim a1 As Integer = 0
+        Dim joined1 As String
+        Dim col1 As Integer = 0
         For i As Integer = 0 To 5 Step 1
             secondpos = str1.IndexOf("<TD", firstpos + 1)
             firstpos = (secondpos + 1)
@@ -354,15 +348,15 @@ Public Class sbi3
             secondpos = str1.IndexOf("</TD>", firstpos + 1)
             ts1 = str1.Substring(firstpos + 1, secondpos - firstpos - 1)
             firstpos = secondpos
-            If a1 = 5 Then
+            If col1 = 5 Then
                 ts1 = ts1.Substring(1)
-            ElseIf a1 = 4 Then
+            ElseIf col1 = 4 Then
                 ts1 = ts1.Replace("<BR>", "")
             End If
-            amount &= ts1 & ","
-            a1 += 1
+            joined1 &= ts1 & ","
+            col1 += 1
         Next i
 
-        MsgBox(amount)
+        MsgBox(joined1)
     End Sub
 End Class
