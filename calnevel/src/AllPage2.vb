@@ -39,8 +39,7 @@ Public Class AllPage2
     End Function
 
     Public Function isworking() As Boolean
-        Dim hh As Boolean = checkbusy()
-        If hh Then Return True
+        If checkbusy() Then Return True
         Return _isr
 
     End Function
@@ -198,20 +197,20 @@ Public Class AllPage2
             System.Windows.Forms.Application.DoEvents()
         End While
 
-        Dim stf3, stf2, stf1, stf4 As String
-        stf3 = accountnumber
-        stf2 = ""
-        stf1 = ""
-        stf4 = ""
+        Dim acct1, link1, linkdigits1, acctdigits1 As String
+        acct1 = accountnumber
+        link1 = ""
+        linkdigits1 = ""
+        acctdigits1 = ""
 
 
         For index As Integer = 0 To Webbrowser1.Document.Links.Count - 1
-            stf2 = Webbrowser1.Document.Links(index).InnerHtml
-            If stf2 Is Nothing = False Then
-                If stf2.Length > 4 Then
-                    stf4 = stf3.Substring(stf3.Length - 4, 4)
-                    stf1 = stf2.Substring(stf2.Length - 4, 4)
-                    If stf4 = stf1 Then Webbrowser1.Document.Links(index).InvokeMember("click")
+            link1 = Webbrowser1.Document.Links(index).InnerHtml
+            If link1 Is Nothing = False Then
+                If link1.Length > 4 Then
+                    acctdigits1 = acct1.Substring(acct1.Length - 4, 4)
+                    linkdigits1 = link1.Substring(link1.Length - 4, 4)
+                    If acctdigits1 = linkdigits1 Then Webbrowser1.Document.Links(index).InvokeMember("click")
                 End If
             End If
         Next
@@ -224,23 +223,23 @@ Public Class AllPage2
             System.Windows.Forms.Application.DoEvents()
         End While
 
-        Dim stf3, stf2, stf1, stf4 As String
-        stf3 = accountnumber
-        stf2 = ""
-        stf1 = ""
-        stf4 = ""
+        Dim acct1, link1, linkdigits1, acctdigits1 As String
+        acct1 = accountnumber
+        link1 = ""
+        linkdigits1 = ""
+        acctdigits1 = ""
 
 
         For index As Integer = 0 To Webbrowser1.Document.Links.Count - 1
-            stf2 = Trim(Webbrowser1.Document.Links(index).InnerText)
-            If stf2 Is Nothing = False Then
-                If stf2.Length > 4 Then
-                    stf4 = stf3.Substring(stf3.Length - 4, 4)
+            link1 = Trim(Webbrowser1.Document.Links(index).InnerText)
+            If link1 Is Nothing = False Then
+                If link1.Length > 4 Then
+                    acctdigits1 = acct1.Substring(acct1.Length - 4, 4)
                     ' Takes 4 characters starting noofDigits from the end. For "Acct 6789 SB"
                     ' (length 12) with noofDigits 7, the start is 5 and the result is "6789".
                     ' noofDigits must be between 4 and the text length.
-                    stf1 = stf2.Substring(stf2.Length - noofDigits, 4)
-                    If stf4 = stf1 Then Webbrowser1.Document.Links(index).InvokeMember("click")
+                    linkdigits1 = link1.Substring(link1.Length - noofDigits, 4)
+                    If acctdigits1 = linkdigits1 Then Webbrowser1.Document.Links(index).InvokeMember("click")
                 End If
             End If
         Next
@@ -343,11 +342,8 @@ Public Class AllPage2
         While Me.isworking
             System.Windows.Forms.Application.DoEvents()
         End While
-        Dim text1 As String = ""
         ' The index is zero-based over every TABLE element in the document, nested ones included.
-        text1 = Webbrowser1.Document.GetElementsByTagName("Table")(index1).InnerHtml
-
-        Return text1
+        Return Webbrowser1.Document.GetElementsByTagName("Table")(index1).InnerHtml
 
     End Function
     Public Sub clickLinkByIndex(ByVal index1 As Integer)
@@ -508,12 +504,9 @@ Public Class AllPage2
             System.Windows.Forms.Application.DoEvents()
         End While
 
-        Dim contentstring1 As String = ""
         Dim h As HtmlElement
         Dim selectedoption As String
-        ' This local shadows the field of the same name, so the redirect settings are not changed
-        ' here.
-        Dim redirectcount As Integer
+        Dim optionvalue1 As Integer
 
         ' Selects the account on the element named "userAccountIndex" by setting its value to that
         ' of the first OPTION whose text contains accountNumber. The value is converted to
@@ -525,13 +518,13 @@ Public Class AllPage2
                 If h.Name = "userAccountIndex" Then
                     selectedoption = ""
 
-                    redirectcount = 0
+                    optionvalue1 = 0
                     For option1 As Integer = 0 To h.GetElementsByTagName("OPTION").Count - 1
                         selectedoption = h.GetElementsByTagName("OPTION")(option1).InnerText
 
                         If selectedoption.Contains(accountNumber) Then
-                            redirectcount = h.GetElementsByTagName("OPTION")(option1).GetAttribute("value")
-                            h.SetAttribute("value", redirectcount)
+                            optionvalue1 = h.GetElementsByTagName("OPTION")(option1).GetAttribute("value")
+                            h.SetAttribute("value", optionvalue1)
                             Exit For
                         End If
                     Next
@@ -548,10 +541,9 @@ Public Class AllPage2
             System.Windows.Forms.Application.DoEvents()
         End While
 
-        Dim contentstring1 As String = ""
         Dim h As HtmlElement
         Dim selectedoption As String
-        Dim redirectcount As Integer
+        Dim optionvalue1 As Integer
 
         For index As Integer = 0 To Webbrowser1.Document.All.Count - 1
             h = Webbrowser1.Document.All(index)
@@ -560,13 +552,13 @@ Public Class AllPage2
                 If h.Name = "userAccountIndex" Then
                     selectedoption = ""
 
-                    redirectcount = 0
+                    optionvalue1 = 0
                     For option1 As Integer = 0 To h.GetElementsByTagName("OPTION").Count - 1
                         selectedoption = h.GetElementsByTagName("OPTION")(option1).InnerText
 
                         If selectedoption.Contains(accountNumber) Then
-                            redirectcount = h.GetElementsByTagName("OPTION")(option1).GetAttribute("value")
-                            h.SetAttribute("value", redirectcount)
+                            optionvalue1 = h.GetElementsByTagName("OPTION")(option1).GetAttribute("value")
+                            h.SetAttribute("value", optionvalue1)
                             Exit For
                         End If
                     Next
