@@ -125,33 +125,33 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
-        Dim id As Integer = 0
+        Dim step1 As Integer = 0
         Dim sc As New sharesclass1
         sc.checkshares1()
-        id = id + 1
+        step1 = step1 + 1
         sc.savefamily1()
-        id = id + 1
+        step1 = step1 + 1
         Dim sp As savep1 = Nothing
         Try
             Cursor = Cursors.WaitCursor
             sp = New savep1
             sp.loadcategory1(My.Settings.profile)
-            id = id + 1
+            step1 = step1 + 1
             sp.loadrules1(My.Settings.profile)
-            id = id + 1
+            step1 = step1 + 1
             sp.loadtaxr1("")
-            id = id + 1
+            step1 = step1 + 1
             sp.loadtr1("")
-            id = id + 1
+            step1 = step1 + 1
             sp.loadtr11("")
-            id = id + 1
+            step1 = step1 + 1
             sp.loadtax1(My.Settings.profile)
-            id = id + 1
+            step1 = step1 + 1
             sp.closecon1()
             Cursor = Cursors.Default
         Catch ex As Exception
             If sp IsNot Nothing Then sp.closecon1()
-            MsgBox("Profiles save error. ID=" & id & " " & ex.Message.ToString, vbInformation, "Information")
+            MsgBox("Profiles save error. ID=" & step1 & " " & ex.Message, vbInformation, "Information")
             Cursor = Cursors.Default
         End Try
     End Sub
@@ -161,33 +161,33 @@ Partial Public Class MDIParent1
     ''' message has been shown), so callers do not go on as if it was saved.
     ''' </summary>
     Public Function saveprofiles1() As Boolean
-        Dim id As Integer = 0
+        Dim step1 As Integer = 0
         Dim sc As New sharesclass1
         sc.checkshares1()
-        id = id + 1
+        step1 = step1 + 1
         sc.savefamily1()
-        id = id + 1
+        step1 = step1 + 1
         Dim sp As savep1 = Nothing
         Try
             Cursor = Cursors.WaitCursor
             sp = New savep1
             sp.loadcategory1(My.Settings.profile)
-            id = id + 1
+            step1 = step1 + 1
             sp.loadrules1(My.Settings.profile)
-            id = id + 1
+            step1 = step1 + 1
             sp.loadtaxr1("")
-            id = id + 1
+            step1 = step1 + 1
             sp.loadtr1("")
-            id = id + 1
+            step1 = step1 + 1
             sp.loadtr11("")
-            id = id + 1
+            step1 = step1 + 1
             sp.loadtax1(My.Settings.profile)
-            id = id + 1
+            step1 = step1 + 1
             sp.closecon1()
             Cursor = Cursors.Default
         Catch ex As Exception
             If sp IsNot Nothing Then sp.closecon1()
-            MsgBox("Profiles save error. ErrorId=" & id & " " & ex.Message.ToString, vbInformation, "Information")
+            MsgBox("Profiles save error. ErrorId=" & step1 & " " & ex.Message, vbInformation, "Information")
             Cursor = Cursors.Default
             Return False
         End Try
@@ -198,7 +198,7 @@ Partial Public Class MDIParent1
         Try
             saveprofiles1()
         Catch ex As Exception
-            MsgBox("Profile Save Error. " & ex.Message.ToString, vbInformation, "Information")
+            MsgBox("Profile Save Error. " & ex.Message, vbInformation, "Information")
         End Try
     End Sub
 
@@ -328,7 +328,7 @@ Partial Public Class MDIParent1
         Try
             autoupdateri1.Close()
         Catch ex As Exception
-            MsgBox("Error:" & vbNewLine & ex.Message.ToString, vbInformation, "Information")
+            MsgBox("Error:" & vbNewLine & ex.Message, vbInformation, "Information")
         End Try
         autoupdateri1.MdiParent = Me
         autoupdateri1.Show()
