@@ -13,7 +13,7 @@ Public Class dashboarddrawing1
         g1.SmoothingMode = SmoothingMode.HighQuality
         g1.Clear(Color.White)
         Dim Font1 As New Font("Arial", 8)
-        Dim proportion As Double = 0
+        Dim startangle As Double = 0
         Dim degrees As Double
         Dim total As Double = 0
 
@@ -34,8 +34,8 @@ Public Class dashboarddrawing1
             ' For example, a value of 50 out of 200 gives 90 degrees. Angles are rounded only when
             ' drawn.
             degrees = ((Convert.ToDouble(dg1.Rows(i).Cells(3).Value)) / total) * 360
-            g1.FillPie(defaultBrushes(i), 15, 15, 170, 170, CInt(proportion), CInt(degrees))
-            proportion += degrees
+            g1.FillPie(defaultBrushes(i), 15, 15, 170, 170, CInt(startangle), CInt(degrees))
+            startangle += degrees
             If degrees > 0 Then
                 ' Legend entries are 36 px apart starting at y=16. "Other" sits below them at
                 ' y=160.
@@ -44,8 +44,8 @@ Public Class dashboarddrawing1
             End If
         Next
         ' "Other" is the rest of the circle.
-        degrees = 360 - proportion
-        g1.FillPie(defaultBrushes(4), 15, 15, 170, 170, CInt(proportion), CInt(degrees))
+        degrees = 360 - startangle
+        g1.FillPie(defaultBrushes(4), 15, 15, 170, 170, CInt(startangle), CInt(degrees))
         If degrees > 0 Then
             g1.FillRectangle(defaultBrushes(4), 225, 160, 20, 20)
             g1.DrawString("Other", Font1, Brushes.Blue, 260, 160)
