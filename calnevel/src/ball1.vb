@@ -174,7 +174,7 @@ Public Class ball1
             Tbalances1TableAdapter.Fill(Me.DataSet1.tbalances1)
             Button3.Enabled = True
         Catch ex As Exception
-            MsgBox("Error connecting to database" + vbCrLf + ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Error connecting to database" + vbCrLf + ex.Message, MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
@@ -307,7 +307,7 @@ Public Class ball1
                 Tbalances1TableAdapter.Fill(Me.DataSet1.tbalances1)
             End If
         Catch ex As Exception
-            MsgBox("Error connecting to database" + vbCrLf + ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Error connecting to database" + vbCrLf + ex.Message, MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 

@@ -21,7 +21,7 @@ Public Class checkupdate1
 
         Catch ex As Exception
             IO.File.Delete(astr)
-            MsgBox("Error. " & ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Error. " & ex.Message, MsgBoxStyle.Information, "Information")
         End Try
         web.Dispose()
         ' This reset sits after the Try, so it runs on both the success and the error paths.

@@ -45,7 +45,7 @@ Public Class financial1
         Try
             MsgBox(insert1() & " transaction(s) added to your plan.", MsgBoxStyle.Information, "Information")
         Catch ex As Exception
-            MsgBox("error connecting to database. " + ex.Message.ToString(), MsgBoxStyle.Information, "Information")
+            MsgBox("error connecting to database. " + ex.Message, MsgBoxStyle.Information, "Information")
         End Try
         Me.Cursor = Cursors.Default
     End Sub

@@ -161,7 +161,7 @@ Public Class icici1
                     x1.CommandText = "Delete from tr1 where accounts1=@accounts and payee=@payee and date=@date1 and amount=@amount and credit1=@credit1"
                     Try
                     Catch ex As Exception
-                        MsgBox(x1.CommandText & vbCrLf & ex.Message.ToString)
+                        MsgBox(x1.CommandText & vbCrLf & ex.Message)
                     End Try
                     x1.CommandText = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@payee,@date1,@amount,@credit1,@accounts,@fitid)"
 
@@ -176,7 +176,7 @@ Public Class icici1
                     x1.CommandText = "Delete from tr1 where accounts1=@accounts and payee=@payee and date=@date1 and amount=@amount and credit1=@credit1"
                     Try
                     Catch ex As Exception
-                        MsgBox(x1.CommandText & vbCrLf & ex.Message.ToString)
+                        MsgBox(x1.CommandText & vbCrLf & ex.Message)
 
                     End Try
 

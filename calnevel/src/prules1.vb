@@ -19,7 +19,7 @@ Public Class prules1
         Try
             Me.Tblprules1TableAdapter.Update(Me.DataSet1.tblprules1)
         Catch ex As Exception
-            MsgBox("Database error." & vbNewLine & ex.Message.ToCharArray(), MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Information")
+            MsgBox("Database error." & vbNewLine & ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Information")
 
         End Try
 

@@ -31,7 +31,7 @@ Public Class temptr1
             Temptr1TableAdapter.Update(Me.DataSet1.temptr1)
 
         Catch ex As Exception
-            MsgBox("Database error." + ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Database error." + ex.Message, MsgBoxStyle.Information, "Information")
             Return False
         End Try
         Try
@@ -53,7 +53,7 @@ Public Class temptr1
             End If
 
         Catch ex As Exception
-            MsgBox("Database error." + ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Database error." + ex.Message, MsgBoxStyle.Information, "Information")
 
         End Try
         Return True
