@@ -67,9 +67,8 @@ Public Class temptr1
 
         Try
             ' temptr1 is emptied before it is filled, so the grid always opens with no rows.
-            Dim aaa As String = "Delete from temptr1"
-            Dim ccc As database1 = New database1
-            ccc.insertdata1(aaa)
+            Dim db1 As database1 = New database1
+            db1.insertdata1("Delete from temptr1")
 
 
         Catch ex As Exception
@@ -125,9 +124,9 @@ Public Class temptr1
 
         Next
         ' Every column is checked, including the hidden id column.
-        For iii = 0 To DataGridView1.Rows.Count - 2
-            For jjj = 0 To DataGridView1.Columns.Count - 1
-                If DataGridView1.Rows(iii).Cells(jjj).Value.ToString = "" Then
+        For i = 0 To DataGridView1.Rows.Count - 2
+            For j = 0 To DataGridView1.Columns.Count - 1
+                If DataGridView1.Rows(i).Cells(j).Value.ToString = "" Then
                     MsgBox("All fields are required.", MsgBoxStyle.Information, "Information")
                     Exit Sub
                 End If
@@ -145,14 +144,13 @@ Public Class temptr1
 
     End Sub
     Public Sub importall1()
-        Dim aa As String = "Delete from temptr12"
-        Dim rr1 As moneyimport1 = New moneyimport1
+        Dim mi1 As moneyimport1 = New moneyimport1
         ' fitid numbering starts one past getidcnt1 and goes up per row. For example, 10 gives 11,
         ' 12, 13.
-        Dim k As Integer = rr1.getidcnt1() + 1
-        Dim dd As database1 = New database1
+        Dim fitid1 As Integer = mi1.getidcnt1() + 1
+        Dim db1 As database1 = New database1
         ' temptr12 is cleared first so that updateall sees only this batch.
-        dd.insertdata1(aa)
+        db1.insertdata1("Delete from temptr12")
 
         For i = 0 To DataGridView1.Rows.Count - 2
 
@@ -164,15 +162,14 @@ Public Class temptr1
             Dim inddate2 As Date = Convert.ToDateTime(DataGridView1.Rows(i).Cells(6).Value.ToString)
             ' Single quotes are doubled so that names containing an apostrophe stay valid SQL
             ' literals.
-            Dim ss As String = "Insert into temptr12(payee,accounts,category,amount,credit1,date1,fitid) values('" & indpayee2.Replace("'", "''") & "','" & indaccounts2.Replace("'", "''") & "','" & indcategory2.Replace("'", "''") & "','" & indamount2 & "','" & indcredit2 & "','" & inddate2 & "','" & k & "')"
-            dd.insertdata1(ss)
-            k += 1
+            Dim sql1 As String = "Insert into temptr12(payee,accounts,category,amount,credit1,date1,fitid) values('" & indpayee2.Replace("'", "''") & "','" & indaccounts2.Replace("'", "''") & "','" & indcategory2.Replace("'", "''") & "','" & indamount2 & "','" & indcredit2 & "','" & inddate2 & "','" & fitid1 & "')"
+            db1.insertdata1(sql1)
+            fitid1 += 1
         Next
         ' The staging rows are removed only after every row has been copied to temptr12.
-        Dim aaa As String = "Delete from temptr1"
-        dd.insertdata1(aaa)
-        Dim r As importrules1 = New importrules1
-        r.updateall()
+        db1.insertdata1("Delete from temptr1")
+        Dim ir1 As importrules1 = New importrules1
+        ir1.updateall()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -183,9 +180,8 @@ Public Class temptr1
 
         End If
         Try
-            Dim dd As database1 = New database1
-            Dim ss As String = "Insert into tempvendor1(vendor1) values('" + TextBox1.Text.Replace("'", "''") + "')"
-            dd.insertdata1(ss)
+            Dim db1 As database1 = New database1
+            db1.insertdata1("Insert into tempvendor1(vendor1) values('" + TextBox1.Text.Replace("'", "''") + "')")
             ' The refill is needed for the Vendor combo column to offer the new name.
             Me.Tempvendor1TableAdapter.Fill(Me.DataSet1.tempvendor1)
             MsgBox("Vendor has been added.Please select from the list.", MsgBoxStyle.Information, "Information")
@@ -215,13 +211,10 @@ Public Class temptr1
 
             Dim cmd1 As SqlCeCommand = New SqlCeCommand()
             cmd1.Connection = conn1
-            Dim cc As database1 = New database1
-            Dim aaa As String
 
             Dim reader1 As SqlCeDataReader = cmd.ExecuteReader()
             While (reader1.Read())
-                aaa = "Insert into tempvendor1(vendor1) values(@vendor1)"
-                cmd1.CommandText = aaa
+                cmd1.CommandText = "Insert into tempvendor1(vendor1) values(@vendor1)"
                 cmd1.Parameters.Clear()
                 cmd1.Parameters.AddWithValue("@vendor1", reader1.GetString(0))
                 cmd1.ExecuteNonQuery()
@@ -244,9 +237,8 @@ Public Class temptr1
                 Exit Sub
             End If
             Try
-                Dim dd As database1 = New database1
-                Dim ss As String = "Insert into tempvendor1(vendor1) values('" + TextBox1.Text.Replace("'", "''") + "')"
-                dd.insertdata1(ss)
+                Dim db1 As database1 = New database1
+                db1.insertdata1("Insert into tempvendor1(vendor1) values('" + TextBox1.Text.Replace("'", "''") + "')")
                 Me.Tempvendor1TableAdapter.Fill(Me.DataSet1.tempvendor1)
                 MsgBox("Vendor has been added.Please select from the list.", MsgBoxStyle.Information, "Information")
             Catch ex As Exception
@@ -262,9 +254,9 @@ Public Class temptr1
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Dim aaa As intall1 = New intall1
+        Dim is1 As intall1 = New intall1
         ' Zero supported accounts stops here, before any automatic import window opens.
-        If aaa.getsupportedaccounts() = 0 Then
+        If is1.getsupportedaccounts() = 0 Then
             MsgBox("Your accounts are not supported for autoimport. Please download the available updates or contact support@finance-support.example.", MsgBoxStyle.Information, "Information")
             Exit Sub
         End If
