@@ -27,9 +27,9 @@ Public Class boa1
         Me.accounts = accounts1
         Me.mi1 = m1
         ' Runs once with 12, so mi1 is 12 whatever m1 was.
-        For p22 As Integer = 12 To 12
+        For i As Integer = 12 To 12
 
-            Me.mi1 = p22
+            Me.mi1 = i
             Me.importBOA()
         Next
 
@@ -64,16 +64,15 @@ Public Class boa1
         Catch ex As Exception
             error1 = ex
         End Try
-        Dim i1 As New importrules1
+        Dim ir1 As New importrules1
 
-        i1.updateall()
+        ir1.updateall()
 
-        Dim classobj1 As New database1
-        Dim str1 As String = "Delete from temptr12"
+        Dim db1 As New database1
 
 
         ' Runs after updateall, so the staging rows exist only while the rules run.
-        classobj1.insertdata1(str1)
+        db1.insertdata1("Delete from temptr12")
         If error1 IsNot Nothing Then Throw error1
 
     End Sub
@@ -108,8 +107,8 @@ Public Class boa1
             ' Segment 0 is skipped because rows follow each "~", and so is the empty piece after the
             ' last "~". Fields split on "^": 0 holds the date after "</A>", 1 the payee link, 3 the
             ' amount (thousands separators removed).
-            For p22 As Integer = 1 To strarr.Length - 2
-                Dim strarr1() As String = strarr(p22).Split("^")
+            For i As Integer = 1 To strarr.Length - 2
+                Dim strarr1() As String = strarr(i).Split("^")
                 Dim date1 As String = strarr1(0).Substring(strarr1(0).IndexOf("</A>") + 4)
                 Dim payee1 As String = strarr1(1)
                 Try
