@@ -307,14 +307,14 @@ Public Class AllPage1
         While (isworking())
             Application.DoEvents()
         End While
-        Dim new1 As DateTime = DateTime.Now.AddMonths(-pastmonths)
-        Dim dd = new1.Day.ToString()
+        Dim past1 As DateTime = DateTime.Now.AddMonths(-pastmonths)
+        Dim dd = past1.Day.ToString()
         If dd.Length < 2 Then
             dd = "0" & dd
         End If
 
-        Dim mm = new1.Month.ToString()
-        Dim yyyy = new1.Year.ToString()
+        Dim mm = past1.Month.ToString()
+        Dim yyyy = past1.Year.ToString()
         Dim value1 As String = dd & "-" & mm & "-" & yyyy
         If (format = "US") Then
             value1 = mm & "-" & dd & "-" & yyyy
@@ -326,14 +326,14 @@ Public Class AllPage1
         While (isworking())
             Application.DoEvents()
         End While
-        Dim new1 As DateTime = DateTime.Now.AddMonths(-pastmonths)
-        Dim dd = new1.Day.ToString()
+        Dim past1 As DateTime = DateTime.Now.AddMonths(-pastmonths)
+        Dim dd = past1.Day.ToString()
         If dd.Length < 2 Then
             dd = "0" & dd
         End If
 
-        Dim mm = new1.Month.ToString()
-        Dim yyyy = new1.Year.ToString()
+        Dim mm = past1.Month.ToString()
+        Dim yyyy = past1.Year.ToString()
         Dim value1 As String = dd & "-" & mm & "-" & yyyy
         If (format = "US") Then
             value1 = mm & "-" & dd & "-" & yyyy
@@ -365,12 +365,8 @@ Public Class AllPage1
             Application.DoEvents()
         End While
 
-        Dim l_text1 As String = ""
-
         ' index1 counts all TABLE elements in document order, nested ones included.
-        l_text1 = Webbrowser1.Document.GetElementsByTagName("Table")(index1).InnerHtml
-
-        Return l_text1
+        Return Webbrowser1.Document.GetElementsByTagName("Table")(index1).InnerHtml
 
     End Function
 
@@ -458,7 +454,7 @@ Public Class AllPage1
     ''' </summary>
     Public Function getvalue1(ByVal str1 As String) As String
         Dim strIndex As Integer = 0
-        Dim nn As String = ""
+        Dim cells1 As String = ""
 
         Dim intRowValue As Integer = 0
         Dim startTR As Integer = 0
@@ -471,16 +467,16 @@ Public Class AllPage1
             startTR = strIndex
             strIndex = str1.IndexOf("</TD>", strIndex + 1)
             If intRowValue = 0 Then
-                nn += str1.Substring(startTR + 1, strIndex - startTR - 1)
+                cells1 += str1.Substring(startTR + 1, strIndex - startTR - 1)
             Else
-                nn += "^" + str1.Substring(startTR + 1, strIndex - startTR - 1)
+                cells1 += "^" + str1.Substring(startTR + 1, strIndex - startTR - 1)
             End If
             startTR = strIndex
             intRowValue += 1
 
 
         End While
-        Return nn
+        Return cells1
     End Function
 
     ''' <summary>
@@ -489,13 +485,13 @@ Public Class AllPage1
     ''' </summary>
     Public Function getlastvalue(ByVal str1 As String)
         Dim strIndex As Integer = 0
-        Dim nn As String = ""
+        Dim cells1 As String = ""
 
         Dim intRowValue As Integer = 0
         Dim startTR As Integer = 0
 
         strIndex = str1.LastIndexOf("<TR") 'Get the index of the last <TR in str1
-        If strIndex = -1 Then Return nn
+        If strIndex = -1 Then Return cells1
 
 
 
@@ -505,13 +501,13 @@ Public Class AllPage1
         strIndex = str1.IndexOf("</TR>", strIndex + 1) + 5
 
         'We have one row from HTML table where we need to parse column data from
-        nn = getvalue1(str1.Substring(startTR, strIndex - startTR))
+        cells1 = getvalue1(str1.Substring(startTR, strIndex - startTR))
         startTR = strIndex
 
 
         intRowValue += 1
 
-        Return nn
+        Return cells1
     End Function
 
 

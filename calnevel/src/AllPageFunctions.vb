@@ -118,19 +118,19 @@ Public Class AllPageFunctions
             Application.DoEvents()
             GoTo goto1
         End If
-        Dim links As String
+        Dim linktext1 As String
         Dim accno As String = accountnumber
-        links = ""
+        linktext1 = ""
         Dim last4digits As String = ""
         Dim last4digits2 As String = ""
         ' Does not stop at the first match, so every link ending in the same four characters is
         ' clicked. accountnumber needs at least four characters.
         For a1 As Integer = 0 To Webbrowser1.Document.Links.Count - 1
-            links = Trim(Webbrowser1.Document.Links.Item(a1).InnerText)
-            If Not links Is Nothing Then
-                If links.Length > 4 Then
+            linktext1 = Trim(Webbrowser1.Document.Links.Item(a1).InnerText)
+            If Not linktext1 Is Nothing Then
+                If linktext1.Length > 4 Then
                     last4digits = accno.Substring(accno.Length - 4, 4)
-                    last4digits2 = links.Substring(links.Length - 4, 4)
+                    last4digits2 = linktext1.Substring(linktext1.Length - 4, 4)
                     If last4digits = last4digits2 Then
                         Webbrowser1.Document.Links.Item(a1).InvokeMember("click")
                     End If
@@ -143,20 +143,20 @@ Public Class AllPageFunctions
             Application.DoEvents()
             GoTo goto1
         End If
-        Dim links As String
+        Dim linktext1 As String
         Dim accno As String = accountnumber
-        links = ""
+        linktext1 = ""
         Dim last4digits As String = ""
         Dim last4digits2 As String = ""
         For a1 As Integer = 0 To Webbrowser1.Document.Links.Count - 1
-            links = Trim(Webbrowser1.Document.Links.Item(a1).InnerText)
-            If Not links Is Nothing Then
-                If links.Length > 4 Then
+            linktext1 = Trim(Webbrowser1.Document.Links.Item(a1).InnerText)
+            If Not linktext1 Is Nothing Then
+                If linktext1.Length > 4 Then
                     last4digits = accno.Substring(accno.Length - 4, 4)
                     ' noofDigits sets where the four-character window starts, counted from the end
                     ' of the link text. For example, "Acct 1234-01" with noofDigits 7 gives
                     ' "1234". It must be between 4 and the link text length, or Substring throws.
-                    last4digits2 = links.Substring(links.Length - noofDigits, 4)
+                    last4digits2 = linktext1.Substring(linktext1.Length - noofDigits, 4)
                     If last4digits = last4digits2 Then
                         Webbrowser1.Document.Links.Item(a1).InvokeMember("click")
                     End If
@@ -244,9 +244,7 @@ Public Class AllPageFunctions
         While (isworking)
             Application.DoEvents()
         End While
-        Dim val1 As String = ""
-        val1 = Webbrowser1.Document.GetElementsByTagName("Table").Item(index1).InnerHtml
-        Return val1
+        Return Webbrowser1.Document.GetElementsByTagName("Table").Item(index1).InnerHtml
     End Function
 
     Sub clickLinkByIndex(ByVal index1 As Integer)
