@@ -44,7 +44,7 @@ Public Class ball1
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         checkbanks()
-        Dim chk1 As String
+        Dim status1 As String
         Dim chk As New checkbank1
         Dim message As String
         If chk.check1(DataGridView1) = False Then Return
@@ -84,7 +84,7 @@ Public Class ball1
             Return
         End If
         Dim name0 As String
-        chk1 = ""
+        status1 = ""
         name0 = ""
         Dim bal1 As Double
         Dim acctype As String
@@ -111,56 +111,56 @@ Public Class ball1
             name0 = DataGridView1.Rows(s).Cells(0).Value.ToString
             If bank1 = "State Bank of India" Then
                 If acctype1.ToUpper.Contains("SAVINGS") Then
-                    chk1 = name0 & " is supported for automatic import." & vbCrLf
+                    status1 = name0 & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(s).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(s).Cells(10).Value = "No"
-                    chk1 = name0 & " is not supported for automatic import." + _
+                    status1 = name0 & " is not supported for automatic import." + _
                     "Please try manual import or automated import." + vbCrLf
                 End If
             ElseIf bank1 = "ICICI Bank" Then
                 If acctype1.ToUpper.Contains("SAVINGS") Then
-                    chk1 = name0 & " is supported for automatic import." & vbCrLf
+                    status1 = name0 & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(s).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(s).Cells(10).Value = "No"
-                    chk1 = name0 & " is not supported for automatic import." + _
+                    status1 = name0 & " is not supported for automatic import." + _
                     "Please try manual import or automated import." + vbCrLf
                 End If
             ElseIf bank1.Contains("Axis") Then
                 If acctype1.ToUpper.Contains("OPERATIVE") OrElse _
                 acctype1.ToUpper.Contains("TERM") Then
-                    chk1 = name0 & " is supported for automatic import." & vbCrLf
+                    status1 = name0 & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(s).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(s).Cells(10).Value = "No"
-                    chk1 = name0 & " is not supported for automatic import." + _
+                    status1 = name0 & " is not supported for automatic import." + _
                     "Please try manual import or automated import." + vbCrLf
                 End If
             ElseIf bank1.Contains("America") Then
                 If acctype1.ToUpper.Contains("CREDIT") Then
-                    chk1 = name0 & " is supported for automatic import." & vbCrLf
+                    status1 = name0 & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(s).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(s).Cells(10).Value = "No"
-                    chk1 = name0 & " is not supported for automatic import." + _
+                    status1 = name0 & " is not supported for automatic import." + _
                     "Please try manual import or automated import." + vbCrLf
                 End If
             ElseIf bank1.Contains("Fargo") Then
-                chk1 = name0 & " is supported for automatic import." & vbCrLf
+                status1 = name0 & " is supported for automatic import." & vbCrLf
                 DataGridView1.Rows(s).Cells(10).Value = "Yes"
             ElseIf bank1.Contains("Chase") Then
                 If acctype1.ToUpper.Contains("CREDIT") Then
-                    chk1 = name0 & " is supported for automatic import." & vbCrLf
+                    status1 = name0 & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(s).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(s).Cells(10).Value = "No"
-                    chk1 = name0 & " is not supported for automatic import." + _
+                    status1 = name0 & " is not supported for automatic import." + _
                     "Please try manual import or automated import." + vbCrLf
                 End If
             Else
                 DataGridView1.Rows(s).Cells(10).Value = "No"
-                chk1 = name0 & " is not supported for automatic import." + _
+                status1 = name0 & " is not supported for automatic import." + _
                 "Please try manual import or automated import." + vbCrLf
             End If
         Next
@@ -184,10 +184,10 @@ Public Class ball1
     ''' list are numbered from 0 here, while the Update button numbers them from 1.
     ''' </summary>
     Public Function updateall1() As Boolean
-        Dim e As String
+        Dim status1 As String
         Dim message As String
-        Dim check As Boolean
-        check = False
+        Dim anysupported1 As Boolean
+        anysupported1 = False
         message = ""
         'check all fields are not empty
         Dim j, c As Integer
@@ -211,7 +211,7 @@ Public Class ball1
             Return False
         End If
         Dim name0 As String
-        e = ""
+        status1 = ""
         name0 = ""
         For c = 0 To DataGridView1.Rows.Count - 2
             Dim bank1, acctype1 As String
@@ -220,62 +220,62 @@ Public Class ball1
             name0 = DataGridView1.Rows(c).Cells(0).Value.ToString
             If bank1 = "State Bank of India" Then
                 If acctype1.ToUpper.Contains("SAVINGS") Then
-                    e = name0 & " is supported for automatic import." & vbCrLf
+                    status1 = name0 & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(c).Cells(10).Value = "Yes"
-                    check = True
+                    anysupported1 = True
                 Else
                     DataGridView1.Rows(c).Cells(10).Value = "No"
-                    e = name0 & " is not supported for automatic import." + _
+                    status1 = name0 & " is not supported for automatic import." + _
                     "Please try manual import or automated import." + vbCrLf
                 End If
             ElseIf bank1 = "ICICI Bank" Then
                 If acctype1.ToUpper.Contains("SAVINGS") Then
-                    e = name0 & " is supported for automatic import." & vbCrLf
+                    status1 = name0 & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(c).Cells(10).Value = "Yes"
-                    check = True
+                    anysupported1 = True
                 Else
                     DataGridView1.Rows(c).Cells(10).Value = "No"
-                    e = name0 & " is not supported for automatic import." + _
+                    status1 = name0 & " is not supported for automatic import." + _
                     "Please try manual import or automated import." + vbCrLf
                 End If
             ElseIf bank1.Contains("Axis") Then
                 If acctype1.ToUpper.Contains("OPERATIVE") OrElse _
                 acctype1.ToUpper.Contains("TERM") Then
-                    e = name0 & " is supported for automatic import." & vbCrLf
-                    check = True
+                    status1 = name0 & " is supported for automatic import." & vbCrLf
+                    anysupported1 = True
                     DataGridView1.Rows(c).Cells(10).Value = "Yes"
                 Else
                     DataGridView1.Rows(c).Cells(10).Value = "No"
-                    e = name0 & " is not supported for automatic import." + _
+                    status1 = name0 & " is not supported for automatic import." + _
                     "Please try manual import or automated import." + vbCrLf
                 End If
             ElseIf bank1.Contains("America") Then
                 If acctype1.ToUpper.Contains("CREDIT") Then
-                    e = name0 & " is supported for automatic import." & vbCrLf
+                    status1 = name0 & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(c).Cells(10).Value = "Yes"
-                    check = True
+                    anysupported1 = True
                 Else
                     DataGridView1.Rows(c).Cells(10).Value = "No"
-                    e = name0 & " is not supported for automatic import." + _
+                    status1 = name0 & " is not supported for automatic import." + _
                     "Please try manual import or automated import." + vbCrLf
                 End If
             ElseIf bank1.Contains("Fargo") Then
-                e = name0 & " is supported for automatic import." & vbCrLf
-                check = True
+                status1 = name0 & " is supported for automatic import." & vbCrLf
+                anysupported1 = True
                 DataGridView1.Rows(c).Cells(10).Value = "Yes"
             ElseIf bank1.Contains("Chase") Then
                 If acctype1.ToUpper.Contains("CREDIT") Then
-                    e = name0 & " is supported for automatic import." & vbCrLf
+                    status1 = name0 & " is supported for automatic import." & vbCrLf
                     DataGridView1.Rows(c).Cells(10).Value = "Yes"
-                    check = True
+                    anysupported1 = True
                 Else
                     DataGridView1.Rows(c).Cells(10).Value = "No"
-                    e = name0 & " is not supported for automatic import." + _
+                    status1 = name0 & " is not supported for automatic import." + _
                     "Please try manual import or automated import." + vbCrLf
                 End If
             Else
                 DataGridView1.Rows(c).Cells(10).Value = "No"
-                e = name0 & " is not supported for automatic import." + _
+                status1 = name0 & " is not supported for automatic import." + _
                 "Please try manual import or automated import." + vbCrLf
             End If
         Next
@@ -287,10 +287,10 @@ Public Class ball1
             Return False
         End Try
         ' The unsupported message appears only after a successful save with no supported rows.
-        If check = False Then
+        If anysupported1 = False Then
             MsgBox("Your accounts are not supported for auto import of your transactions. Please check for updates for updated versions which may support auto import from your accounts.", MsgBoxStyle.Information, "Information")
         End If
-        Return check
+        Return anysupported1
     End Function
 
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
