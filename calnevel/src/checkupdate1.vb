@@ -1,16 +1,16 @@
 Public Class checkupdate1
     Sub checkupdates()
         Cursor = Cursors.WaitCursor
-        Dim astr As String = My.Computer.FileSystem.GetTempFileName
+        Dim tempfile1 As String = My.Computer.FileSystem.GetTempFileName
 
         Dim web As New Net.WebClient
 
         Try
 
 
-            web.DownloadFile(My.Settings.versionurl1, astr)
-            Dim rtext As String = My.Computer.FileSystem.ReadAllText(astr)
-            My.Computer.FileSystem.DeleteFile(astr)
+            web.DownloadFile(My.Settings.versionurl1, tempfile1)
+            Dim rtext As String = My.Computer.FileSystem.ReadAllText(tempfile1)
+            My.Computer.FileSystem.DeleteFile(tempfile1)
             ' The downloaded text must parse as a number, and anything above 0.09 counts as an
             ' update. A download or parse failure goes to the Catch.
             If Convert.ToDouble(rtext) > 0.09 Then
@@ -20,7 +20,7 @@ Public Class checkupdate1
             End If
 
         Catch ex As Exception
-            IO.File.Delete(astr)
+            IO.File.Delete(tempfile1)
             MsgBox("Error. " & ex.Message, MsgBoxStyle.Information, "Information")
         End Try
         web.Dispose()

@@ -52,8 +52,8 @@ Public Class profilesform1
         Finally
             pa.closecon1()
         End Try
-        Dim c31 As New categorydefaults1
-        c31.adddefaultcategories()
+        Dim cd1 As New categorydefaults1
+        cd1.adddefaultcategories()
         My.Settings.Save()
         Return ""
     End Function

@@ -31,11 +31,11 @@ Public Class prules1
         ' No confirmation is asked.
         If e.ColumnIndex = 3 AndAlso e.RowIndex >= 0 AndAlso Me.DataGridView1.Rows(e.RowIndex).Cells(0).Value IsNot Nothing Then
             Dim sql As String
-            Dim obj As New database1
+            Dim db1 As New database1
             ' Cells(0) is the hidden id column. The delete goes straight to the database and
             ' bypasses the dataset.
             sql = "Delete from tblprules1 where id=" & Convert.ToInt32(Me.DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString)
-            obj.insertdata1(sql)
+            db1.insertdata1(sql)
             ' Refill so the deleted row leaves the grid. ClearBeforeFill also drops unsaved edits
             ' in other rows.
             Me.Tblprules1TableAdapter.Fill(Me.DataSet1.tblprules1)
