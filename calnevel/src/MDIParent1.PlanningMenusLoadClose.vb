@@ -365,7 +365,7 @@ Partial Public Class MDIParent1
                         save1.loadtr11("")
                     Catch ex As Exception
                         ' A failed save is reported and keeps the main window open.
-                        MsgBox("Profile save error. " + ex.Message.ToString, MsgBoxStyle.Information, "Information")
+                        MsgBox("Profile save error. " + ex.Message, MsgBoxStyle.Information, "Information")
                         e.Cancel = True
                     End Try
 

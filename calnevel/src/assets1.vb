@@ -8,7 +8,7 @@ Public Class assets1
             Me.Tblassets1TableAdapter.Fill(Me.DataSet1.tblassets1)
 
         Catch ex As Exception
-            MsgBox("Error connecting to database" & vbCrLf & ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Error connecting to database" & vbCrLf & ex.Message, MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 

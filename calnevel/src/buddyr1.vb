@@ -20,7 +20,7 @@ Public Class buddyr1
                 "union all Select description,coalesce(amount,0),coalesce(credit1,0) from friendstr1 where description <> '') as b1 group by buddy order by buddy")
             DataGridView1.Columns("Balance").DefaultCellStyle.Format = "0.00"
         Catch ex As Exception
-            MsgBox("Error loading report" & vbCrLf & ex.Message.ToString, MsgBoxStyle.Information, "Information")
+            MsgBox("Error loading report" & vbCrLf & ex.Message, MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 End Class

@@ -29,14 +29,14 @@ Public Class icici2
 
             insert2(page.parseTable(20))
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
         MsgBox(page.getTableTextByIndex(24))
         Try
 
             insert1(page.parseTable(24))
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Sub insert2(ByVal str1 As String)
@@ -113,7 +113,7 @@ Public Class icici2
                     Try
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
-                        MsgBox(cmd.CommandText & vbCrLf & ex.Message.ToString)
+                        MsgBox(cmd.CommandText & vbCrLf & ex.Message)
 
                     End Try
                     cmd.CommandText = "insert into tr1 (payee,date,amount,credit1,accounts1,fitid) values(@payee,@date,@amount,'0',@accounts1,@fitid)"
@@ -133,7 +133,7 @@ Public Class icici2
                     Try
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
-                        MsgBox(cmd.CommandText & vbCrLf & ex.Message.ToString)
+                        MsgBox(cmd.CommandText & vbCrLf & ex.Message)
                     End Try
 
                     cmd.CommandText = "insert into tr1 (payee,date,amount,credit1,accounts1,fitid) values(@payee,@date,'0',@credit1,@accounts1,@fitid)"

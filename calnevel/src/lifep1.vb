@@ -184,7 +184,7 @@ Public Class lifep1
                     MsgBox("Transactions inserted", MsgBoxStyle.Information, "Information")
 
                 Catch ex As Exception
-                    MsgBox("Expense and Credit must be numerical" & vbCrLf & ex.Message.ToString, MsgBoxStyle.Information, "Information")
+                    MsgBox("Expense and Credit must be numerical" & vbCrLf & ex.Message, MsgBoxStyle.Information, "Information")
 
                 End Try
             End If

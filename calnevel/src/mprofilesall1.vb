@@ -305,7 +305,7 @@ Public Class mprofilesall1
             Dim str2 As String
             While rder.Read
                 str2 = "insert into tblfam1 (name,relationship,bdate1) values(@p0,@p1,@p2)"
-                insertvalues(str2, rder.GetValue(0).ToString, Convert.ToString(rder.GetValue(1).ToString), Convert.ToDateTime(rder.GetValue(2)))
+                insertvalues(str2, rder.GetValue(0).ToString, rder.GetValue(1).ToString, Convert.ToDateTime(rder.GetValue(2)))
             End While
             rder.Close()
             con.Close()

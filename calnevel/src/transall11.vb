@@ -69,7 +69,7 @@ Public Class transall11
             update1()
             MsgBox("Future transactions updated", MsgBoxStyle.Information, "Information")
         Catch ex As Exception
-            MsgBox("error connecting to database. " + ex.Message.ToString(), MsgBoxStyle.Information, "Information")
+            MsgBox("error connecting to database. " + ex.Message, MsgBoxStyle.Information, "Information")
         End Try
     End Sub
 
