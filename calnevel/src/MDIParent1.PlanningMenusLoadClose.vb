@@ -10,9 +10,9 @@ Partial Public Class MDIParent1
     ''' is closed, and the accounts window is opened instead so the user can add one.
     ''' </summary>
     Private Sub QIFFormatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QIFFormatToolStripMenuItem.Click
-        Dim else1 As database1
-        else1 = New database1
-        If else1.checkaccounts > 0 Then
+        Dim db1 As database1
+        db1 = New database1
+        If db1.checkaccounts > 0 Then
             Try
                 ' Each opener follows the same pattern: close any open copy, ignore errors from
                 ' Close, make it a child of this window, then show it.

@@ -40,8 +40,8 @@ Public Class assets1
         If e.ColumnIndex = 4 Then
             Try
                 Dim str As String = "Delete from tblassets1 where id=" & Convert.ToInt32(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
-                Dim obj1 As New database1
-                obj1.insertdata1(str)
+                Dim db1 As New database1
+                db1.insertdata1(str)
                 Me.Tblassets1TableAdapter.Fill(Me.DataSet1.tblassets1)
             Catch ex As Exception
             End Try

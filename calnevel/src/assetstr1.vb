@@ -19,8 +19,8 @@ Public Class assetstr1
             dr.Close()
             cn.Close()
         End Using
-        Dim obj1 As New database1
-        obj1.loaddgview1(DataGridView1, "Select id,payee as Vendor,category as Category,date as Date,amount as Expense,credit1 as Credit from tr1 order by date")
+        Dim db1 As New database1
+        db1.loaddgview1(DataGridView1, "Select id,payee as Vendor,category as Category,date as Date,amount as Expense,credit1 as Credit from tr1 order by date")
         DataGridView1.Columns("id").Visible = False
         For i As Integer = 1 To DataGridView1.Columns.Count - 1
             DataGridView1.Columns(i).ReadOnly = True

@@ -14,8 +14,8 @@ Public Class buddyr1
             Next
         End If
         Try
-            Dim obj1 As New database1
-            obj1.loaddgview1(DataGridView1, "Select buddy as Buddy,sum(amount) as [Amount I Owe],sum(credit1) as [Amount I Receive],sum(credit1)-sum(amount) as Balance from " & _
+            Dim db1 As New database1
+            db1.loaddgview1(DataGridView1, "Select buddy as Buddy,sum(amount) as [Amount I Owe],sum(credit1) as [Amount I Receive],sum(credit1)-sum(amount) as Balance from " & _
                 "(Select payee as buddy,coalesce(amount,0) as amount,coalesce(credit1,0) as credit1 from friendstr1 where description is null or description = '' " & _
                 "union all Select description,coalesce(amount,0),coalesce(credit1,0) from friendstr1 where description <> '') as b1 group by buddy order by buddy")
             DataGridView1.Columns("Balance").DefaultCellStyle.Format = "0.00"

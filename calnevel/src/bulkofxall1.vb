@@ -30,8 +30,8 @@ Public Class bulkofxall1
     ''' run. con11 stays open for the whole run because both insertdata overloads use it.
     ''' </summary>
     Sub processofx1()
-        Dim cls1 As New database1
-        cls1.insertdata1("Delete from temptr12")
+        Dim db1 As New database1
+        db1.insertdata1("Delete from temptr12")
 
         con11.Open()
         _err1 = ""
@@ -67,7 +67,6 @@ Public Class bulkofxall1
                 End Try
             End If
         Next
-        Dim a1 As New database1
         Dim ir1 As New importrules1
         ir1.updateall()
         ' All messages from every file are collected and shown once, at the end.

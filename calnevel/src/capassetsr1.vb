@@ -12,10 +12,10 @@ Public Class capassetsr1
             Next
         End If
         Try
-            Dim obj1 As New database1
+            Dim db1 As New database1
             ' Left join: an asset with no linked transaction still shows, with zero totals.
-            obj1.loaddgview1(DataGridView1, "Select tblassets1.name1 as Asset,tblassets1.type1 as [Asset Type],tblassets1.description as Description,coalesce(sum(tblassetstr1.amount),0) as [Total Expense],coalesce(sum(tblassetstr1.credit1),0) as [Total Credit] from tblassets1 left join tblassetstr1 on tblassets1.name1=tblassetstr1.assetname1 group by tblassets1.name1,tblassets1.type1,tblassets1.description order by tblassets1.name1")
-            obj1.loaddgview1(DataGridView2, "Select assetname1 as Asset,payee as Vendor,date as Date,amount as Expense,credit1 as Credit from tblassetstr1 order by assetname1,date")
+            db1.loaddgview1(DataGridView1, "Select tblassets1.name1 as Asset,tblassets1.type1 as [Asset Type],tblassets1.description as Description,coalesce(sum(tblassetstr1.amount),0) as [Total Expense],coalesce(sum(tblassetstr1.credit1),0) as [Total Credit] from tblassets1 left join tblassetstr1 on tblassets1.name1=tblassetstr1.assetname1 group by tblassets1.name1,tblassets1.type1,tblassets1.description order by tblassets1.name1")
+            db1.loaddgview1(DataGridView2, "Select assetname1 as Asset,payee as Vendor,date as Date,amount as Expense,credit1 as Credit from tblassetstr1 order by assetname1,date")
         Catch ex As Exception
             MsgBox("Error loading report" & vbCrLf & ex.Message, MsgBoxStyle.Information, "Information")
         End Try

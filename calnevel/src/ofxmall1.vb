@@ -52,8 +52,8 @@ Public Class ofxmall1
         ir1.updateall()
         Dim cb1 As New calcallbal1
         cb1.updateaccts()
-        Dim c1 As New database1
-        c1.insertdata1("Delete from temptr12")
+        Dim db1 As New database1
+        db1.insertdata1("Delete from temptr12")
         Return cnt1 & " transactions imported into " & account1 & "."
     End Function
 
@@ -74,8 +74,8 @@ Public Class ofxmall1
         If pt3 = -1 Then pt3 = content.IndexOf("<ACCTTYPE>", pt2)
         If pt3 = -1 Then Return invalid1
 
-        Dim c1 As New database1
-        c1.insertdata1("Delete from temptr12")
+        Dim db1 As New database1
+        db1.insertdata1("Delete from temptr12")
         Using con1 As New SqlCeConnection
             con1.ConnectionString = My.Settings.Test11ConnectionString
             con1.Open()
@@ -97,7 +97,7 @@ Public Class ofxmall1
             b1._err1 = ""
             b1.loadbal1(file1)
         Catch ex As Exception
-            c1.insertdata1("Delete from temptr12")
+            db1.insertdata1("Delete from temptr12")
             Return invalid1
         Finally
             b1.con11.Close()
