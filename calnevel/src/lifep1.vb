@@ -3,7 +3,7 @@ Public Class lifep1
         Me.Tblfam1TableAdapter.Fill(Me.DataSet1.tblfam1)
         TextBox2.Text = "0"
         TextBox3.Text = "0"
-        Dim temp1 As Boolean = True
+        Dim hasmembers1 As Boolean = True
         If ComboBox1.Items.Count < 1 Then
             MsgBox("Please add family members.", MsgBoxStyle.Information, "Information")
             Try
@@ -14,17 +14,17 @@ Public Class lifep1
 
             End Try
             familyall1.ShowDialog()
-            temp1 = False
+            hasmembers1 = False
         End If
         ' Refilled because members may have been added in the dialog. Button1 stays disabled if
         ' the list is still empty.
         Me.Tblfam1TableAdapter.Fill(Me.DataSet1.tblfam1)
         If ComboBox1.Items.Count < 1 Then
-            temp1 = False
+            hasmembers1 = False
         Else
-            temp1 = True
+            hasmembers1 = True
         End If
-        If temp1 = False Then
+        If hasmembers1 = False Then
             Button1.Enabled = False
         End If
         If My.Settings.lite1 = True Then
@@ -49,9 +49,9 @@ Public Class lifep1
         SQLcommand.Connection = SQLconnection
         ' This key must be built exactly as in insert1 and insert11, or the delete will not match
         ' their rows. A missing selection in either combo throws here.
-        Dim temp1 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
+        Dim link1 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
         SQLcommand.CommandText = ("Delete from tr11 where link=@link")
-        SQLcommand.Parameters.AddWithValue("@link", temp1)
+        SQLcommand.Parameters.AddWithValue("@link", link1)
         SQLcommand.ExecuteNonQuery()
 
         SQLconnection.Close()
@@ -65,7 +65,7 @@ Public Class lifep1
             SQLconnection.Open()
             SQLcommand = New SqlServerCe.SqlCeCommand
             SQLcommand.Connection = SQLconnection
-            Dim temp1 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
+            Dim link1 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
 
             SQLcommand.CommandText = ("insert into tr11 (payee, date, amount, credit1,link) values (@payee,@date,@amount,@credit1,@link)")
             SQLcommand.Parameters.AddWithValue("@payee", TextBox1.Text)
@@ -74,7 +74,7 @@ Public Class lifep1
             SQLcommand.Parameters.AddWithValue("@date", CStr(DateTimePicker1.Value.Date))
             SQLcommand.Parameters.AddWithValue("@amount", CStr(Convert.ToDecimal(TextBox2.Text)))
             SQLcommand.Parameters.AddWithValue("@credit1", CStr(Convert.ToDecimal(TextBox3.Text)))
-            SQLcommand.Parameters.AddWithValue("@link", temp1)
+            SQLcommand.Parameters.AddWithValue("@link", link1)
             SQLcommand.ExecuteNonQuery()
 
             SQLconnection.Close()
@@ -90,8 +90,8 @@ Public Class lifep1
     ''' </summary>
     Sub insert11()
         Dim start As Date = DateTimePicker1.Value.Date
-        Dim temp1 As Integer = CInt(DateDiff(DateInterval.Month, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date))
-        For i As Integer = 0 To temp1
+        Dim months1 As Integer = CInt(DateDiff(DateInterval.Month, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date))
+        For i As Integer = 0 To months1
             Dim duedate As Date = start.AddMonths(i)
             ' Adding one day keeps a due date equal to the end date while the comparison stays
             ' strict.
@@ -106,14 +106,14 @@ Public Class lifep1
                     SQLconnection.Open()
                     SQLcommand = New SqlServerCe.SqlCeCommand
                     SQLcommand.Connection = SQLconnection
-                    Dim temp2 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
+                    Dim link1 As String = ComboBox1.SelectedValue.ToString & "-" & ComboBox2.SelectedItem.ToString
 
                     SQLcommand.CommandText = ("insert into tr11 (payee, date, amount, credit1,link) values (@payee,@date,@amount,@credit1,@link)")
                     SQLcommand.Parameters.AddWithValue("@payee", TextBox1.Text)
                     SQLcommand.Parameters.AddWithValue("@date", CStr(duedate))
                     SQLcommand.Parameters.AddWithValue("@amount", CStr(Convert.ToDecimal(TextBox2.Text)))
                     SQLcommand.Parameters.AddWithValue("@credit1", CStr(Convert.ToDecimal(TextBox3.Text)))
-                    SQLcommand.Parameters.AddWithValue("@link", temp2)
+                    SQLcommand.Parameters.AddWithValue("@link", link1)
                     SQLcommand.ExecuteNonQuery()
 
                     SQLconnection.Close()
