@@ -337,12 +337,12 @@ Partial Public Class MDIParent1
             Exit Sub
         End If
         If My.Settings.profile <> "" Then
-            Dim famil1 As sharesclass1
-            famil1 = New sharesclass1
+            Dim sc1 As sharesclass1
+            sc1 = New sharesclass1
             ' Shares and family data are written before the prompt, so this happens even when the
             ' user answers No or Cancel.
-            famil1.checkshares1()
-            famil1.savefamily1()
+            sc1.checkshares1()
+            sc1.savefamily1()
             Dim mess5 As DialogResult
             ' MsgBox returns MsgBoxResult, but the cases below compare against DialogResult. This
             ' works because Yes, No and Cancel have the same numeric values in both enums.
