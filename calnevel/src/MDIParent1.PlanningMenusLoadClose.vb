@@ -10,9 +10,9 @@ Partial Public Class MDIParent1
     ''' is closed, and the accounts window is opened instead so the user can add one.
     ''' </summary>
     Private Sub QIFFormatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QIFFormatToolStripMenuItem.Click
-        Dim else1 As database1
-        else1 = New database1
-        If else1.checkaccounts > 0 Then
+        Dim db1 As database1
+        db1 = New database1
+        If db1.checkaccounts > 0 Then
             Try
                 ' Each opener follows the same pattern: close any open copy, ignore errors from
                 ' Close, make it a child of this window, then show it.
@@ -337,12 +337,12 @@ Partial Public Class MDIParent1
             Exit Sub
         End If
         If My.Settings.profile <> "" Then
-            Dim famil1 As sharesclass1
-            famil1 = New sharesclass1
+            Dim sc1 As sharesclass1
+            sc1 = New sharesclass1
             ' Shares and family data are written before the prompt, so this happens even when the
             ' user answers No or Cancel.
-            famil1.checkshares1()
-            famil1.savefamily1()
+            sc1.checkshares1()
+            sc1.savefamily1()
             Dim mess5 As DialogResult
             ' MsgBox returns MsgBoxResult, but the cases below compare against DialogResult. This
             ' works because Yes, No and Cancel have the same numeric values in both enums.
@@ -365,7 +365,7 @@ Partial Public Class MDIParent1
                         save1.loadtr11("")
                     Catch ex As Exception
                         ' A failed save is reported and keeps the main window open.
-                        MsgBox("Profile save error. " + ex.Message.ToString, MsgBoxStyle.Information, "Information")
+                        MsgBox("Profile save error. " + ex.Message, MsgBoxStyle.Information, "Information")
                         e.Cancel = True
                     End Try
 
