@@ -65,11 +65,11 @@ Public Class Axis12
         insert1(axis1.parseTable(27))
         Dim rt As New importrules1
         rt.updateall()
-        Dim db As New database1
+        Dim db1 As New database1
         Dim str1 As String
         ' Clearing must stay after rt.updateall(), the last step that sees the staged rows.
         str1 = "Delete from temptr12"
-        db.insertdata1(str1)
+        db1.insertdata1(str1)
     End Sub
     Public Sub insert1(ByVal str1 As String)
         Using connection = New SqlCeConnection()

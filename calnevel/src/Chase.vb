@@ -53,8 +53,8 @@ Public Class Chase
         ' leave the rules nothing to work on.
         Dim ir1 As New importrules1()
         ir1.updateall()
-        Dim cl1 As New database1()
-        cl1.insertdata1("Delete from temptr12")
+        Dim db1 As New database1()
+        db1.insertdata1("Delete from temptr12")
         If error1 IsNot Nothing Then Throw error1
     End Sub
     Sub updatebalance1(ByVal str1 As String)

@@ -93,8 +93,8 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub ExcelOrCSVFormatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcelOrCSVFormatToolStripMenuItem.Click
-        Dim c As New database1
-        If c.checkaccounts > 0 Then
+        Dim db1 As New database1
+        If db1.checkaccounts > 0 Then
 
         Else
             MsgBox("Please add accounts.", vbInformation, "Information")
@@ -299,8 +299,8 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MicrosoftMoneyExportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MicrosoftMoneyExportToolStripMenuItem.Click
-        Dim c As New database1
-        If c.checkaccounts > 0 Then
+        Dim db1 As New database1
+        If db1.checkaccounts > 0 Then
             Try
                 moneyimportall1.Close()
             Catch ex As Exception

@@ -44,8 +44,8 @@ Public Class WF
         End Try
         Dim ir1 As New importrules1()
         ir1.updateall()
-        Dim cl1 As New database1()
-        cl1.insertdata1("Delete from temptr12")
+        Dim db1 As New database1()
+        db1.insertdata1("Delete from temptr12")
     End Sub
 
     Function amount1(ByVal str1 As String) As Double

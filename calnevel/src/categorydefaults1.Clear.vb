@@ -6,7 +6,7 @@ Partial Public Class categorydefaults1
     ''' again without failing on the unique category name.
     ''' </summary>
     Public Sub adddefault12()
-        Dim c As New database1
-        c.insertdata1("delete from category1")
+        Dim db1 As New database1
+        db1.insertdata1("delete from category1")
     End Sub
 End Class

@@ -49,8 +49,8 @@ Public Class sbi2
         ' empties temptr12 only afterwards; a failure in insert1 is then thrown to the caller.
         Dim ir1 As New importrules1
         ir1.updateall()
-        Dim c1 As New database1
-        c1.insertdata1("Delete from temptr12")
+        Dim db1 As New database1
+        db1.insertdata1("Delete from temptr12")
         If error1 IsNot Nothing Then Throw error1
     End Sub
     Public Sub insert1(ByVal str1 As String)

@@ -5,8 +5,8 @@ Imports System.Data.SqlServerCe
 Public Class plansall1
 
     Sub loadplans1()
-        Dim c As New database1
-        c.loaddgview1(DataGridView1, "select id, name1 as Name, type1 as Type, amount as Amount, rate1 as [Interest Rate], date1 as [Start Date], maturity1 as [Maturity Date] from tblinv1 order by maturity1")
+        Dim db1 As New database1
+        db1.loaddgview1(DataGridView1, "select id, name1 as Name, type1 as Type, amount as Amount, rate1 as [Interest Rate], date1 as [Start Date], maturity1 as [Maturity Date] from tblinv1 order by maturity1")
         DataGridView1.Columns("id").Visible = False
         Dim total1 As Double = 0
         For Each r As DataRow In CType(DataGridView1.DataSource, DataTable).Rows

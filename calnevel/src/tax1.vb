@@ -37,8 +37,8 @@ Public Class tax1
     Private Sub DataGridView1_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         ' Column 2 holds the Delete buttons; RowIndex -1 is the header.
         If e.ColumnIndex = 2 AndAlso e.RowIndex >= 0 AndAlso DataGridView1.Rows(e.RowIndex).Cells(0).Value IsNot Nothing Then
-            Dim c As New database1
-            c.deletetax1(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString)
+            Dim db1 As New database1
+            db1.deletetax1(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString)
             ' The delete bypasses the dataset, so this refill replaces every row and drops unsaved
             ' grid edits.
             TaxTableAdapter.Fill(Me.DataSet1.tax)
