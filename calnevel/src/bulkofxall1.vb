@@ -83,7 +83,7 @@ Public Class bulkofxall1
         Dim op1 As New OpenFileDialog
         Dim acctid1 As String = ""
         Dim str1 As String, str4 As String, str2 As String
-        Dim ldgerbal As Decimal
+        Dim ledgerbal1 As Decimal
         Dim pt2 As Integer, pt3 As Integer
 
         Dim content As String = My.Computer.FileSystem.ReadAllText(filename1)
@@ -193,7 +193,7 @@ Public Class bulkofxall1
             pos1 = content.IndexOf("<BALAMT>", id1)
             pos1 = pos1 + 8
             Dim pos6 As Integer = content.IndexOf("<DTASOF>", pos1)
-            ldgerbal = Convert.ToDecimal(content.Substring(pos1, pos6 - pos1))
+            ledgerbal1 = Convert.ToDecimal(content.Substring(pos1, pos6 - pos1))
             pos1 = pos6 + 8
             pos6 = content.IndexOf("</LEDGERBAL>", pos1)
             str7 = content.Substring(pos1, pos6 - pos1)
@@ -205,7 +205,7 @@ Public Class bulkofxall1
             End If
 
             ' @p0 is the OFX id and @p1 is the account name.
-            Dim sql7 As String = "update tbalances1 set balance='" & ldgerbal & "', date1='" & str1 & "', acctid=@p0 where name1=@p1"
+            Dim sql7 As String = "update tbalances1 set balance='" & ledgerbal1 & "', date1='" & str1 & "', acctid=@p0 where name1=@p1"
             'update the balance in bal table
             Try
                 insertdata(sql7, str2, acctid1)

@@ -39,7 +39,7 @@ Public Class lifep1
 
 
     End Sub
-    Sub deetetransall1()
+    Sub deletetransall1()
         Dim SQLconnection As New SqlServerCe.SqlCeConnection
 
         Dim SQLcommand As SqlServerCe.SqlCeCommand
@@ -136,7 +136,7 @@ Public Class lifep1
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         If MsgBox("Press yes to confirm or no to cancel", MsgBoxStyle.YesNo, "Information") = MsgBoxResult.Yes Then
             Try
-                deetetransall1()
+                deletetransall1()
                 MsgBox("All transactions deleted for this category", MsgBoxStyle.Information, "Information")
             Catch ex As Exception
                 Exit Sub

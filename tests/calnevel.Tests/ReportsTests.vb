@@ -119,7 +119,7 @@ Public Class ReportsTests
         l.Show()
         l.ComboBox1.SelectedIndex = 0
         l.ComboBox2.SelectedItem = "Salary"
-        l.deetetransall1()
+        l.deletetransall1()
         l.Close()
         Assert.Equal(1, New calnevel.reportsql1().gettable1("select * from tr11").Rows.Count)
     End Sub
