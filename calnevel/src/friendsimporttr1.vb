@@ -35,29 +35,29 @@ Public Class friendsimporttr1
         Dim people1 As Integer = CheckedListBox1.CheckedItems.Count + 1
         Dim cnt1 As Integer = 0
         Try
-            Using cn As New SqlCeConnection
-                cn.ConnectionString = My.Settings.Test11ConnectionString
-                cn.Open()
+            Using con As New SqlCeConnection
+                con.ConnectionString = My.Settings.Test11ConnectionString
+                con.Open()
                 For Each r As DataGridViewRow In DataGridView1.Rows
                     If CBool(r.Cells(0).Value) Then
                         Dim exp1 As Double = If(IsDBNull(r.Cells("Expense").Value), 0, CDbl(r.Cells("Expense").Value))
                         Dim cr1 As Double = If(IsDBNull(r.Cells("Credit").Value), 0, CDbl(r.Cells("Credit").Value))
-                        For Each b1 As String In CheckedListBox1.CheckedItems
-                            Dim cm As New SqlCeCommand
-                            cm.Connection = cn
-                            cm.CommandText = "Insert into friendstr1(payee,date,amount,credit1,description) values(@payee,@date,@amount,@credit1,@description)"
-                            cm.Parameters.AddWithValue("@payee", r.Cells("Vendor").Value)
-                            cm.Parameters.AddWithValue("@date", r.Cells("Date").Value)
-                            cm.Parameters.AddWithValue("@amount", Math.Round(cr1 / people1, 2))
-                            cm.Parameters.AddWithValue("@credit1", Math.Round(exp1 / people1, 2))
-                            cm.Parameters.AddWithValue("@description", b1)
-                            cm.ExecuteNonQuery()
+                        For Each buddy1 As String In CheckedListBox1.CheckedItems
+                            Dim cmd As New SqlCeCommand
+                            cmd.Connection = con
+                            cmd.CommandText = "Insert into friendstr1(payee,date,amount,credit1,description) values(@payee,@date,@amount,@credit1,@description)"
+                            cmd.Parameters.AddWithValue("@payee", r.Cells("Vendor").Value)
+                            cmd.Parameters.AddWithValue("@date", r.Cells("Date").Value)
+                            cmd.Parameters.AddWithValue("@amount", Math.Round(cr1 / people1, 2))
+                            cmd.Parameters.AddWithValue("@credit1", Math.Round(exp1 / people1, 2))
+                            cmd.Parameters.AddWithValue("@description", buddy1)
+                            cmd.ExecuteNonQuery()
                         Next
                         r.Cells(0).Value = False
                         cnt1 += 1
                     End If
                 Next
-                cn.Close()
+                con.Close()
             End Using
         Catch ex As Exception
             MsgBox("Error importing transactions", MsgBoxStyle.Information, "Information")

@@ -9,9 +9,9 @@ Public Class friendstrv1
         ' click them.
         If My.Settings.lite1 Then
             MsgBox("This feature is not available in lite edition.", MsgBoxStyle.Information, "Information")
-            Dim cc As Integer
-            For cc = 0 To Me.Controls.Count - 1
-                Me.Controls(cc).Enabled = False
+            Dim i As Integer
+            For i = 0 To Me.Controls.Count - 1
+                Me.Controls(i).Enabled = False
             Next
         End If
     End Sub
@@ -37,15 +37,15 @@ Public Class friendstrv1
     End Sub
 
     Sub deletecol1(ByVal id As Integer)
-        Using cn As New SqlCeConnection()
-            cn.ConnectionString = My.Settings.Test11ConnectionString
-            cn.Open()
+        Using con As New SqlCeConnection()
+            con.ConnectionString = My.Settings.Test11ConnectionString
+            con.Open()
             Dim cmd As New SqlCeCommand
-            cmd.Connection = cn
+            cmd.Connection = con
             cmd.CommandText = "delete from friendstr1 where id=@id"
             cmd.Parameters.AddWithValue("@id", id)
             cmd.ExecuteNonQuery()
-            cn.Close()
+            con.Close()
         End Using
     End Sub
 

@@ -29,18 +29,18 @@ Public Class viewetr1
         rep1.loadreports(report1)
         Dim db1 As New database1
         db1.loaddgview1(DataGridView1, "Select name1 as Report,payee as Vendor,category as Category,date as Date,amount as Expense,credit1 as Credit from temptblerep1 order by date")
-        Using cn As New SqlCeConnection
-            cn.ConnectionString = My.Settings.Test11ConnectionString
-            cn.Open()
-            Dim cm As New SqlCeCommand
-            cm.Connection = cn
-            cm.CommandText = "Select coalesce(sum(amount),0),coalesce(sum(credit1),0) from temptblerep1"
-            Dim dr As SqlCeDataReader = cm.ExecuteReader
+        Using con As New SqlCeConnection
+            con.ConnectionString = My.Settings.Test11ConnectionString
+            con.Open()
+            Dim cmd As New SqlCeCommand
+            cmd.Connection = con
+            cmd.CommandText = "Select coalesce(sum(amount),0),coalesce(sum(credit1),0) from temptblerep1"
+            Dim dr As SqlCeDataReader = cmd.ExecuteReader
             If dr.Read Then
                 Label2.Text = "Total Expense: " & Convert.ToDouble(dr.GetValue(0)).ToString("0.00") & "    Total Credit: " & Convert.ToDouble(dr.GetValue(1)).ToString("0.00")
             End If
             dr.Close()
-            cn.Close()
+            con.Close()
         End Using
     End Sub
 End Class
