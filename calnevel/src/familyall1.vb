@@ -13,9 +13,9 @@ Public Class familyall1
 
         If My.Settings.lite1 = True Then 'lite version
             MsgBox("This feature is not available in lite edition.", MsgBoxStyle.Information, "Information")
-            Dim re As Integer
-            For re = 0 To Me.Controls.Count - 1
-                Me.Controls(re).Enabled = False
+            Dim i As Integer
+            For i = 0 To Me.Controls.Count - 1
+                Me.Controls(i).Enabled = False
             Next
         End If
 

@@ -7,18 +7,18 @@ Public Class tax1
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
-            Dim b As Integer
+            Dim i As Integer
             ' Stops at Count - 2 to skip the empty new-row placeholder; any blank cell cancels the
             ' whole save.
-            For b = 0 To DataGridView1.Rows.Count - 2
-                Dim a As Integer
-                For a = 0 To 1
-                    If DataGridView1.Rows(b).Cells(a).Value.ToString = "" Then
+            For i = 0 To DataGridView1.Rows.Count - 2
+                Dim j As Integer
+                For j = 0 To 1
+                    If DataGridView1.Rows(i).Cells(j).Value.ToString = "" Then
                         MsgBox("Please enter a valid tax provision and description.", MsgBoxStyle.Information, "Information")
                         Exit Sub
                     End If
-                Next a
-            Next b
+                Next j
+            Next i
         Catch ex As Exception
 
         End Try
