@@ -57,14 +57,12 @@ Public Class calcallbal1
         cmd1.CommandText = "Select name1,balance,date1 from tbalances1"
         Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
         While dr1.Read
-            Dim str1 As String
             ' acctid1 holds name1, which is matched against tr1.accounts1.
             acctid1 = dr1.GetValue(0).ToString
             calc1(dr1.GetDateTime(2).Date.AddDays(1), Now())
             Dim amt1 As Double
             amt1 = Convert.ToDouble(dr1.GetValue(1).ToString) + tcredit1 - texpense1
-            str1 = "update tbalances1 set balance='" & amt1 & "',date1='" & Now.Date & "' where name1=@p0"
-            insertdata1(str1, dr1.GetValue(0).ToString)
+            insertdata1("update tbalances1 set balance='" & amt1 & "',date1='" & Now.Date & "' where name1=@p0", dr1.GetValue(0).ToString)
 
         End While
         dr1.Close()
@@ -77,28 +75,28 @@ Public Class calcallbal1
     ''' </summary>
     Public Sub insertdata1(ByVal str1 As String)
         Dim cmd1 As New SqlCeCommand
-        Dim con11 As New SqlCeConnection
-        con11.ConnectionString = My.Settings.Test11ConnectionString()
-        con11.Open()
+        Dim con1 As New SqlCeConnection
+        con1.ConnectionString = My.Settings.Test11ConnectionString()
+        con1.Open()
 
-        cmd1.Connection = con11
+        cmd1.Connection = con1
         cmd1.CommandText = str1
         cmd1.ExecuteNonQuery()
-        con11.Close()
+        con1.Close()
     End Sub
 
     Private Sub insertdata1(ByVal str1 As String, ByVal ParamArray values() As Object)
         Dim cmd1 As New SqlCeCommand
-        Dim con11 As New SqlCeConnection
-        con11.ConnectionString = My.Settings.Test11ConnectionString()
-        con11.Open()
+        Dim con1 As New SqlCeConnection
+        con1.ConnectionString = My.Settings.Test11ConnectionString()
+        con1.Open()
 
-        cmd1.Connection = con11
+        cmd1.Connection = con1
         cmd1.CommandText = str1
         For i As Integer = 0 To values.Length - 1
             cmd1.Parameters.AddWithValue("@p" & i, values(i))
         Next
         cmd1.ExecuteNonQuery()
-        con11.Close()
+        con1.Close()
     End Sub
 End Class
