@@ -64,18 +64,17 @@ Public Class Chase
             con.Open()
 
 
-            Dim cmd2 As New SqlCeCommand
-            cmd2.Connection = con
+            Dim cmd As New SqlCeCommand
+            cmd.Connection = con
 
             ' Table text has rows split by "~" and cells split by "^". Only row 1 is read, and its
             ' fourth cell holds the balance, e.g. "$250.00" becomes "250.00".
-            Dim strarr1() As String = str1.Split("~")
+            Dim rows1() As String = str1.Split("~")
 
 
             For i As Integer = 1 To 1
-                Dim templn1 As String = strarr1(i)
-                Dim strarr2() As String = templn1.Split("^")
-                Dim balance1 As String = strarr2(3).Replace("$", "")
+                Dim cells1() As String = rows1(i).Split("^")
+                Dim balance1 As String = cells1(3).Replace("$", "")
 
                 ' Credit account balances are stored as negative numbers: "250.00" becomes -250.
                 If (accountType.Contains("Credit")) Then
@@ -83,17 +82,17 @@ Public Class Chase
                 End If
 
 
-                cmd2.CommandText = "Update tbalances1 set balance=@balance,date1=@date1 where name1=@name1"
-                cmd2.Parameters.Clear()
-                cmd2.Parameters.AddWithValue("@balance", CStr(Convert.ToDouble(balance1)))
-                cmd2.Parameters.AddWithValue("@date1", CStr(Date.Now))
+                cmd.CommandText = "Update tbalances1 set balance=@balance,date1=@date1 where name1=@name1"
+                cmd.Parameters.Clear()
+                cmd.Parameters.AddWithValue("@balance", CStr(Convert.ToDouble(balance1)))
+                cmd.Parameters.AddWithValue("@date1", CStr(Date.Now))
                 ' When accounts is Nothing, the update matches rows whose name1 is empty.
-                cmd2.Parameters.AddWithValue("@name1", If(accounts, ""))
+                cmd.Parameters.AddWithValue("@name1", If(accounts, ""))
                 Try
-                    cmd2.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
 
                 Catch es As Exception
-                    MsgBox(cmd2.CommandText + vbNewLine + es.Message)
+                    MsgBox(cmd.CommandText + vbNewLine + es.Message)
                 End Try
 
             Next i
@@ -111,20 +110,19 @@ Public Class Chase
             Dim cmd As New SqlCeCommand
             cmd.Connection = con
 
-            Dim strarr1() As String = str1.Split("~")
+            Dim rows1() As String = str1.Split("~")
             Dim amount1 As String
             ' Starts at 1, so the first "~" segment is skipped, and stops before the empty piece
             ' after the last "~". An input with no "~" stages nothing.
-            For i As Integer = 1 To strarr1.Length - 2
-                Dim templn1 As String = strarr1(i)
-                Dim strarr2() As String = templn1.Split("^")
-                Dim posteddate1 As String = strarr2(0)
-                Dim payee1 As String = strarr2(3).Replace("'", "").Replace("&nbsp", "").Replace("<BR>", "")
-                Dim category1 As String = strarr2(2)
+            For i As Integer = 1 To rows1.Length - 2
+                Dim cells1() As String = rows1(i).Split("^")
+                Dim posteddate1 As String = cells1(0)
+                Dim payee1 As String = cells1(3).Replace("'", "").Replace("&nbsp", "").Replace("<BR>", "")
+                Dim category1 As String = cells1(2)
 
                 ' The amount is the sixth cell with markup, currency text and thousands separators
                 ' stripped. CDbl below throws on anything left that is not numeric.
-                amount1 = strarr2(5).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "").Replace("$", "").Replace(",", "")
+                amount1 = cells1(5).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "").Replace("$", "").Replace(",", "")
 
                 Dim newid1 As Integer = getidcnt1() + 1
                 ' A positive amount goes to amount with credit1 "0". Zero or negative is
@@ -172,19 +170,19 @@ Public Class Chase
         con.Open()
         Dim cmd As New SqlCeCommand
         cmd.Connection = con
-        Dim cntid As Integer = 0
+        Dim maxid1 As Integer = 0
         cmd.CommandText = "Select max(id) from tr1"
         Dim dr As SqlCeDataReader
         dr = cmd.ExecuteReader()
         While dr.Read()
             Try
-                cntid = Convert.ToInt32(dr.GetValue(0))
+                maxid1 = Convert.ToInt32(dr.GetValue(0))
             Catch ex As Exception
 
             End Try
         End While
         dr.Close()
         con.Close()
-        Return cntid
+        Return maxid1
     End Function
 End Class

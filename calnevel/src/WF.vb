@@ -106,7 +106,7 @@ Public Class WF
     End Sub
 
     Function getidcnt1() As Integer
-        Dim cntid As Integer = 0
+        Dim maxid1 As Integer = 0
         Using con As New SqlCeConnection
             con.ConnectionString = My.Settings.Test11ConnectionString
             con.Open()
@@ -116,7 +116,7 @@ Public Class WF
             Dim dr As SqlCeDataReader = cmd.ExecuteReader()
             While dr.Read()
                 Try
-                    cntid = Convert.ToInt32(dr.GetValue(0))
+                    maxid1 = Convert.ToInt32(dr.GetValue(0))
                 Catch ex As Exception
 
                 End Try
@@ -124,6 +124,6 @@ Public Class WF
             dr.Close()
             con.Close()
         End Using
-        Return cntid
+        Return maxid1
     End Function
 End Class
