@@ -57,16 +57,14 @@ Public Class sbi2
         ' Rows are separated by '~' and cells by '^'. The loop starts at index 2, so the first two
         ' '~' segments are never stored, and stops before the empty piece after the last '~'.
         Dim rows1() As String = str1.Split(Chr(126))
-        Dim cnt1 As Integer
-        cnt1 = rows1.Length
-        Dim amount1 As String = ""
-        Dim amount12 As Double
+        Dim bal1 As String = ""
+        Dim balance1 As Double
         Using con1 As New SqlCeConnection()
             con1.ConnectionString = My.Settings.Test11ConnectionString
             con1.Open()
             Dim cmd1 As New SqlCeCommand
             cmd1.Connection = con1
-            For i1 As Integer = 2 To cnt1 - 2 Step 1
+            For i1 As Integer = 2 To rows1.Length - 2 Step 1
                 Dim cells1() As String = rows1(i1).Split(Chr(94))
                 Dim date1 As Date
                 ' The date is the text before the first '<' once "&nbsp; " is removed, parsed in
@@ -79,7 +77,7 @@ Public Class sbi2
                 ' credit lose their thousands separators.
                 amount = cells1(3).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
                 credit1 = cells1(4).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
-                amount1 = cells1(5).Replace("&nbsp; ", "").Replace("<BR>", "")
+                bal1 = cells1(5).Replace("&nbsp; ", "").Replace("<BR>", "")
                 cmd1.CommandText = "Delete from tr1 where accounts1='" & Replace(accounts, "'", "''") & "' and payee='" & Replace(payee1, "'", "''") & "' and date='" & date1 & "' and amount='" & Replace(amount, "'", "''") & "' and credit1='" & Replace(credit1, "'", "''") & "'"
                 Try
                 Catch ex As Exception
@@ -100,8 +98,8 @@ Public Class sbi2
                 ' the last row whose column 5 converts to a number. Rows that fail to convert
                 ' leave it unchanged.
                 Try
-                    amount12 = Convert.ToDouble(amount1)
-                    cmd1.CommandText = "Update tbalances1 set balance='" & amount12 & "',date1='" & Date.Now & "' where name1='" & Replace(accounts, "'", "''") & "'"
+                    balance1 = Convert.ToDouble(bal1)
+                    cmd1.CommandText = "Update tbalances1 set balance='" & balance1 & "',date1='" & Date.Now & "' where name1='" & Replace(accounts, "'", "''") & "'"
                     cmd1.ExecuteNonQuery()
                 Catch ex As Exception
                 End Try
@@ -110,7 +108,7 @@ Public Class sbi2
         End Using
     End Sub
     ''' <summary>
-    ''' Returns max(id) from tr1, or 0 when tr1 is empty: the NULL result fails conversion and cnt1
+    ''' Returns max(id) from tr1, or 0 when tr1 is empty: the NULL result fails conversion and maxid1
     ''' stays 0.
     ''' </summary>
     Public Function getidcnt1() As Integer
@@ -119,18 +117,18 @@ Public Class sbi2
         con1.Open()
         Dim cmd1 As New SqlCeCommand
         cmd1.Connection = con1
-        Dim cnt1 As Integer = 0
+        Dim maxid1 As Integer = 0
         cmd1.CommandText = "Select max(id) from tr1"
         Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader()
         While dr1.Read()
             Try
-                cnt1 = Convert.ToInt32((dr1.GetValue(0)))
+                maxid1 = Convert.ToInt32((dr1.GetValue(0)))
             Catch ex As Exception
             End Try
         End While
         dr1.Close()
         con1.Close()
-        Return cnt1
+        Return maxid1
     End Function
     ''' <summary>
     ''' Splits the page at each "&lt;TR" and passes a segment to getvaluessbiall1 only if it has at
@@ -141,17 +139,17 @@ Public Class sbi2
     Public Sub parse(ByVal str1 As String)
         Dim cnt1, firstpos, finalpos As Integer
         finalpos = 0
-        Dim ts1 As String = ""
+        Dim row1 As String = ""
         cnt1 = 0
         firstpos = 0
         While (finalpos < str1.Length - 12)
             Try
                 finalpos = str1.IndexOf("<TR", finalpos)
-                ts1 = str1.Substring(firstpos, finalpos - firstpos)
+                row1 = str1.Substring(firstpos, finalpos - firstpos)
                 ' A second "<TD" after the first means the row has at least two cells.
-                If ts1.IndexOf("<TD", ts1.IndexOf("<TD") + 1) > 0 Then
-                    If ts1.Contains("<A") = False Then
-                        getvaluessbiall1(ts1)
+                If row1.IndexOf("<TD", row1.IndexOf("<TD") + 1) > 0 Then
+                    If row1.Contains("<A") = False Then
+                        getvaluessbiall1(row1)
                     End If
                 End If
                 firstpos = finalpos
@@ -176,7 +174,7 @@ Public Class sbi2
         Dim firstpos, secondpos As Integer
         firstpos = 0
         secondpos = 0
-        Dim ts1 As String = ""
+        Dim cell1 As String = ""
         Dim joined1 As String
         Dim col1 As Integer = 0
         For i As Integer = 0 To 5 Step 1
@@ -185,14 +183,14 @@ Public Class sbi2
             secondpos = str1.IndexOf(">", firstpos)
             firstpos = secondpos
             secondpos = str1.IndexOf("</TD>", firstpos + 1)
-            ts1 = str1.Substring(firstpos + 1, secondpos - firstpos - 1)
+            cell1 = str1.Substring(firstpos + 1, secondpos - firstpos - 1)
             firstpos = secondpos
             If col1 = 5 Then
-                ts1 = ts1.Substring(1)
+                cell1 = cell1.Substring(1)
             ElseIf col1 = 4 Then
-                ts1 = ts1.Replace("<BR>", "")
+                cell1 = cell1.Replace("<BR>", "")
             End If
-            joined1 &= ts1 & ","
+            joined1 &= cell1 & ","
             col1 += 1
         Next i
 
@@ -239,16 +237,14 @@ Public Class sbi3
     End Sub
     Public Sub insert1(ByVal str1 As String)
         Dim rows1() As String = str1.Split(Chr(126))
-        Dim cnt1 As Integer
-        cnt1 = rows1.Length
-        Dim amount1 As String = ""
-        Dim amount12 As Double
+        Dim bal1 As String = ""
+        Dim balance1 As Double
         Using con1 As New SqlCeConnection()
             con1.ConnectionString = My.Settings.Test11ConnectionString
             con1.Open()
             Dim cmd1 As New SqlCeCommand
             cmd1.Connection = con1
-            For i1 As Integer = 2 To cnt1 - 2 Step 1
+            For i1 As Integer = 2 To rows1.Length - 2 Step 1
                 Dim cells1() As String = rows1(i1).Split(Chr(94))
                 Dim date1 As Date
                 date1 = Convert.ToDateTime(cells1(0).Replace("&nbsp; ", "").Substring(0, cells1(0).Replace("&nbsp; ", "").IndexOf("<")))
@@ -256,7 +252,7 @@ Public Class sbi3
                 payee1 = cells1(1).Replace("&nbsp; ", "").Replace("<BR>", "")
                 amount = cells1(3).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
                 credit1 = cells1(4).Replace("&nbsp; ", "").Replace("<BR>", "").Replace(",", "")
-                amount1 = cells1(5).Replace("&nbsp; ", "").Replace("<BR>", "")
+                bal1 = cells1(5).Replace("&nbsp; ", "").Replace("<BR>", "")
                 ' The delete runs before the insert, so importing an overlapping date range
                 ' replaces rows that match on account, payee, date, amount and credit instead of
                 ' adding them twice.
@@ -276,8 +272,8 @@ Public Class sbi3
                 Catch ex As Exception
                 End Try
                 Try
-                    amount12 = Convert.ToDouble(amount1)
-                    cmd1.CommandText = "Update tbalances1 set balance='" & amount12 & "',date1='" & Date.Now & "' where name1='" & Replace(accounts, "'", "''") & "'"
+                    balance1 = Convert.ToDouble(bal1)
+                    cmd1.CommandText = "Update tbalances1 set balance='" & balance1 & "',date1='" & Date.Now & "' where name1='" & Replace(accounts, "'", "''") & "'"
                     cmd1.ExecuteNonQuery()
                 Catch ex As Exception
                 End Try
@@ -291,33 +287,33 @@ Public Class sbi3
         con1.Open()
         Dim cmd1 As New SqlCeCommand
         cmd1.Connection = con1
-        Dim cnt1 As Integer = 0
+        Dim maxid1 As Integer = 0
         cmd1.CommandText = "Select max(id) from tr1"
         Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader()
         While dr1.Read()
             Try
-                cnt1 = Convert.ToInt32((dr1.GetValue(0)))
+                maxid1 = Convert.ToInt32((dr1.GetValue(0)))
             Catch ex As Exception
             End Try
         End While
         dr1.Close()
         con1.Close()
-        Return cnt1
+        Return maxid1
     End Function
 
     Public Sub parse(ByVal str1 As String)
         Dim cnt1, firstpos, finalpos As Integer
         finalpos = 0
-        Dim ts1 As String = ""
+        Dim row1 As String = ""
         cnt1 = 0
         firstpos = 0
         While (finalpos < str1.Length - 12)
             Try
                 finalpos = str1.IndexOf("<TR", finalpos)
-                ts1 = str1.Substring(firstpos, finalpos - firstpos)
-                If ts1.IndexOf("<TD", ts1.IndexOf("<TD") + 1) > 0 Then
-                    If ts1.Contains("<A") = False Then
-                        getvaluessbiall1(ts1)
+                row1 = str1.Substring(firstpos, finalpos - firstpos)
+                If row1.IndexOf("<TD", row1.IndexOf("<TD") + 1) > 0 Then
+                    If row1.Contains("<A") = False Then
+                        getvaluessbiall1(row1)
                     End If
                 End If
                 firstpos = finalpos
@@ -337,7 +333,7 @@ Public Class sbi3
         Dim firstpos, secondpos As Integer
         firstpos = 0
         secondpos = 0
-        Dim ts1 As String = ""
+        Dim cell1 As String = ""
         Dim joined1 As String
         Dim col1 As Integer = 0
         For i As Integer = 0 To 5 Step 1
@@ -346,14 +342,14 @@ Public Class sbi3
             secondpos = str1.IndexOf(">", firstpos)
             firstpos = secondpos
             secondpos = str1.IndexOf("</TD>", firstpos + 1)
-            ts1 = str1.Substring(firstpos + 1, secondpos - firstpos - 1)
+            cell1 = str1.Substring(firstpos + 1, secondpos - firstpos - 1)
             firstpos = secondpos
             If col1 = 5 Then
-                ts1 = ts1.Substring(1)
+                cell1 = cell1.Substring(1)
             ElseIf col1 = 4 Then
-                ts1 = ts1.Replace("<BR>", "")
+                cell1 = cell1.Replace("<BR>", "")
             End If
-            joined1 &= ts1 & ","
+            joined1 &= cell1 & ","
             col1 += 1
         Next i
 
