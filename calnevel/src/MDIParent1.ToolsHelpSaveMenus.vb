@@ -441,8 +441,7 @@ Partial Public Class MDIParent1
     Private Sub JustMimicToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JustMimicToolStripMenuItem.Click
         Dim frm As New contexthelp1
 
-        Dim hl As New helpall1
-        frm.RichTextBox1.Text = hl.getjustmimic1()
+        frm.RichTextBox1.Text = New helpall1().getjustmimic1()
         frm.ShowDialog()
     End Sub
 
