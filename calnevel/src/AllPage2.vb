@@ -197,8 +197,7 @@ Public Class AllPage2
             System.Windows.Forms.Application.DoEvents()
         End While
 
-        Dim acct1, link1, linkdigits1, acctdigits1 As String
-        acct1 = accountnumber
+        Dim link1, linkdigits1, acctdigits1 As String
         link1 = ""
         linkdigits1 = ""
         acctdigits1 = ""
@@ -208,7 +207,7 @@ Public Class AllPage2
             link1 = Webbrowser1.Document.Links(index).InnerHtml
             If link1 Is Nothing = False Then
                 If link1.Length > 4 Then
-                    acctdigits1 = acct1.Substring(acct1.Length - 4, 4)
+                    acctdigits1 = accountnumber.Substring(accountnumber.Length - 4, 4)
                     linkdigits1 = link1.Substring(link1.Length - 4, 4)
                     If acctdigits1 = linkdigits1 Then Webbrowser1.Document.Links(index).InvokeMember("click")
                 End If
@@ -223,8 +222,7 @@ Public Class AllPage2
             System.Windows.Forms.Application.DoEvents()
         End While
 
-        Dim acct1, link1, linkdigits1, acctdigits1 As String
-        acct1 = accountnumber
+        Dim link1, linkdigits1, acctdigits1 As String
         link1 = ""
         linkdigits1 = ""
         acctdigits1 = ""
@@ -234,7 +232,7 @@ Public Class AllPage2
             link1 = Trim(Webbrowser1.Document.Links(index).InnerText)
             If link1 Is Nothing = False Then
                 If link1.Length > 4 Then
-                    acctdigits1 = acct1.Substring(acct1.Length - 4, 4)
+                    acctdigits1 = accountnumber.Substring(accountnumber.Length - 4, 4)
                     ' Takes 4 characters starting noofDigits from the end. For "Acct 6789 SB"
                     ' (length 12) with noofDigits 7, the start is 5 and the result is "6789".
                     ' noofDigits must be between 4 and the text length.
@@ -384,7 +382,6 @@ Public Class AllPage2
 
         Dim start1 As Integer = 0
         Dim strcontent As String = ""
-        Dim count As Integer = 0
         Dim min As Integer = 0
         Do While start1 > -1
             Try
@@ -405,7 +402,6 @@ Public Class AllPage2
                 End If
                 min = start1
                 start1 += 1
-                count += 1
                 If start1 = -1 Or start1 = 0 Then Exit Do
 
             Catch ex As Exception
@@ -453,10 +449,8 @@ Public Class AllPage2
 
     Public Function getlastvalue(ByVal str1 As String)
         Dim start1 As Integer = 0
-        Dim count As Integer = 0
         Dim max As Integer = 0
         Dim listofvalues As String = ""
-        count = 0
         max = 0
 
         ' Only the last row is read. Returns "" when there is no "<TR".
@@ -471,13 +465,11 @@ Public Class AllPage2
         start1 += 5
         listofvalues = getvalue1(str1.Substring(max, start1 - max))
         max = start1
-        count += 1
 
         Return listofvalues
     End Function
 
     Public Sub clickLinkByInnerHTML(ByVal innerhtml1 As String)
-        Dim h As HtmlElement
 
 
         While isworking()
@@ -487,8 +479,6 @@ Public Class AllPage2
         ' Clicks every link whose inner HTML contains the text. The loop does not stop after the
         ' first click.
         For index As Integer = 0 To Webbrowser1.Document.Links.Count - 1
-            h = Webbrowser1.Document.Links(index)
-
             If Webbrowser1.Document.Links(index).InnerHtml.Contains(innerhtml1) Then
                 Webbrowser1.Document.Links(index).InvokeMember("click")
 
@@ -580,21 +570,15 @@ Public Class AllPage2
     End Sub
 
     Public Sub clickLinkByInnerHTML2(ByVal acctid As String, ByVal limit1 As Integer, ByVal innerhtml1 As String)
-        Dim h As HtmlElement
-        Dim linkendindex As Integer
         While isworking()
             System.Windows.Forms.Application.DoEvents()
         End While
         For index As Integer = 0 To Webbrowser1.Document.Links.Count - 1
-            h = Webbrowser1.Document.Links(index)
-
             If Webbrowser1.Document.Links(index).InnerHtml.Contains(acctid) Then
                 ' After a link containing acctid, searches that link and the next limit1 links for
                 ' innerhtml1, then clicks the first match and stops. index + limit1 must stay
                 ' below the link count. If nothing matches, later acctid links are tried.
-                linkendindex = index + limit1
-
-                For index2 As Integer = index To linkendindex
+                For index2 As Integer = index To index + limit1
 
                     If Webbrowser1.Document.Links(index2).InnerHtml.Contains(innerhtml1) Then
 
