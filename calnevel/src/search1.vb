@@ -91,10 +91,10 @@ Public Class search12
             Dim colmatch1 As New DataColumn("Matches", GetType(Integer))
             Dim colmul1 As New DataColumn("Occurences", GetType(Integer))
             Dim colform1 As New DataColumn("Form", GetType(String))
-            Dim ii1, jj1, matches1 As Integer
+            Dim wordsfound1, matchcount1, matches1 As Integer
             tbl.Columns.Add(colname1) : tbl.Columns.Add(colmatch1) : tbl.Columns.Add(colmul1) : tbl.Columns.Add(colform1)
-            ii1 = 0
-            jj1 = 0 'cnt occurences for pattern
+            wordsfound1 = 0
+            matchcount1 = 0 'cnt occurences for pattern
             ' Each space-separated word is used as a regular expression, so characters like '.' or
             ' '(' act as pattern syntax. An invalid pattern throws into the outer Catch and leaves
             ' the grid unchanged. Two spaces in a row give an empty pattern, which matches at
@@ -104,22 +104,22 @@ Public Class search12
                 For j As Integer = 0 To words1.Length - 1 Step 1
                     Dim rg1 As New Regex(words1(j), RegexOptions.IgnoreCase)
                     matches1 = rg1.Matches(ls1.Items(i).ToString).Count
-                    ' ii1 counts search words that matched at least once, and jj1 counts all
-                    ' matches. For "tax pay" against "tax tax payment", Matches is 2 and
+                    ' wordsfound1 counts search words that matched at least once, and matchcount1
+                    ' counts all matches. For "tax pay" against "tax tax payment", Matches is 2 and
                     ' Occurences is 3.
-                    If matches1 > 0 Then ii1 += 1
-                    jj1 += matches1
+                    If matches1 > 0 Then wordsfound1 += 1
+                    matchcount1 += matches1
                 Next j
-                If ii1 > 0 And jj1 > 0 Then 'atleast one keyword match
+                If wordsfound1 > 0 And matchcount1 > 0 Then 'atleast one keyword match
                     Dim rownew1 As DataRow = tbl.NewRow
                     rownew1(0) = ls2.Items(i).ToString
-                    rownew1(1) = ii1
-                    rownew1(2) = jj1
+                    rownew1(1) = wordsfound1
+                    rownew1(2) = matchcount1
                     rownew1(3) = ls3.Items(i).ToString
                     tbl.Rows.Add(rownew1)
                 End If
-                ii1 = 0
-                jj1 = 0
+                wordsfound1 = 0
+                matchcount1 = 0
             Next i
 
             Dim view1 As New DataView(tbl)
