@@ -20,10 +20,10 @@ Public Class friendsall1
         Using cn As New SqlCeConnection
             cn.ConnectionString = My.Settings.Test11ConnectionString
             cn.Open()
-            Dim cm As New SqlCeCommand
-            cm.Connection = cn
-            cm.CommandText = "Select name,email from friendsall1 order by name"
-            Dim dr As SqlCeDataReader = cm.ExecuteReader
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = cn
+            cmd1.CommandText = "Select name,email from friendsall1 order by name"
+            Dim dr As SqlCeDataReader = cmd1.ExecuteReader
             While dr.Read
                 DataGridView1.Rows.Add(dr.GetValue(0).ToString, dr.GetValue(1).ToString)
             End While
@@ -38,10 +38,10 @@ Public Class friendsall1
         Using cn As New SqlCeConnection
             cn.ConnectionString = My.Settings.Test11ConnectionString
             cn.Open()
-            Dim cm As New SqlCeCommand
-            cm.Connection = cn
-            cm.CommandText = "Select name from friendsall1 order by name"
-            Dim dr As SqlCeDataReader = cm.ExecuteReader
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = cn
+            cmd1.CommandText = "Select name from friendsall1 order by name"
+            Dim dr As SqlCeDataReader = cmd1.ExecuteReader
             While dr.Read
                 l1.Add(dr.GetValue(0).ToString)
             End While
@@ -63,18 +63,18 @@ Public Class friendsall1
             Using cn As New SqlCeConnection
                 cn.ConnectionString = My.Settings.Test11ConnectionString
                 cn.Open()
-                Dim cm As New SqlCeCommand
-                cm.Connection = cn
-                cm.CommandText = "Delete from friendsall1"
-                cm.ExecuteNonQuery()
+                Dim cmd1 As New SqlCeCommand
+                cmd1.Connection = cn
+                cmd1.CommandText = "Delete from friendsall1"
+                cmd1.ExecuteNonQuery()
                 For Each r As DataGridViewRow In DataGridView1.Rows
                     If Not r.IsNewRow Then
-                        Dim cm1 As New SqlCeCommand
-                        cm1.Connection = cn
-                        cm1.CommandText = "Insert into friendsall1(name,email) values(@name,@email)"
-                        cm1.Parameters.AddWithValue("@name", Convert.ToString(r.Cells(0).Value).Trim)
-                        cm1.Parameters.AddWithValue("@email", Convert.ToString(r.Cells(1).Value))
-                        cm1.ExecuteNonQuery()
+                        Dim cmd2 As New SqlCeCommand
+                        cmd2.Connection = cn
+                        cmd2.CommandText = "Insert into friendsall1(name,email) values(@name,@email)"
+                        cmd2.Parameters.AddWithValue("@name", Convert.ToString(r.Cells(0).Value).Trim)
+                        cmd2.Parameters.AddWithValue("@email", Convert.ToString(r.Cells(1).Value))
+                        cmd2.ExecuteNonQuery()
                     End If
                 Next
                 cn.Close()
@@ -91,11 +91,11 @@ Public Class friendsall1
             Using cn As New SqlCeConnection
                 cn.ConnectionString = My.Settings.Test11ConnectionString
                 cn.Open()
-                Dim cm As New SqlCeCommand
-                cm.Connection = cn
-                cm.CommandText = "Delete from friendsall1 where name=@name"
-                cm.Parameters.AddWithValue("@name", Convert.ToString(DataGridView1.Rows(e.RowIndex).Cells(0).Value))
-                cm.ExecuteNonQuery()
+                Dim cmd1 As New SqlCeCommand
+                cmd1.Connection = cn
+                cmd1.CommandText = "Delete from friendsall1 where name=@name"
+                cmd1.Parameters.AddWithValue("@name", Convert.ToString(DataGridView1.Rows(e.RowIndex).Cells(0).Value))
+                cmd1.ExecuteNonQuery()
                 cn.Close()
             End Using
             DataGridView1.Rows.RemoveAt(e.RowIndex)
@@ -103,9 +103,8 @@ Public Class friendsall1
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Dim cht1 As New contexthelp1
-        Dim hall1 As New helpall1
-        cht1.RichTextBox1.Text = hall1.getbuddysplitall1()
-        cht1.ShowDialog()
+        Dim help1 As New contexthelp1
+        help1.RichTextBox1.Text = New helpall1().getbuddysplitall1()
+        help1.ShowDialog()
     End Sub
 End Class
