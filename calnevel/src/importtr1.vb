@@ -39,12 +39,12 @@ Public Class importtr1
                 cn.Open()
                 For i As Integer = 0 To DataGridView1.Rows.Count - 1
                     If CBool(DataGridView1.Rows(i).Cells(0).Value) Then
-                        Dim cm As New SqlCeCommand
-                        cm.Connection = cn
-                        cm.CommandText = "Insert into tblexrep1(etr1,trid1) values(@etr1,@trid1)"
-                        cm.Parameters.AddWithValue("@etr1", ComboBox1.Text)
-                        cm.Parameters.AddWithValue("@trid1", CInt(DataGridView1.Rows(i).Cells("id").Value))
-                        cm.ExecuteNonQuery()
+                        Dim cmd1 As New SqlCeCommand
+                        cmd1.Connection = cn
+                        cmd1.CommandText = "Insert into tblexrep1(etr1,trid1) values(@etr1,@trid1)"
+                        cmd1.Parameters.AddWithValue("@etr1", ComboBox1.Text)
+                        cmd1.Parameters.AddWithValue("@trid1", CInt(DataGridView1.Rows(i).Cells("id").Value))
+                        cmd1.ExecuteNonQuery()
                         cnt1 += 1
                     End If
                 Next
