@@ -9,7 +9,7 @@ Public Class checkbank1
     ''' throws.
     ''' </summary>
     Function check1(ByVal DataGridView1 As DataGridView) As Boolean
-        Dim allb As Boolean = True
+        Dim ok1 As Boolean = True
         Dim strmsg As String = ""
         Dim name1 As String = ""
         Dim bank1 As String
@@ -73,7 +73,7 @@ Public Class checkbank1
         Next
 
         ' Second pass: blank cell 3 becomes "0", blank cell 4 becomes today's date, and blank
-        ' cells 5 and 6 become "na". A supported row that needed "na" clears allb. It must run
+        ' cells 5 and 6 become "na". A supported row that needed "na" clears ok1. It must run
         ' after cell 10 is set.
         For tmp As Integer = 0 To DataGridView1.Rows.Count - 2
             If (DataGridView1.Rows(tmp).Cells(3).Value.ToString() = "") Then
@@ -85,14 +85,14 @@ Public Class checkbank1
             If (DataGridView1.Rows(tmp).Cells(5).Value.ToString() = "") Then
                 DataGridView1.Rows(tmp).Cells(5).Value = "na"
                 If (DataGridView1.Rows(tmp).Cells(10).Value = "Yes") Then
-                    allb = False
+                    ok1 = False
 
                 End If
             End If
             If (DataGridView1.Rows(tmp).Cells(6).Value.ToString() = "") Then
                 DataGridView1.Rows(tmp).Cells(6).Value = "na"
                 If (DataGridView1.Rows(tmp).Cells(10).Value = "Yes") Then
-                    allb = False
+                    ok1 = False
 
                 End If
             End If
@@ -103,20 +103,20 @@ Public Class checkbank1
         For tmp As Integer = 0 To DataGridView1.Rows.Count - 2
             If (DataGridView1.Rows(tmp).Cells(10).Value.ToString() = "Yes") Then
                 If (DataGridView1.Rows(tmp).Cells(5).Value = "na") Then
-                    allb = False
+                    ok1 = False
                 End If
 
             End If
         Next
-        ' A cleared allb only shows the prompt and is then reset, so this function always returns
+        ' A cleared ok1 only shows the prompt and is then reset, so this function always returns
         ' True.
-        If (allb = False) Then
-            Dim textstr As String = "We can securely auto import transactions from some of your accounts if you provide us with your online username and password."
-            textstr &= vbNewLine & vbNewLine & "Of course, you may add username and password anytime later as well."
-            MsgBox(textstr, MsgBoxStyle.Information, "Information")
-            allb = True
+        If (ok1 = False) Then
+            Dim msg1 As String = "We can securely auto import transactions from some of your accounts if you provide us with your online username and password."
+            msg1 &= vbNewLine & vbNewLine & "Of course, you may add username and password anytime later as well."
+            MsgBox(msg1, MsgBoxStyle.Information, "Information")
+            ok1 = True
         End If
-        Return allb
+        Return ok1
     End Function
 
     ''' <summary>
@@ -124,43 +124,43 @@ Public Class checkbank1
     ''' grid gives False. It relies on cell 10 already being set by check1 or check121.
     ''' </summary>
     Public Function checkall1(ByVal DataGridView1 As DataGridView) As Boolean
-        Dim b1 As Boolean = False
+        Dim any1 As Boolean = False
         For tmp As Integer = 0 To DataGridView1.Rows.Count - 2
             If (DataGridView1.Rows(tmp).Cells(10).Value.ToString() = "Yes") Then
                 If (DataGridView1.Rows(tmp).Cells(5).Value = "na" OrElse DataGridView1.Rows(tmp).Cells(6).Value = "na") Then
 
                 Else
-                    b1 = True
+                    any1 = True
                 End If
             End If
         Next
 
-        Return b1
+        Return any1
     End Function
     ''' <summary>
     ''' True only when every row is supported and has cells 5 and 6 other than "na". An empty grid
     ''' gives True. Cells 5, 6 and 10 must not be Nothing.
     ''' </summary>
     Public Function checkalls1(ByVal DataGridView1 As DataGridView) As Boolean
-        Dim b1 As Boolean = True
+        Dim all1 As Boolean = True
         For tmp As Integer = 0 To DataGridView1.Rows.Count - 2
             If (DataGridView1.Rows(tmp).Cells(10).Value.ToString() = "No") Then
-                b1 = False
+                all1 = False
             Else
                 If (DataGridView1.Rows(tmp).Cells(5).Value.ToString() = "na" OrElse DataGridView1.Rows(tmp).Cells(6).Value.ToString() = "na") Then
-                    b1 = False
+                    all1 = False
                 End If
             End If
         Next
 
-        Return b1
+        Return all1
     End Function
     ''' <summary>
     ''' Same steps and result as check1: rows are marked and defaulted, the prompt may show, and
     ''' True is always returned.
     ''' </summary>
     Function check121(ByVal DataGridView1 As DataGridView) As Boolean
-        Dim allb As Boolean = True
+        Dim ok1 As Boolean = True
         Dim strmsg As String = ""
         Dim name1 As String = ""
         Dim bank1 As String
@@ -228,14 +228,14 @@ Public Class checkbank1
             If (DataGridView1.Rows(tmp).Cells(5).Value.ToString() = "") Then
                 DataGridView1.Rows(tmp).Cells(5).Value = "na"
                 If (DataGridView1.Rows(tmp).Cells(10).Value = "Yes") Then
-                    allb = False
+                    ok1 = False
 
                 End If
             End If
             If (DataGridView1.Rows(tmp).Cells(6).Value.ToString() = "") Then
                 DataGridView1.Rows(tmp).Cells(6).Value = "na"
                 If (DataGridView1.Rows(tmp).Cells(10).Value = "Yes") Then
-                    allb = False
+                    ok1 = False
 
                 End If
             End If
@@ -244,17 +244,17 @@ Public Class checkbank1
         For tmp As Integer = 0 To DataGridView1.Rows.Count - 2
             If (DataGridView1.Rows(tmp).Cells(10).Value.ToString() = "Yes") Then
                 If (DataGridView1.Rows(tmp).Cells(5).Value = "na") Then
-                    allb = False
+                    ok1 = False
                 End If
 
             End If
         Next
-        If (allb = False) Then
-            Dim textstr As String = "We can securely auto import transactions from some of your accounts if you provide us with your online username and password."
-            textstr &= vbNewLine & vbNewLine & "Of course, you may add username and password anytime later as well."
-            MsgBox(textstr, MsgBoxStyle.Information, "Information")
-            allb = True
+        If (ok1 = False) Then
+            Dim msg1 As String = "We can securely auto import transactions from some of your accounts if you provide us with your online username and password."
+            msg1 &= vbNewLine & vbNewLine & "Of course, you may add username and password anytime later as well."
+            MsgBox(msg1, MsgBoxStyle.Information, "Information")
+            ok1 = True
         End If
-        Return allb
+        Return ok1
     End Function
 End Class
