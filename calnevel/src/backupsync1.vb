@@ -21,10 +21,10 @@ Public Class backupsync1
             Next
             con.Close()
         End Using
-        Dim ms1 As New MemoryStream
-        ds1.WriteXml(ms1, XmlWriteMode.WriteSchema)
+        Dim xml1 As New MemoryStream
+        ds1.WriteXml(xml1, XmlWriteMode.WriteSchema)
         Using zip1 As New ZipFile
-            zip1.AddEntry(entry1, ms1.ToArray())
+            zip1.AddEntry(entry1, xml1.ToArray())
             zip1.Save(file1)
         End Using
     End Sub

@@ -10,12 +10,12 @@ Public Class payeerulesclass1
             Dim dr As SqlCeDataReader
             dr = cmd2.ExecuteReader
             Dim db1 As New database1
-            Dim str As String
+            Dim sql1 As String
             While dr.Read
                 ' Every tr1 payee containing the rule text becomes renameto, so rule AMZ to Amazon
                 ' renames AMZ Mktp. Quotes are doubled, and rules run in read order.
-                str = "Update tr1 set payee='" & dr.GetString(1).Replace("'", "''") & "' where payee like '%" & dr.GetString(0).Replace("'", "''") & "%'"
-                db1.insertdata1(str)
+                sql1 = "Update tr1 set payee='" & dr.GetString(1).Replace("'", "''") & "' where payee like '%" & dr.GetString(0).Replace("'", "''") & "%'"
+                db1.insertdata1(sql1)
             End While
             dr.Close()
             con1.Close()
