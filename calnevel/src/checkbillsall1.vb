@@ -7,7 +7,6 @@ Imports System.Data.SqlServerCe
 ''' </summary>
 Public Class checkbillsall1
     Function checkbillsotf1() As Integer
-        Dim astr1 As String = Now.Date.Month & "/" & Now.Date.Day & "/" & Now.Date.Year
         Dim count1 As Integer = 0
 
 
@@ -32,7 +31,6 @@ Public Class checkbillsall1
         Return count1
     End Function
     Function checkrbills1() As Integer
-        Dim astr1 As String = Now.Date.Month & "/" & Now.Date.Day & "/" & Now.Date.Year
         Dim count1 As Integer = 0
 
         Using con As New SqlCeConnection

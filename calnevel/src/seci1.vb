@@ -21,8 +21,7 @@ Public Class seci1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim msg1 As String = import1(TextBox1.Text, ComboBox1.Text)
-        MsgBox(msg1, MsgBoxStyle.Information, "Information")
+        MsgBox(import1(TextBox1.Text, ComboBox1.Text), MsgBoxStyle.Information, "Information")
     End Sub
 
     ''' <summary>
