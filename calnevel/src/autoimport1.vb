@@ -74,17 +74,17 @@ Public Class autoimport1
         End Using
         Try
             If bank1 = "State Bank of India" Then
-                Dim s1 As New sbi3(WebBrowser1, username, password, account1, acctid)
+                Dim importer1 As New sbi3(WebBrowser1, username, password, account1, acctid)
             ElseIf bank1 = "ICICI Bank" Then
-                Dim i1 As New icici2(WebBrowser1, username, password, account1)
+                Dim importer1 As New icici2(WebBrowser1, username, password, account1)
             ElseIf bank1 = "Axis Bank" Then
-                Dim a1 As New AxisBank(WebBrowser1, username, password, account1, acctid, type1)
+                Dim importer1 As New AxisBank(WebBrowser1, username, password, account1, acctid, type1)
             ElseIf bank1 = "Wells Fargo" Then
-                Dim w1 As New WF(username, password, acctid, account1, type1)
+                Dim importer1 As New WF(username, password, acctid, account1, type1)
             ElseIf bank1 = "Bank of America" Then
-                Dim b1 As New boa1(username, password, account1, acctid, type1, state1, 0)
+                Dim importer1 As New boa1(username, password, account1, acctid, type1, state1, 0)
             ElseIf bank1 = "Chase" Then
-                Dim c2 As New Chase(username, password, account1, acctid, type1)
+                Dim importer1 As New Chase(username, password, account1, acctid, type1)
             Else
                 Return "This account's bank is not supported for web import. Please import its statements manually."
             End If
