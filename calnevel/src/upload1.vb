@@ -112,9 +112,8 @@ Public Class upload1
 
         Dim db1 As New database1
         db1.insertdata1("Delete from temptr12")
-        Dim m1 As New moneyimport1
-        Dim seq1 As Integer = m1.getidcnt1() + 1
-        Dim first1 As Integer = seq1
+        Dim fitid1 As Integer = New moneyimport1().getidcnt1() + 1
+        Dim first1 As Integer = fitid1
         Using con1 As New SqlCeConnection
             con1.ConnectionString = My.Settings.Test11ConnectionString
             con1.Open()
@@ -140,12 +139,12 @@ Public Class upload1
                 cmd1.Parameters.AddWithValue("@p2", amt1)
                 cmd1.Parameters.AddWithValue("@p3", cr1)
                 cmd1.Parameters.AddWithValue("@p4", account1)
-                cmd1.Parameters.AddWithValue("@p5", seq1.ToString)
+                cmd1.Parameters.AddWithValue("@p5", fitid1.ToString)
                 cmd1.ExecuteNonQuery()
-                seq1 += 1
+                fitid1 += 1
             Next
         End Using
-        If seq1 = first1 Then Return invalid1
+        If fitid1 = first1 Then Return invalid1
         Return ofxmall1.finishimport1(account1)
     End Function
 
