@@ -63,13 +63,11 @@ Public Class Axis12
         axis1.clickElementByName("Action.Accounts.QuerySelection.QueryStatement")
         ' Table 27 holds the statement rows parsed by insert1.
         insert1(axis1.parseTable(27))
-        Dim rt As New importrules1
-        rt.updateall()
+        Dim ir1 As New importrules1
+        ir1.updateall()
         Dim db1 As New database1
-        Dim str1 As String
-        ' Clearing must stay after rt.updateall(), the last step that sees the staged rows.
-        str1 = "Delete from temptr12"
-        db1.insertdata1(str1)
+        ' Clearing must stay after ir1.updateall(), the last step that sees the staged rows.
+        db1.insertdata1("Delete from temptr12")
     End Sub
     Public Sub insert1(ByVal str1 As String)
         Using connection = New SqlCeConnection()
@@ -79,7 +77,7 @@ Public Class Axis12
             command.Connection = connection
             Dim parts1 As String()
             Dim parts2 As String()
-            Dim istr2 As String
+            Dim cell6 As String
             ' Pieces are split on "~" into rows and "^" into cells. The loop skips the first and
             ' last piece, so a table with fewer than three pieces inserts nothing. Cells used are
             ' 1 date, 2 payee, 4 debit, 5 credit.
@@ -104,7 +102,7 @@ Public Class Axis12
                 If credit1 = "" Then
                     credit1 = "0"
                 End If
-                istr2 = parts2(6).Replace("&nbsp;", "").Replace(" ", "")
+                cell6 = parts2(6).Replace("&nbsp;", "").Replace(" ", "")
                 command.CommandText = "Delete from tr1 where accounts1=@accounts and payee=@payee and date=@date and amount=@amount and credit1=@credit1"
                 command.Parameters.Clear()
                 command.Parameters.AddWithValue("@accounts", If(accounts, ""))
@@ -189,7 +187,7 @@ Public Class Axis12
 
     ''' <summary>
     ''' Returns 0 when tr1 is empty. MAX over no rows yields DBNull, whose conversion throws and is
-    ''' caught, leaving s1 at 0.
+    ''' caught, leaving max1 at 0.
     ''' </summary>
     Public Function getidcnt1() As Integer
         Dim command As New SqlCeCommand
@@ -198,20 +196,20 @@ Public Class Axis12
         connection.Open()
         command.Connection = connection
         Dim r1 As SqlCeDataReader
-        Dim s1 As Integer
-        s1 = 0
+        Dim max1 As Integer
+        max1 = 0
         command.CommandText = "Select max(id) from tr1"
         r1 = command.ExecuteReader()
         While r1.Read()
             Try
-                s1 = Convert.ToInt32(r1.GetValue(0))
+                max1 = Convert.ToInt32(r1.GetValue(0))
             Catch ex As Exception
 
             End Try
         End While
         r1.Close()
         connection.Close()
-        Return s1
+        Return max1
     End Function
 End Class
 ''' <summary>
@@ -256,22 +254,21 @@ Public Class AxisBank
         Else
             If accountType = "Operative Accounts" Then
                 axis1.setattributebyid("selectopt", "value", "Option.Accounts.QuerySelection")
-                Dim str1 As String = ""
                 ' Picks the first option of the userAccountIndex list whose text contains
                 ' accountNumber. If none matches, the list keeps its current selection.
                 For i = 0 To wb.Document.All.Count - 1 Step 1
-                    Dim j As HtmlElement = wb.Document.All(i)
-                    If Not j.TagName Is Nothing Then
-                        If j.Name = "userAccountIndex" Then
+                    Dim el1 As HtmlElement = wb.Document.All(i)
+                    If Not el1.TagName Is Nothing Then
+                        If el1.Name = "userAccountIndex" Then
                             Dim userAccountIndex1 As String = ""
-                            Dim no1 As Integer = 0
-                            For k = 0 To j.GetElementsByTagName("OPTION").Count - 1
-                                userAccountIndex1 = j.GetElementsByTagName("OPTION")(k).InnerText
+                            Dim index1 As Integer = 0
+                            For k = 0 To el1.GetElementsByTagName("OPTION").Count - 1
+                                userAccountIndex1 = el1.GetElementsByTagName("OPTION")(k).InnerText
                                 If userAccountIndex1.Contains(accountNumber) Then
                                     ' The option value is assigned to an Integer, so it must be
                                     ' numeric text or the conversion throws.
-                                    no1 = j.GetElementsByTagName("OPTION")(k).GetAttribute("value")
-                                    j.SetAttribute("value", no1)
+                                    index1 = el1.GetElementsByTagName("OPTION")(k).GetAttribute("value")
+                                    el1.SetAttribute("value", index1)
                                     Exit For
                                 End If
                             Next
@@ -279,20 +276,19 @@ Public Class AxisBank
                     End If
                 Next
             Else
-                Dim str1 As String = ""
                 ' The outer loop exits at Options.SelectList. userAccountIndex must therefore come
                 ' before it in document order to be set at all.
                 For i = 0 To wb.Document.All.Count - 1 Step 1
-                    Dim j As HtmlElement = wb.Document.All(i)
-                    If Not j.TagName Is Nothing Then
-                        If j.Name = "userAccountIndex" Then
+                    Dim el1 As HtmlElement = wb.Document.All(i)
+                    If Not el1.TagName Is Nothing Then
+                        If el1.Name = "userAccountIndex" Then
                             Dim userAccountIndex1 As String = ""
-                            Dim no1 As Integer = 0
-                            For k = 0 To j.GetElementsByTagName("OPTION").Count - 1
-                                userAccountIndex1 = j.GetElementsByTagName("OPTION")(k).InnerText
+                            Dim index1 As Integer = 0
+                            For k = 0 To el1.GetElementsByTagName("OPTION").Count - 1
+                                userAccountIndex1 = el1.GetElementsByTagName("OPTION")(k).InnerText
                                 If userAccountIndex1.Contains(accountNumber) Then
-                                    no1 = j.GetElementsByTagName("OPTION")(k).GetAttribute("value")
-                                    j.SetAttribute("value", no1)
+                                    index1 = el1.GetElementsByTagName("OPTION")(k).GetAttribute("value")
+                                    el1.SetAttribute("value", index1)
                                     Exit For
                                 End If
                             Next
@@ -300,8 +296,8 @@ Public Class AxisBank
                         Do While axis1.isworking
                             Application.DoEvents()
                         Loop
-                        If j.Name = "Options.SelectList" Then
-                            j.SetAttribute("value", "Option.Accounts.QuerySelection")
+                        If el1.Name = "Options.SelectList" Then
+                            el1.SetAttribute("value", "Option.Accounts.QuerySelection")
                             Exit For
                         End If
                     End If
@@ -324,7 +320,7 @@ Public Class AxisBank
             command.Connection = connection
             Dim parts1 As String()
             Dim parts2 As String()
-            Dim istr2 As String
+            Dim cell6 As String
             parts1 = str1.Split("~")
             For i = 1 To parts1.Length - 2
                 Dim payee1 As String
@@ -342,7 +338,7 @@ Public Class AxisBank
                 If credit1 = "" Then
                     credit1 = "0"
                 End If
-                istr2 = parts2(6).Replace("&nbsp;", "").Replace(" ", "")
+                cell6 = parts2(6).Replace("&nbsp;", "").Replace(" ", "")
                 ' Removing an identical row first stops a repeated import from duplicating
                 ' transactions. A match needs account, payee, date, debit and credit to be equal.
                 command.CommandText = "Delete from tr1 where accounts1=@accounts and payee=@payee and date=@date and amount=@amount and credit1=@credit1"
@@ -428,19 +424,19 @@ Public Class AxisBank
         connection.Open()
         command.Connection = connection
         Dim r1 As SqlCeDataReader
-        Dim s1 As Integer
-        s1 = 0
+        Dim max1 As Integer
+        max1 = 0
         command.CommandText = "Select max(id) from tr1"
         r1 = command.ExecuteReader()
         While r1.Read()
             Try
-                s1 = Convert.ToInt32(r1.GetValue(0))
+                max1 = Convert.ToInt32(r1.GetValue(0))
             Catch ex As Exception
 
             End Try
         End While
         r1.Close()
         connection.Close()
-        Return s1
+        Return max1
     End Function
 End Class
