@@ -42,12 +42,12 @@ Public Class date1
 
             cn.ConnectionString = My.Settings.Test11ConnectionString
             cn.Open()
-            Dim cms As New SqlServerCe.SqlCeCommand
-            cms.Connection = cn
-            cms.CommandText = cmdstring1
-            cms.Parameters.AddWithValue("@dt1", dt1)
-            cms.Parameters.AddWithValue("@dt2", dt2)
-            Dim dr As SqlServerCe.SqlCeDataReader = cms.ExecuteReader()
+            Dim cmd1 As New SqlServerCe.SqlCeCommand
+            cmd1.Connection = cn
+            cmd1.CommandText = cmdstring1
+            cmd1.Parameters.AddWithValue("@dt1", dt1)
+            cmd1.Parameters.AddWithValue("@dt2", dt2)
+            Dim dr As SqlServerCe.SqlCeDataReader = cmd1.ExecuteReader()
             Do While dr.Read = True
                 Try
                     tdebit1 = Convert.ToDouble(dr.GetValue(0))
@@ -71,9 +71,6 @@ Public Class date1
         ' calctotal1 must run first because the % Expense query embeds the tdebit1 it sets.
         calctotal1(dt1, dt2)
         Dim db1 As New database1
-        Dim days1 As Integer = DateDiff(DateInterval.Day, dt1, dt2)
-        Dim dd As Decimal
-        dd = days1 / 30
         ' tdebit1 is joined into the SQL as text, and so are the dates. This relies on the en-US
         ' culture set in date1_Load so they render with a "." decimal point and month/day/year
         ' order. Each % Expense is that category's share of the debit total; for example 450 of
@@ -88,20 +85,18 @@ Public Class date1
     Public Sub load1()
         Dim cls2 As New calcallbal1
         cls2.updateaccts()
-        Dim cls3 As New Class12
         Dim cdate1 As Date = Date.Now
-        Dim dates1 As Date = cdate1.AddDays(30)
         ' AddDays(-Day) lands on the last day of the previous month at the current time of day.
         ' For example, the 15th minus 15 days. BETWEEN includes both ends, so the range runs from
         ' that moment up to now.
         Dim dates2 As Date = cdate1.AddDays(-cdate1.Day)
 
         calc1(dates2, cdate1)
-        Dim f As New dashboard1
+        Dim d1 As New dashboard1
         Try
 
             ' Failures in dashboard1.calc1 are ignored, so the grids filled above still show.
-            f.calc1(dates2, cdate1)
+            d1.calc1(dates2, cdate1)
         Catch ex As Exception
 
         End Try
@@ -185,16 +180,16 @@ Public Class date1
     Public Sub checksize1()
         Dim mh1 As Double = 800
         Dim mw1 As Double = 1280
-        Dim ch1 As Double
-        Dim cw1 As Double = System.Windows.Forms.SystemInformation.PrimaryMonitorSize.Width
-        If cw1 > 1200 Then
+        Dim height1 As Double
+        Dim width1 As Double = System.Windows.Forms.SystemInformation.PrimaryMonitorSize.Width
+        If width1 > 1200 Then
         Else
 
-            ch1 = System.Windows.Forms.SystemInformation.PrimaryMonitorSize.Height
-            If ch1 > 800 Then
+            height1 = System.Windows.Forms.SystemInformation.PrimaryMonitorSize.Height
+            If height1 > 800 Then
 
             Else
-                MsgBox("Your current resolution is " & cw1 & " X " & ch1 & vbCrLf & "Optimum resolution is 1280 X 800", MsgBoxStyle.Information, "Information")
+                MsgBox("Your current resolution is " & width1 & " X " & height1 & vbCrLf & "Optimum resolution is 1280 X 800", MsgBoxStyle.Information, "Information")
                 For i As Integer = 0 To Me.Controls.Count - 1
                     If Me.Controls.Item(i).Name.ToLower.Contains("panel") Then
 
@@ -202,15 +197,15 @@ Public Class date1
                         If Me.Controls.Item(i).Name.ToLower.Contains("button") Then
 
                         Else
-                            Me.Controls.Item(i).Height = Me.Controls.Item(i).Height * ch1 / mh1
+                            Me.Controls.Item(i).Height = Me.Controls.Item(i).Height * height1 / mh1
                         End If
-                        Me.Controls.Item(i).Width = Me.Controls.Item(i).Width * cw1 / mw1
+                        Me.Controls.Item(i).Width = Me.Controls.Item(i).Width * width1 / mw1
                     End If
-                    Me.Controls.Item(i).Left = Me.Controls.Item(i).Left * cw1 / mw1
-                    Me.Controls.Item(i).Top = Me.Controls.Item(i).Top * ch1 / mh1
+                    Me.Controls.Item(i).Left = Me.Controls.Item(i).Left * width1 / mw1
+                    Me.Controls.Item(i).Top = Me.Controls.Item(i).Top * height1 / mh1
                 Next
                 ' Only an exact 800-pixel width shortens the balance caption.
-                If cw1 = 800 Then
+                If width1 = 800 Then
                     GroupBox1.Text = "My Balances"
                 End If
             End If
@@ -411,8 +406,8 @@ Public Class date1
             MsgBox("Please add accounts.", MsgBoxStyle.Information, "Information")
             Exit Sub
         End If
-        Dim intall12 As New intall1
-        If intall12.getsupportedaccounts = 0 Then
+        Dim is1 As New intall1
+        If is1.getsupportedaccounts = 0 Then
 
             MsgBox("Your accounts are not supported for autoimport. Please download the available updates or contact support@finance-tools.example.", MsgBoxStyle.Information, "Information")
 
@@ -730,17 +725,16 @@ Public Class date1
         ' SelectedCells(0) requires at least one selected cell.
         setsearch1(DataGridView3.Rows(DataGridView3.SelectedCells(0).RowIndex).Cells(0).Value.ToString)
 
-        Dim tstr As String = DataGridView3.Rows(0).Cells(3).Value.ToString
+        Dim formname1 As String = DataGridView3.Rows(0).Cells(3).Value.ToString
         Dim f1 As Form
-        tstr = DataGridView3.Rows(DataGridView3.SelectedCells(0).RowIndex).Cells(3).Value.ToString
+        formname1 = DataGridView3.Rows(DataGridView3.SelectedCells(0).RowIndex).Cells(3).Value.ToString
         ' Column 3 of the search results must hold a class name inside calnevel.
         ' Activator needs that class to be a Form with a public parameterless constructor. Unlike
         ' the link handlers, the form is shown without an MdiParent.
-        Dim nm1 As String = "calnevel." + tstr
         ' This local t1 shadows the import thread field t1 within this method only. throwOnError
         ' and ignoreCase are both True, so a name with no matching type throws rather than
         ' returning Nothing.
-        Dim t1 As Type = Type.GetType(nm1, True, True)
+        Dim t1 As Type = Type.GetType("calnevel." + formname1, True, True)
 
         f1 = Activator.CreateInstance(t1)
 
@@ -752,9 +746,8 @@ Public Class date1
             setsearch1(DataGridView3.Rows(e.RowIndex).Cells(0).Value.ToString)
 
             Dim f1 As Form
-            Dim tstr As String = DataGridView3.Rows(e.RowIndex).Cells(3).Value.ToString
-            Dim nm1 As String = "calnevel." + tstr
-            Dim t1 As Type = Type.GetType(nm1, True, True)
+            Dim formname1 As String = DataGridView3.Rows(e.RowIndex).Cells(3).Value.ToString
+            Dim t1 As Type = Type.GetType("calnevel." + formname1, True, True)
 
             f1 = Activator.CreateInstance(t1)
 
