@@ -71,7 +71,6 @@ Partial Public Class MDIParent1
 
         If saveFileDialog.ShowDialog(Me) = DialogResult.OK Then
 
-            Dim strName As String = saveFileDialog.FileName
 
 
         End If
