@@ -9,10 +9,10 @@ Public Class assetstr1
         Using cn As New SqlCeConnection
             cn.ConnectionString = My.Settings.Test11ConnectionString
             cn.Open()
-            Dim cm As New SqlCeCommand
-            cm.Connection = cn
-            cm.CommandText = "Select name1 from tblassets1 order by name1"
-            Dim dr As SqlCeDataReader = cm.ExecuteReader
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = cn
+            cmd1.CommandText = "Select name1 from tblassets1 order by name1"
+            Dim dr As SqlCeDataReader = cmd1.ExecuteReader
             While dr.Read
                 ComboBox1.Items.Add(dr.GetValue(0).ToString)
             End While
@@ -46,15 +46,15 @@ Public Class assetstr1
                 cn.Open()
                 For Each r As DataGridViewRow In DataGridView1.Rows
                     If CBool(r.Cells(0).Value) Then
-                        Dim cm As New SqlCeCommand
-                        cm.Connection = cn
-                        cm.CommandText = "Insert into tblassetstr1(assetname1,payee,date,amount,credit1) values(@asset,@payee,@date,@amount,@credit1)"
-                        cm.Parameters.AddWithValue("@asset", ComboBox1.Text)
-                        cm.Parameters.AddWithValue("@payee", r.Cells("Vendor").Value)
-                        cm.Parameters.AddWithValue("@date", r.Cells("Date").Value)
-                        cm.Parameters.AddWithValue("@amount", r.Cells("Expense").Value)
-                        cm.Parameters.AddWithValue("@credit1", r.Cells("Credit").Value)
-                        cm.ExecuteNonQuery()
+                        Dim cmd1 As New SqlCeCommand
+                        cmd1.Connection = cn
+                        cmd1.CommandText = "Insert into tblassetstr1(assetname1,payee,date,amount,credit1) values(@asset,@payee,@date,@amount,@credit1)"
+                        cmd1.Parameters.AddWithValue("@asset", ComboBox1.Text)
+                        cmd1.Parameters.AddWithValue("@payee", r.Cells("Vendor").Value)
+                        cmd1.Parameters.AddWithValue("@date", r.Cells("Date").Value)
+                        cmd1.Parameters.AddWithValue("@amount", r.Cells("Expense").Value)
+                        cmd1.Parameters.AddWithValue("@credit1", r.Cells("Credit").Value)
+                        cmd1.ExecuteNonQuery()
                         r.Cells(0).Value = False
                         cnt1 += 1
                     End If
