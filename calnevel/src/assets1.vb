@@ -39,9 +39,9 @@ Public Class assets1
         ' failure, including a header click with row -1, is ignored.
         If e.ColumnIndex = 4 Then
             Try
-                Dim str As String = "Delete from tblassets1 where id=" & Convert.ToInt32(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
+                Dim sql1 As String = "Delete from tblassets1 where id=" & Convert.ToInt32(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
                 Dim db1 As New database1
-                db1.insertdata1(str)
+                db1.insertdata1(sql1)
                 Me.Tblassets1TableAdapter.Fill(Me.DataSet1.tblassets1)
             Catch ex As Exception
             End Try
