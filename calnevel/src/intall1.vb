@@ -8,18 +8,18 @@ Public Class intall1
         Dim num As Integer
         Using cn As New SqlServerCe.SqlCeConnection
             Dim cmd As SqlCeCommand
-            Dim DRE As SqlCeDataReader
+            Dim dr1 As SqlCeDataReader
             cn.ConnectionString = My.Settings.Test11ConnectionString
             cn.Open()
             cmd = New SqlCeCommand
             cmd.Connection = cn
             cmd.CommandText = "Select count(*) from tbalances1"
-            DRE = cmd.ExecuteReader
-            While DRE.Read
+            dr1 = cmd.ExecuteReader
+            While dr1.Read
                 ' count(*) always yields exactly one row, so this runs once.
-                num = Convert.ToInt32(DRE.GetValue(0))
+                num = Convert.ToInt32(dr1.GetValue(0))
             End While
-            DRE.Close()
+            dr1.Close()
             cn.Close()
         End Using
         Return num
@@ -29,17 +29,17 @@ Public Class intall1
         Dim trans As Integer
         Using cn As New SqlServerCe.SqlCeConnection
             Dim cmd As SqlCeCommand
-            Dim DRE As SqlCeDataReader
+            Dim dr1 As SqlCeDataReader
             cn.ConnectionString = My.Settings.Test11ConnectionString
             cn.Open()
             cmd = New SqlCeCommand
             cmd.Connection = cn
             cmd.CommandText = "Select count(*) from tr1"
-            DRE = cmd.ExecuteReader
-            While DRE.Read
-                trans = Convert.ToInt32(DRE.GetValue(0))
+            dr1 = cmd.ExecuteReader
+            While dr1.Read
+                trans = Convert.ToInt32(dr1.GetValue(0))
             End While
-            DRE.Close()
+            dr1.Close()
             cn.Close()
         End Using
         Return trans
@@ -49,7 +49,7 @@ Public Class intall1
         Dim num = 0
         Using cn As New SqlServerCe.SqlCeConnection
             Dim cmd As SqlCeCommand
-            Dim DRE As SqlCeDataReader
+            Dim dr1 As SqlCeDataReader
             cn.ConnectionString = My.Settings.Test11ConnectionString
             cn.Open()
             cmd = New SqlCeCommand
@@ -58,14 +58,14 @@ Public Class intall1
             ' something other than 'na'. A row with a NULL userid or password fails that
             ' comparison, so it is not counted either.
             cmd.CommandText = "Select name1,acctid,type1,userid,password,bank1,state1 from tbalances1 where ((supported1='Yes') and (userid <> 'na')) AND  (supported1='Yes' and password <> 'na')"
-            DRE = cmd.ExecuteReader
+            dr1 = cmd.ExecuteReader
 
             ' Each returned row adds one, so the result is the number of matching accounts.
-            While DRE.Read
+            While dr1.Read
                 num = num + 1
             End While
 
-            DRE.Close()
+            dr1.Close()
             cn.Close()
         End Using
         Return num
@@ -74,20 +74,20 @@ Public Class intall1
         Dim total As Double = 0
         Using cn As New SqlServerCe.SqlCeConnection
             Dim cmd As SqlCeCommand
-            Dim DRE As SqlCeDataReader
+            Dim dr1 As SqlCeDataReader
             cn.ConnectionString = My.Settings.Test11ConnectionString
             cn.Open()
             cmd = New SqlCeCommand
             cmd.Connection = cn
             cmd.CommandText = "Select sum(balance) from tbalances1"
-            DRE = cmd.ExecuteReader
-            While DRE.Read
+            dr1 = cmd.ExecuteReader
+            While dr1.Read
                 ' SUM over an empty table returns NULL, so with no accounts the total stays 0.
-                If Not DRE.IsDBNull(0) Then
-                    total = Convert.ToDouble(DRE.GetValue(0))
+                If Not dr1.IsDBNull(0) Then
+                    total = Convert.ToDouble(dr1.GetValue(0))
                 End If
             End While
-            DRE.Close()
+            dr1.Close()
             cn.Close()
         End Using
         Return total
