@@ -13,12 +13,12 @@ Public Class database1
             Dim com As New SqlCeCommand()
             com.Connection = con
             com.CommandText = "select count(*) from tbalances1"
-            Dim r As SqlCeDataReader = com.ExecuteReader()
-            Dim n As Integer = 0
-            If r.Read() Then n = Convert.ToInt32(r.GetValue(0))
-            r.Close()
+            Dim dr1 As SqlCeDataReader = com.ExecuteReader()
+            Dim count1 As Integer = 0
+            If dr1.Read() Then count1 = Convert.ToInt32(dr1.GetValue(0))
+            dr1.Close()
             con.Close()
-            Return n
+            Return count1
         End Using
     End Function
 
@@ -30,10 +30,10 @@ Public Class database1
         Using con As New SqlCeConnection()
             con.ConnectionString = My.Settings.Test11ConnectionString
             con.Open()
-            Dim t As New DataTable()
-            Dim a As New SqlCeDataAdapter(sql, con)
-            a.Fill(t)
-            grid.DataSource = t
+            Dim tbl1 As New DataTable()
+            Dim da1 As New SqlCeDataAdapter(sql, con)
+            da1.Fill(tbl1)
+            grid.DataSource = tbl1
             con.Close()
         End Using
     End Sub
