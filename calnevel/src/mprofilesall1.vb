@@ -11,21 +11,21 @@ Public Class mprofilesall1
     Public Function checkprofile(ByVal login1 As String, ByVal password1 As String) As Boolean
         Dim check As Boolean = False
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
-            comm = New SqlCeCommand
-            comm.Connection = con
-            comm.CommandText = "select profiles1, password from tblprofilesall1 where profiles1=@login1"
-            comm.Parameters.AddWithValue("@login1", If(login1, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
-            While rder.Read
-                If profilesall11.hashpassword1(password1, rder.GetString(1)) = rder.GetString(1) Then
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con
+            cmd1.CommandText = "select profiles1, password from tblprofilesall1 where profiles1=@login1"
+            cmd1.Parameters.AddWithValue("@login1", If(login1, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
+            While dr1.Read
+                If profilesall11.hashpassword1(password1, dr1.GetString(1)) = dr1.GetString(1) Then
                     check = True
                 End If
             End While
-            rder.Close()
+            dr1.Close()
             con.Close()
             My.Settings.profile = login1
         End Using
@@ -34,26 +34,26 @@ Public Class mprofilesall1
     Public Function insertdata1(ByVal login1 As String, ByVal password1 As String) As Boolean
         Dim nouser As Boolean = True
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
-            comm = New SqlCeCommand
-            comm.Connection = con
-            comm.CommandText = "select profiles1, password from tblprofilesall1 where profiles1=@login1"
-            comm.Parameters.AddWithValue("@login1", If(login1, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
-            While rder.Read
-                If rder.GetString(0) = login1 Then
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con
+            cmd1.CommandText = "select profiles1, password from tblprofilesall1 where profiles1=@login1"
+            cmd1.Parameters.AddWithValue("@login1", If(login1, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
+            While dr1.Read
+                If dr1.GetString(0) = login1 Then
                     nouser = False
                 End If
             End While
-            rder.Close()
+            dr1.Close()
             'insert
             If nouser = True Then
-                comm.CommandText = "insert into tblprofilesall1 (profiles1,password) values(@login1,@password1)"
-                comm.Parameters.AddWithValue("@password1", profilesall11.hashpassword1(If(password1, "")))
-                comm.ExecuteNonQuery()
+                cmd1.CommandText = "insert into tblprofilesall1 (profiles1,password) values(@login1,@password1)"
+                cmd1.Parameters.AddWithValue("@password1", profilesall11.hashpassword1(If(password1, "")))
+                cmd1.ExecuteNonQuery()
             End If
             con.Close()
         End Using
@@ -61,205 +61,205 @@ Public Class mprofilesall1
     End Function
     Sub loadtr1(ByVal login1 As String)
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
             str1 = "Delete from tr1"
-            comm = New SqlCeCommand
-            comm.Connection = con
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con
 
-            comm.CommandText = "UPDATE tr1 SET description = '' WHERE (description Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE tr1 SET category = '' WHERE (category Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE tr1 SET links = '' WHERE (links Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE tr1 SET description = '' WHERE (description Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE tr1 SET essentials1 = '' WHERE (essentials1 Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE tr1 SET amount = 0 WHERE (amount Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE tr1 SET credit1 = 0 WHERE (credit1 Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "select payee, date, description,category,amount,credit1 from tr1 where profiles1='" & My.Settings.profile & "'"
-            comm.CommandText = "select payee, date, description,category,amount,credit1,essentials1 from tr1 where profiles1='" & My.Settings.profile & "'"
-            comm.CommandText = "select payee, date, description,category,amount,credit1,essentials1,links from tr1 where profiles1='" & My.Settings.profile & "'"
+            cmd1.CommandText = "UPDATE tr1 SET description = '' WHERE (description Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE tr1 SET category = '' WHERE (category Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE tr1 SET links = '' WHERE (links Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE tr1 SET description = '' WHERE (description Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE tr1 SET essentials1 = '' WHERE (essentials1 Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE tr1 SET amount = 0 WHERE (amount Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE tr1 SET credit1 = 0 WHERE (credit1 Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "select payee, date, description,category,amount,credit1 from tr1 where profiles1='" & My.Settings.profile & "'"
+            cmd1.CommandText = "select payee, date, description,category,amount,credit1,essentials1 from tr1 where profiles1='" & My.Settings.profile & "'"
+            cmd1.CommandText = "select payee, date, description,category,amount,credit1,essentials1,links from tr1 where profiles1='" & My.Settings.profile & "'"
 
-            comm.CommandText = "select payee, date, description,category,amount,credit1,essentials1,links,accounts1 from tr1 where profiles1='" & My.Settings.profile & "'"
+            cmd1.CommandText = "select payee, date, description,category,amount,credit1,essentials1,links,accounts1 from tr1 where profiles1='" & My.Settings.profile & "'"
 
 
-            comm.CommandText = "select payee, date, description,category,amount,credit1,essentials1,links,accounts1 from tr1 where profiles1='" & My.Settings.profile & "'"
+            cmd1.CommandText = "select payee, date, description,category,amount,credit1,essentials1,links,accounts1 from tr1 where profiles1='" & My.Settings.profile & "'"
 
-            comm.CommandText = "select payee, date, description,category,amount,credit1,essentials1,links,accounts1,date1,fitid from tr1 where profile=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1.CommandText = "select payee, date, description,category,amount,credit1,essentials1,links,accounts1,date1,fitid from tr1 where profile=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into tr1(payee,date,description,category,amount,credit1,essentials1,links,accounts1,date1,fitid) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10)"
-                insertvalues(str2, rder.GetValue(0).ToString, Convert.ToDateTime(rder.GetValue(1)), rder.GetValue(2).ToString, rder.GetValue(3).ToString, Convert.ToDecimal(rder.GetValue(4).ToString) * cconv1, Convert.ToDecimal(rder.GetValue(5)) * cconv1, rder.GetValue(6).ToString, rder.GetValue(7).ToString, rder.GetValue(8).ToString, rder.GetDateTime(9), rder.GetValue(10).ToString)
+                insertvalues(str2, dr1.GetValue(0).ToString, Convert.ToDateTime(dr1.GetValue(1)), dr1.GetValue(2).ToString, dr1.GetValue(3).ToString, Convert.ToDecimal(dr1.GetValue(4).ToString) * cconv1, Convert.ToDecimal(dr1.GetValue(5)) * cconv1, dr1.GetValue(6).ToString, dr1.GetValue(7).ToString, dr1.GetValue(8).ToString, dr1.GetDateTime(9), dr1.GetValue(10).ToString)
             End While
-            rder.Close()
+            dr1.Close()
             con.Close()
         End Using
     End Sub
     Sub loadtr11(ByVal login1 As String)
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
             str1 = "Delete from tr11"
-            comm = New SqlCeCommand
-            comm.Connection = con
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con
 
-            comm.CommandText = "UPDATE tr11 SET description = '' WHERE (description Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE tr11 SET category = '' WHERE (category Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE tr11 SET links = '' WHERE (links Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE tr11 SET description = '' WHERE (description Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE tr11 SET essentials1 = '' WHERE (essentials1 Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE tr11 SET amount = 0 WHERE (amount Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE tr11 SET credit1 = 0 WHERE (credit1 Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "select payee, date, description,category,amount,credit1 from tr11 where profiles1='" & My.Settings.profile & "'"
-            comm.CommandText = "select payee, date, description,category,amount,credit1,essentials1 from tr11 where profiles1='" & My.Settings.profile & "'"
-            comm.CommandText = "select payee, date, description,category,amount,credit1,essentials1,links from tr11 where profiles1=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            cmd1.CommandText = "UPDATE tr11 SET description = '' WHERE (description Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE tr11 SET category = '' WHERE (category Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE tr11 SET links = '' WHERE (links Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE tr11 SET description = '' WHERE (description Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE tr11 SET essentials1 = '' WHERE (essentials1 Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE tr11 SET amount = 0 WHERE (amount Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE tr11 SET credit1 = 0 WHERE (credit1 Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "select payee, date, description,category,amount,credit1 from tr11 where profiles1='" & My.Settings.profile & "'"
+            cmd1.CommandText = "select payee, date, description,category,amount,credit1,essentials1 from tr11 where profiles1='" & My.Settings.profile & "'"
+            cmd1.CommandText = "select payee, date, description,category,amount,credit1,essentials1,links from tr11 where profiles1=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
 
 
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into tr11(payee,date,description,category,amount,credit1,essentials1,link) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7)"
-                insertvalues(str2, rder.GetValue(0).ToString, Convert.ToDateTime(rder.GetValue(1)), rder.GetValue(2).ToString, rder.GetValue(3).ToString, Convert.ToDecimal(rder.GetValue(4).ToString) * cconv1, Convert.ToDecimal(rder.GetValue(5)) * cconv1, rder.GetValue(6).ToString, rder.GetValue(7).ToString)
+                insertvalues(str2, dr1.GetValue(0).ToString, Convert.ToDateTime(dr1.GetValue(1)), dr1.GetValue(2).ToString, dr1.GetValue(3).ToString, Convert.ToDecimal(dr1.GetValue(4).ToString) * cconv1, Convert.ToDecimal(dr1.GetValue(5)) * cconv1, dr1.GetValue(6).ToString, dr1.GetValue(7).ToString)
             End While
-            rder.Close()
+            dr1.Close()
             con.Close()
         End Using
     End Sub
 
     Sub loadcategory1(ByVal login1 As String)
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
             str1 = "Delete from category1"
-            comm = New SqlCeCommand
-            comm.Connection = con
-            comm.CommandText = "UPDATE category1 SET budget = 0 WHERE (budget Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "select category,budget from category1 where profile=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con
+            cmd1.CommandText = "UPDATE category1 SET budget = 0 WHERE (budget Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "select category,budget from category1 where profile=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into category1 (category,budget) values(@p0,@p1)"
-                insertvalues(str2, rder.GetValue(0).ToString, Convert.ToDecimal(rder.GetValue(1).ToString))
+                insertvalues(str2, dr1.GetValue(0).ToString, Convert.ToDecimal(dr1.GetValue(1).ToString))
             End While
-            rder.Close()
+            dr1.Close()
             con.Close()
         End Using
     End Sub
     Sub loadrules1(ByVal login1 As String)
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
             str1 = "Delete from rules1"
-            comm = New SqlCeCommand
-            comm.Connection = con
-            comm.CommandText = "select payee,category from rules1 where profile=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con
+            cmd1.CommandText = "select payee,category from rules1 where profile=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into rules1 (payee, category) values(@p0,@p1)"
-                insertvalues(str2, rder.GetString(0), rder.GetString(1))
+                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
             End While
-            rder.Close()
+            dr1.Close()
             con.Close()
         End Using
         loadessentials1()
     End Sub
     Sub loadessentials1()
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
             str1 = "Delete from essentials1"
-            comm = New SqlCeCommand
-            comm.Connection = con
-            comm.CommandText = "select payee,category from essentials1 where profile=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con
+            cmd1.CommandText = "select payee,category from essentials1 where profile=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into essentials1 (payee, category) values(@p0,@p1)"
-                insertvalues(str2, rder.GetString(0), rder.GetString(1))
+                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
             End While
-            rder.Close()
+            dr1.Close()
             con.Close()
         End Using
     End Sub
 
     Sub loadtax1(ByVal login1 As String)
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
             str1 = "Delete from tax"
-            comm = New SqlCeCommand
-            comm.Connection = con
-            comm.CommandText = "UPDATE tax SET short1 = '' WHERE (short1 Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "select taxp1,short1 from tax where profile=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con
+            cmd1.CommandText = "UPDATE tax SET short1 = '' WHERE (short1 Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "select taxp1,short1 from tax where profile=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into tax (taxp1,short1) values(@p0,@p1)"
-                insertvalues(str2, rder.GetString(0), rder.GetString(1))
+                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
             End While
-            rder.Close()
+            dr1.Close()
             con.Close()
         End Using
     End Sub
     Sub loadtaxr1(ByVal login1 As String)
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
             str1 = "Delete from tax1"
-            comm = New SqlCeCommand
-            comm.Connection = con
-            comm.CommandText = "select payee,tax from tax1 where profile=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con
+            cmd1.CommandText = "select payee,tax from tax1 where profile=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into tax1 (payee,tax) values(@p0,@p1)"
-                insertvalues(str2, rder.GetString(0), rder.GetString(1))
+                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
             End While
-            rder.Close()
+            dr1.Close()
             con.Close()
         End Using
         loadfam1()
@@ -268,112 +268,112 @@ Public Class mprofilesall1
 
     Sub loadbalances1()
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
             str1 = "Delete from tbalances1"
-            comm = New SqlCeCommand
-            comm.Connection = con
-            comm.CommandText = "select acctid,balance,date1,type1,name1 from tbalances1 where profile=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con
+            cmd1.CommandText = "select acctid,balance,date1,type1,name1 from tbalances1 where profile=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into tbalances1 (acctid,balance,date1,name1,type1) values(@p0,@p1,@p2,@p3,@p4)"
-                insertvalues(str2, rder.GetValue(0).ToString, Convert.ToDecimal(rder.GetValue(1).ToString) * cconv1, Convert.ToDateTime(rder.GetValue(2)), rder.GetValue(4).ToString, rder.GetValue(3).ToString)
+                insertvalues(str2, dr1.GetValue(0).ToString, Convert.ToDecimal(dr1.GetValue(1).ToString) * cconv1, Convert.ToDateTime(dr1.GetValue(2)), dr1.GetValue(4).ToString, dr1.GetValue(3).ToString)
             End While
-            rder.Close()
+            dr1.Close()
             con.Close()
         End Using
     End Sub
 
     Sub loadfam1()
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
             str1 = "Delete from tblfam1"
-            comm = New SqlCeCommand
-            comm.Connection = con
-            comm.CommandText = "select name,relationship,bdate1 from tblfam1 where profiles1=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con
+            cmd1.CommandText = "select name,relationship,bdate1 from tblfam1 where profiles1=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into tblfam1 (name,relationship,bdate1) values(@p0,@p1,@p2)"
-                insertvalues(str2, rder.GetValue(0).ToString, rder.GetValue(1).ToString, Convert.ToDateTime(rder.GetValue(2)))
+                insertvalues(str2, dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, Convert.ToDateTime(dr1.GetValue(2)))
             End While
-            rder.Close()
+            dr1.Close()
             con.Close()
         End Using
         loadassets1()
     End Sub
     Public Sub insertdata(ByVal str1 As String)
-        Dim comm As New SqlCeCommand
-        comm.Connection = con12
-        comm.CommandText = str1
+        Dim cmd1 As New SqlCeCommand
+        cmd1.Connection = con12
+        cmd1.CommandText = str1
         Try
-            comm.ExecuteNonQuery()
+            cmd1.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
     End Sub
     Private Sub insertvalues(ByVal str1 As String, ByVal ParamArray values() As Object)
-        Dim comm As New SqlCeCommand
-        comm.Connection = con12
-        comm.CommandText = str1
+        Dim cmd1 As New SqlCeCommand
+        cmd1.Connection = con12
+        cmd1.CommandText = str1
         For i As Integer = 0 To values.Length - 1
-            comm.Parameters.AddWithValue("@p" & i.ToString, If(values(i), DBNull.Value))
+            cmd1.Parameters.AddWithValue("@p" & i.ToString, If(values(i), DBNull.Value))
         Next
         Try
-            comm.ExecuteNonQuery()
+            cmd1.ExecuteNonQuery()
         Catch ex As Exception
 
         End Try
     End Sub
     Sub loadassets1()
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             str1 = "Delete from tblassets1"
-            comm = New SqlCeCommand
-            comm.Connection = con121
-            comm.CommandText = "UPDATE tblassets1 SET description = '' WHERE (budget Is NULL)"
-            comm.CommandText = "select name1,description,type1 from tblassets1 where profiles1=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con121
+            cmd1.CommandText = "UPDATE tblassets1 SET description = '' WHERE (budget Is NULL)"
+            cmd1.CommandText = "select name1,description,type1 from tblassets1 where profiles1=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into tblassets1 (name1,description,type1) values(@p0,@p1,@p2)"
-                insertvalues(str2, rder.GetValue(0).ToString, rder.GetValue(1).ToString, rder.GetValue(2).ToString)
+                insertvalues(str2, dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, dr1.GetValue(2).ToString)
             End While
-            rder.Close()
+            dr1.Close()
         End Using
         loadassetstr1()
     End Sub
     Sub loadassetstr1()
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             str1 = "Delete from tblassetstr1"
-            comm = New SqlCeCommand
-            comm.Connection = con121
-            comm.CommandText = "UPDATE tblassets1 SET description = '' WHERE (budget Is NULL)"
-            comm.CommandText = "select assetname1,payee,date,amount,credit1 from tblassetstr1 where profiles1=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con121
+            cmd1.CommandText = "UPDATE tblassets1 SET description = '' WHERE (budget Is NULL)"
+            cmd1.CommandText = "select assetname1,payee,date,amount,credit1 from tblassetstr1 where profiles1=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into tblassetstr1 (assetname1,payee,date,amount,credit1) values(@p0,@p1,@p2,@p3,@p4)"
-                insertvalues(str2, rder.GetValue(0).ToString, rder.GetValue(1).ToString, Convert.ToDateTime(rder.GetValue(2)), Convert.ToDouble(rder.GetValue(3)) * cconv1, Convert.ToDouble(rder.GetValue(4)) * cconv1)
+                insertvalues(str2, dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, Convert.ToDateTime(dr1.GetValue(2)), Convert.ToDouble(dr1.GetValue(3)) * cconv1, Convert.ToDouble(dr1.GetValue(4)) * cconv1)
             End While
-            rder.Close()
+            dr1.Close()
         End Using
         loadbillso1()
     End Sub
@@ -383,97 +383,97 @@ Public Class mprofilesall1
     End Sub
     Sub loadbillso1()
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             str1 = "Delete from billesotf1"
-            comm = New SqlCeCommand
-            comm.Connection = con121
-            comm.CommandText = "select payee,blldate,amount from billsotf1 where profiles1=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con121
+            cmd1.CommandText = "select payee,blldate,amount from billsotf1 where profiles1=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into billesotf1 (payee, billdate,amount) values(@p0,@p1,@p2)"
-                insertvalues(str2, rder.GetString(0), Convert.ToDateTime(rder.GetValue(1)), Convert.ToDouble(rder.GetValue(2)) * cconv1)
+                insertvalues(str2, dr1.GetString(0), Convert.ToDateTime(dr1.GetValue(1)), Convert.ToDouble(dr1.GetValue(2)) * cconv1)
             End While
-            rder.Close()
+            dr1.Close()
         End Using
         loadbillsr1()
     End Sub
     Sub loadbillsr1()
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             str1 = "Delete from billsr1"
-            comm = New SqlCeCommand
-            comm.Connection = con121
-            comm.CommandText = "select payee,day from billsr1 where profiles1=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con121
+            cmd1.CommandText = "select payee,day from billsr1 where profiles1=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into billsr1 (payee, day) values(@p0,@p1)"
-                insertvalues(str2, rder.GetString(0), Convert.ToInt32(rder.GetValue(1)))
+                insertvalues(str2, dr1.GetString(0), Convert.ToInt32(dr1.GetValue(1)))
             End While
-            rder.Close()
+            dr1.Close()
         End Using
         loadprules1()
     End Sub
     Sub loadprules1()
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             str1 = "Delete from tblprules1"
-            comm = New SqlCeCommand
-            comm.Connection = con121
-            comm.CommandText = "select payee,renameto from tblprules1 where profile1=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con121
+            cmd1.CommandText = "select payee,renameto from tblprules1 where profile1=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into tblprules1 (payee, renameto) values(@p0,@p1)"
-                insertvalues(str2, rder.GetString(0), rder.GetString(1))
+                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
             End While
-            rder.Close()
+            dr1.Close()
         End Using
         loadfriends1()
         loadsh1()
     End Sub
     Sub loadsh1()
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1, str2 As String
             str1 = "Delete from securities1"
-            comm = New SqlCeCommand
-            comm.Connection = con121
-            comm.CommandText = "UPDATE securities1 SET comments = '' WHERE (comments Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE securities1 SET buy1 = 0 WHERE (buy1 Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE securities1 SET bcom1 = 0 WHERE (bcom1 Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE securities1 SET sale1 = 0 WHERE (sale1 Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE securities1 SET scom1 = 0 WHERE (scom1 Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE securities1 SET buydate1 = '' WHERE (buydate1 Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "UPDATE securities1 SET saledate1 = '' WHERE (saledate1 Is NULL)"
-            comm.ExecuteNonQuery()
-            comm.CommandText = "select payee, date, description,category,amount,credit1,essentials1,links,accounts1,date1,fitid from tr1"
-            comm.CommandText = ""
-            comm.CommandText = "Select id,sec1,buy1,bcom1,sale1,scom1,buydate1,saledate1,comments,qty from securities1 where profile=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
-            While rder.Read
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con121
+            cmd1.CommandText = "UPDATE securities1 SET comments = '' WHERE (comments Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE securities1 SET buy1 = 0 WHERE (buy1 Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE securities1 SET bcom1 = 0 WHERE (bcom1 Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE securities1 SET sale1 = 0 WHERE (sale1 Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE securities1 SET scom1 = 0 WHERE (scom1 Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE securities1 SET buydate1 = '' WHERE (buydate1 Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "UPDATE securities1 SET saledate1 = '' WHERE (saledate1 Is NULL)"
+            cmd1.ExecuteNonQuery()
+            cmd1.CommandText = "select payee, date, description,category,amount,credit1,essentials1,links,accounts1,date1,fitid from tr1"
+            cmd1.CommandText = ""
+            cmd1.CommandText = "Select id,sec1,buy1,bcom1,sale1,scom1,buydate1,saledate1,comments,qty from securities1 where profile=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
+            While dr1.Read
                 str2 = "Insert into securities1(sec1,buy1,bcom1,sale1,scom1,buydate1,saledate1,comments,qty) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)"
-                insertvalues(str2, rder.GetValue(1).ToString, Convert.ToDouble(rder.GetValue(2)) * cconv1, Convert.ToDouble(rder.GetValue(3)) * cconv1, Convert.ToDouble(rder.GetValue(4)) * cconv1, Convert.ToDouble(rder.GetValue(5)) * cconv1, Convert.ToDateTime(rder.GetValue(6)), Convert.ToDateTime(rder.GetValue(7)), rder.GetValue(8).ToString, Convert.ToInt32(rder.GetValue(9)))
+                insertvalues(str2, dr1.GetValue(1).ToString, Convert.ToDouble(dr1.GetValue(2)) * cconv1, Convert.ToDouble(dr1.GetValue(3)) * cconv1, Convert.ToDouble(dr1.GetValue(4)) * cconv1, Convert.ToDouble(dr1.GetValue(5)) * cconv1, Convert.ToDateTime(dr1.GetValue(6)), Convert.ToDateTime(dr1.GetValue(7)), dr1.GetValue(8).ToString, Convert.ToInt32(dr1.GetValue(9)))
             End While
-            rder.Close()
+            dr1.Close()
             str1 = "UPDATE securities1 SET buy1 = NULL WHERE (buy1=0)"
             insertdata(str1)
             str1 = "UPDATE securities1 SET sale1 = NULL WHERE (sale1=0)"
@@ -491,46 +491,46 @@ Public Class mprofilesall1
 
     Sub loadfriends1()
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1 As String
             str1 = "Delete from friendsall1"
-            comm = New SqlCeCommand
-            comm.Connection = con121
-            comm.CommandText = "UPDATE friendsall1 SET name = '' WHERE (name Is NULL)"
-            comm.CommandText = "UPDATE friendsall1 SET email = '' WHERE (email Is NULL)"
-            comm.CommandText = "select name,email from friendsall1 where profiles1=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con121
+            cmd1.CommandText = "UPDATE friendsall1 SET name = '' WHERE (name Is NULL)"
+            cmd1.CommandText = "UPDATE friendsall1 SET email = '' WHERE (email Is NULL)"
+            cmd1.CommandText = "select name,email from friendsall1 where profiles1=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
             Dim str2 As String
-            While rder.Read
+            While dr1.Read
                 str2 = "insert into friendsall1 (name,email) values(@p0,@p1)"
-                insertvalues(str2, Convert.ToString(rder.GetValue(0)), rder.GetValue(1).ToString)
+                insertvalues(str2, Convert.ToString(dr1.GetValue(0)), dr1.GetValue(1).ToString)
             End While
-            rder.Close()
+            dr1.Close()
         End Using
         loadfriendstr1()
     End Sub
     Sub loadfriendstr1()
         Using con As New SqlCeConnection
-            Dim comm As SqlCeCommand
+            Dim cmd1 As SqlCeCommand
             Dim str1, str2 As String
             str1 = "Delete from friendstr1"
-            comm = New SqlCeCommand
-            comm.Connection = con121
-            comm.CommandText = "UPDATE friendstr1 SET payee = '' WHERE (payee Is NULL)"
-            comm.CommandText = "UPDATE friendstr1 SET amount = 0 WHERE (amount Is NULL)"
-            comm.CommandText = "UPDATE friendstr1 SET credit1 = 0 WHERE (credit1 Is NULL)"
-            comm.CommandText = "select payee,date,amount,credit1 from friendstr1"
-            comm.CommandText = "select payee,date,amount,credit1,description from friendstr1 where profiles1=@profile"
-            comm.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
-            Dim rder As SqlCeDataReader
-            rder = comm.ExecuteReader
-            While rder.Read
+            cmd1 = New SqlCeCommand
+            cmd1.Connection = con121
+            cmd1.CommandText = "UPDATE friendstr1 SET payee = '' WHERE (payee Is NULL)"
+            cmd1.CommandText = "UPDATE friendstr1 SET amount = 0 WHERE (amount Is NULL)"
+            cmd1.CommandText = "UPDATE friendstr1 SET credit1 = 0 WHERE (credit1 Is NULL)"
+            cmd1.CommandText = "select payee,date,amount,credit1 from friendstr1"
+            cmd1.CommandText = "select payee,date,amount,credit1,description from friendstr1 where profiles1=@profile"
+            cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
+            Dim dr1 As SqlCeDataReader
+            dr1 = cmd1.ExecuteReader
+            While dr1.Read
                 str2 = "Insert into friendstr1(payee,date,amount,credit1,description) values(@p0,@p1,@p2,@p3,@p4)"
-                insertvalues(str2, rder.GetString(0), Convert.ToDateTime(rder.GetValue(1)), Convert.ToDouble(rder.GetValue(2)) * cconv1, Convert.ToDouble(rder.GetValue(3)) * cconv1, rder.GetValue(4).ToString)
+                insertvalues(str2, dr1.GetString(0), Convert.ToDateTime(dr1.GetValue(1)), Convert.ToDouble(dr1.GetValue(2)) * cconv1, Convert.ToDouble(dr1.GetValue(3)) * cconv1, dr1.GetValue(4).ToString)
             End While
-            rder.Close()
+            dr1.Close()
         End Using
     End Sub
 End Class
