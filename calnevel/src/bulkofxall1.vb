@@ -81,8 +81,8 @@ Public Class bulkofxall1
     ''' </summary>
     Public Sub loadbal1(ByVal filename1 As String)
         Dim op1 As New OpenFileDialog
-        Dim acctid1 As String = ""
-        Dim str1 As String, str4 As String, str2 As String
+        Dim account1 As String = ""
+        Dim str1 As String, str4 As String, ofxid1 As String
         Dim ledgerbal1 As Decimal
         Dim pt2 As Integer, pt3 As Integer
 
@@ -96,27 +96,27 @@ Public Class bulkofxall1
         If pt3 = -1 Then pt3 = content.IndexOf("<ACCTTYPE>", pt2)
 
         If pt3 > 0 Then
-            str2 = content.Substring(pt2, pt3 - pt2).Replace(vbCr, "").Replace(vbLf, "")
-            acctid1 = getaccount(str2)
+            ofxid1 = content.Substring(pt2, pt3 - pt2).Replace(vbCr, "").Replace(vbLf, "")
+            account1 = getaccount(ofxid1)
         Else
-            str2 = ""
+            ofxid1 = ""
         End If
-        If str2 = "" Then
+        If ofxid1 = "" Then
             _err1 += "Account not found for " & filename1 & "." & vbCrLf
             Throw New Exception("Account not found for " & filename1 & ".")
         Else
             ' For an unknown id, name1 and acctid are both set to the id. _currentdt1 is not set
             ' in this branch and keeps the value from the previous file.
-            If acctid1 = "" Then
-                _err1 += "New account created for " & str2 & "." & vbCrLf
+            If account1 = "" Then
+                _err1 += "New account created for " & ofxid1 & "." & vbCrLf
                 Dim sql1 As String
-                acctid1 = str2
+                account1 = ofxid1
                 Dim balance As Double = 1200
                 sql1 = "insert into tbalances1 (name1,acctid,type1,date1,balance) values(@p0,@p1,'" & "Savings" & "','" & Now.Date.AddYears(-10) & "','" & balance & "')"
-                insertdata(sql1, acctid1, str2)
+                insertdata(sql1, account1, ofxid1)
             Else
                 ' getdate returns its fixed default when the account has no row.
-                _currentdt1 = getdate(str2)
+                _currentdt1 = getdate(ofxid1)
             End If
 
             Dim pos1 As Integer = InStr(content, "<DTSTART>")
@@ -181,8 +181,8 @@ Public Class bulkofxall1
                     sql2 = "Insert into temptr12(date1,payee,amount,credit1,accounts,fitid) values('" & date1 & "',@p0,'0','" & Convert.ToDecimal(str8) & "',@p1,@p2)"
                 End If
 
-                ' acctid1 is the account name here, not the OFX id.
-                insertdata(sql2, payee1, acctid1, str20)
+                ' account1 is the account name here, not the OFX id.
+                insertdata(sql2, payee1, account1, str20)
                 rpt1 += sql2 & vbCrLf
                 ' Searching from the closing tag finds the next transaction.
                 pos1 = content.IndexOf("<STMTTRN>", id1)
@@ -208,7 +208,7 @@ Public Class bulkofxall1
             Dim sql7 As String = "update tbalances1 set balance='" & ledgerbal1 & "', date1='" & str1 & "', acctid=@p0 where name1=@p1"
             'update the balance in bal table
             Try
-                insertdata(sql7, str2, acctid1)
+                insertdata(sql7, ofxid1, account1)
             Catch ex As Exception
 
             End Try
