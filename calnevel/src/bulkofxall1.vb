@@ -84,19 +84,19 @@ Public Class bulkofxall1
         Dim account1 As String = ""
         Dim str1 As String, str4 As String, ofxid1 As String
         Dim ledgerbal1 As Decimal
-        Dim pt2 As Integer, pt3 As Integer
+        Dim idstart1 As Integer, idend1 As Integer
 
         Dim content As String = My.Computer.FileSystem.ReadAllText(filename1)
         ' 8 is the length of "<ACCTID>".
-        pt2 = content.IndexOf("<ACCTID>") + 8
-        pt3 = 0
+        idstart1 = content.IndexOf("<ACCTID>") + 8
+        idend1 = 0
         ' The account id ends at </CCACCTFROM> or, failing that, at <ACCTTYPE>;
         ' "<ACCTID>12345<ACCTTYPE>" gives "12345".
-        pt3 = content.IndexOf("</CCACCTFROM>", pt2)
-        If pt3 = -1 Then pt3 = content.IndexOf("<ACCTTYPE>", pt2)
+        idend1 = content.IndexOf("</CCACCTFROM>", idstart1)
+        If idend1 = -1 Then idend1 = content.IndexOf("<ACCTTYPE>", idstart1)
 
-        If pt3 > 0 Then
-            ofxid1 = content.Substring(pt2, pt3 - pt2).Replace(vbCr, "").Replace(vbLf, "")
+        If idend1 > 0 Then
+            ofxid1 = content.Substring(idstart1, idend1 - idstart1).Replace(vbCr, "").Replace(vbLf, "")
             account1 = getaccount(ofxid1)
         Else
             ofxid1 = ""
@@ -133,39 +133,39 @@ Public Class bulkofxall1
             Dim amt1 As Decimal
 
             Dim i1 As Integer = 1
-            Dim id1 As Integer
+            Dim trnend1 As Integer
             While pos1 > 1
-                id1 = content.IndexOf("</STMTTRN>", pos1)
-                ' The + 10 keeps the whole "</STMTTRN>" inside mystr.
-                Dim mystr As String = content.Substring(pos1, id1 - pos1 + 10)
-                Dim id2 As Integer = mystr.IndexOf("<DTPOSTED>")
+                trnend1 = content.IndexOf("</STMTTRN>", pos1)
+                ' The + 10 keeps the whole "</STMTTRN>" inside trn1.
+                Dim trn1 As String = content.Substring(pos1, trnend1 - pos1 + 10)
+                Dim pos2 As Integer = trn1.IndexOf("<DTPOSTED>")
                 ' 18 is the length of "<STMTTRN>" plus "<TRNTYPE>", so str21 is the TRNTYPE value
                 ' when it follows directly.
-                Dim id3 As Integer = 18
-                Dim str21 As String = Trim(mystr.Substring(id3, id2 - id3))
+                Dim pos3 As Integer = 18
+                Dim str21 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
 
-                id3 = id2
-                id2 = mystr.IndexOf("<TRNAMT>")
-                id3 = id3 + 10
-                Dim str9 As String = Trim(mystr.Substring(id3, id2 - id3 - 4))
-                id3 = id2
-                id2 = mystr.IndexOf("<FITID>")
-                id3 = id3 + 8
-                Dim str8 As String = Trim(mystr.Substring(id3, id2 - id3))
+                pos3 = pos2
+                pos2 = trn1.IndexOf("<TRNAMT>")
+                pos3 = pos3 + 10
+                Dim str9 As String = Trim(trn1.Substring(pos3, pos2 - pos3 - 4))
+                pos3 = pos2
+                pos2 = trn1.IndexOf("<FITID>")
+                pos3 = pos3 + 8
+                Dim str8 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
                 str8 = str8.Replace(vbCr, "")
-                id3 = id2
-                id2 = mystr.IndexOf("<", id3 + 7)
-                id3 = id3 + 7
-                Dim str20 As String = Trim(mystr.Substring(id3, id2 - id3))
+                pos3 = pos2
+                pos2 = trn1.IndexOf("<", pos3 + 7)
+                pos3 = pos3 + 7
+                Dim str20 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
                 str20 = str20.Replace(vbCr, "").Replace(vbLf, "")
-                id3 = mystr.IndexOf("<NAME>")
-                id2 = mystr.IndexOf("</STMTTRN>")
+                pos3 = trn1.IndexOf("<NAME>")
+                pos2 = trn1.IndexOf("</STMTTRN>")
 
-                id3 = id3 + 6
-                Dim payee1 As String = Trim(mystr.Substring(id3, id2 - id3))
+                pos3 = pos3 + 6
+                Dim payee1 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
                 payee1 = payee1.Replace("'", "")
                 payee1 = payee1.Replace(vbCr, "").Replace(vbLf, "")
-                id3 = id2
+                pos3 = pos2
                 ' Only the first eight characters (yyyymmdd) are used; they are rearranged to
                 ' mm/dd/yyyy for Convert.ToDateTime.
                 Dim date2 As String = str9.Substring(4, 2) & "/" & str9.Substring(6, 2) & "/" & str9.Substring(0, 4)
@@ -185,12 +185,12 @@ Public Class bulkofxall1
                 insertdata(sql2, payee1, account1, str20)
                 rpt1 += sql2 & vbCrLf
                 ' Searching from the closing tag finds the next transaction.
-                pos1 = content.IndexOf("<STMTTRN>", id1)
+                pos1 = content.IndexOf("<STMTTRN>", trnend1)
 
             End While
-            ' LEDGERBAL is looked for after the last transaction. With no transactions, id1 is 0
+            ' LEDGERBAL is looked for after the last transaction. With no transactions, trnend1 is 0
             ' and the search starts at the beginning.
-            pos1 = content.IndexOf("<BALAMT>", id1)
+            pos1 = content.IndexOf("<BALAMT>", trnend1)
             pos1 = pos1 + 8
             Dim pos6 As Integer = content.IndexOf("<DTASOF>", pos1)
             ledgerbal1 = Convert.ToDecimal(content.Substring(pos1, pos6 - pos1))
