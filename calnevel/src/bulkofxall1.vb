@@ -82,7 +82,7 @@ Public Class bulkofxall1
     Public Sub loadbal1(ByVal filename1 As String)
         Dim op1 As New OpenFileDialog
         Dim account1 As String = ""
-        Dim str1 As String, str4 As String, ofxid1 As String
+        Dim baldate1 As String, dtstart1 As String, ofxid1 As String
         Dim ledgerbal1 As Decimal
         Dim idstart1 As Integer, idend1 As Integer
 
@@ -120,11 +120,11 @@ Public Class bulkofxall1
             End If
 
             Dim pos1 As Integer = InStr(content, "<DTSTART>")
-            str4 = ""
-            str4 = content.Substring(content.IndexOf("<DTSTART>"), 17).Replace("<DTSTART>", "")
-            Dim str6 As String
-            str6 = content.Substring(content.IndexOf("<DTEND>"), 17).Replace("<DTEND>", "")
-            Dim str7 As String
+            dtstart1 = ""
+            dtstart1 = content.Substring(content.IndexOf("<DTSTART>"), 17).Replace("<DTSTART>", "")
+            Dim dtend1 As String
+            dtend1 = content.Substring(content.IndexOf("<DTEND>"), 17).Replace("<DTEND>", "")
+            Dim dtasof1 As String
             ' The search starts at index 1 and the loop runs while pos1 > 1, so it ends when
             ' IndexOf returns -1.
             pos1 = content.IndexOf("<STMTTRN>", 1)
@@ -139,25 +139,25 @@ Public Class bulkofxall1
                 ' The + 10 keeps the whole "</STMTTRN>" inside trn1.
                 Dim trn1 As String = content.Substring(pos1, trnend1 - pos1 + 10)
                 Dim pos2 As Integer = trn1.IndexOf("<DTPOSTED>")
-                ' 18 is the length of "<STMTTRN>" plus "<TRNTYPE>", so str21 is the TRNTYPE value
+                ' 18 is the length of "<STMTTRN>" plus "<TRNTYPE>", so trntype1 is the TRNTYPE value
                 ' when it follows directly.
                 Dim pos3 As Integer = 18
-                Dim str21 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
+                Dim trntype1 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
 
                 pos3 = pos2
                 pos2 = trn1.IndexOf("<TRNAMT>")
                 pos3 = pos3 + 10
-                Dim str9 As String = Trim(trn1.Substring(pos3, pos2 - pos3 - 4))
+                Dim dtposted1 As String = Trim(trn1.Substring(pos3, pos2 - pos3 - 4))
                 pos3 = pos2
                 pos2 = trn1.IndexOf("<FITID>")
                 pos3 = pos3 + 8
-                Dim str8 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
-                str8 = str8.Replace(vbCr, "")
+                Dim trnamt1 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
+                trnamt1 = trnamt1.Replace(vbCr, "")
                 pos3 = pos2
                 pos2 = trn1.IndexOf("<", pos3 + 7)
                 pos3 = pos3 + 7
-                Dim str20 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
-                str20 = str20.Replace(vbCr, "").Replace(vbLf, "")
+                Dim fitid1 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
+                fitid1 = fitid1.Replace(vbCr, "").Replace(vbLf, "")
                 pos3 = trn1.IndexOf("<NAME>")
                 pos2 = trn1.IndexOf("</STMTTRN>")
 
@@ -168,21 +168,21 @@ Public Class bulkofxall1
                 pos3 = pos2
                 ' Only the first eight characters (yyyymmdd) are used; they are rearranged to
                 ' mm/dd/yyyy for Convert.ToDateTime.
-                Dim date2 As String = str9.Substring(4, 2) & "/" & str9.Substring(6, 2) & "/" & str9.Substring(0, 4)
+                Dim date2 As String = dtposted1.Substring(4, 2) & "/" & dtposted1.Substring(6, 2) & "/" & dtposted1.Substring(0, 4)
 
                 Dim date1 As Date = Convert.ToDateTime(date2)
                 Dim sql2 As String
                 ' The sign picks the column: -25.50 is stored as amount 25.50 with credit1 0, and
                 ' 40 is stored as amount 0 with credit1 40.
-                If Convert.ToDouble(str8) < 0 Then
-                    amt1 = Convert.ToDecimal(str8) * -1
+                If Convert.ToDouble(trnamt1) < 0 Then
+                    amt1 = Convert.ToDecimal(trnamt1) * -1
                     sql2 = "Insert into temptr12(date1,payee,amount,credit1,accounts,fitid) values('" & date1 & "',@p0,'" & amt1 & "','" & "0" & "',@p1,@p2)"
                 Else
-                    sql2 = "Insert into temptr12(date1,payee,amount,credit1,accounts,fitid) values('" & date1 & "',@p0,'0','" & Convert.ToDecimal(str8) & "',@p1,@p2)"
+                    sql2 = "Insert into temptr12(date1,payee,amount,credit1,accounts,fitid) values('" & date1 & "',@p0,'0','" & Convert.ToDecimal(trnamt1) & "',@p1,@p2)"
                 End If
 
                 ' account1 is the account name here, not the OFX id.
-                insertdata(sql2, payee1, account1, str20)
+                insertdata(sql2, payee1, account1, fitid1)
                 rpt1 += sql2 & vbCrLf
                 ' Searching from the closing tag finds the next transaction.
                 pos1 = content.IndexOf("<STMTTRN>", trnend1)
@@ -196,16 +196,16 @@ Public Class bulkofxall1
             ledgerbal1 = Convert.ToDecimal(content.Substring(pos1, pos6 - pos1))
             pos1 = pos6 + 8
             pos6 = content.IndexOf("</LEDGERBAL>", pos1)
-            str7 = content.Substring(pos1, pos6 - pos1)
-            str1 = Convert.ToDateTime(str7.Substring(4, 2) & "/" & str7.Substring(6, 2) & "/" & str7.Substring(0, 4))
+            dtasof1 = content.Substring(pos1, pos6 - pos1)
+            baldate1 = Convert.ToDateTime(dtasof1.Substring(4, 2) & "/" & dtasof1.Substring(6, 2) & "/" & dtasof1.Substring(0, 4))
             ' The stored balance date never moves before _currentdt1.
-            If CDate(str1) < _currentdt1 Then
-                str1 = _currentdt1
+            If CDate(baldate1) < _currentdt1 Then
+                baldate1 = _currentdt1
             Else
             End If
 
             ' @p0 is the OFX id and @p1 is the account name.
-            Dim sql7 As String = "update tbalances1 set balance='" & ledgerbal1 & "', date1='" & str1 & "', acctid=@p0 where name1=@p1"
+            Dim sql7 As String = "update tbalances1 set balance='" & ledgerbal1 & "', date1='" & baldate1 & "', acctid=@p0 where name1=@p1"
             'update the balance in bal table
             Try
                 insertdata(sql7, ofxid1, account1)
