@@ -80,7 +80,6 @@ Public Class bulkofxall1
     ''' TRNTYPE, DTPOSTED, TRNAMT, FITID, NAME.
     ''' </summary>
     Public Sub loadbal1(ByVal filename1 As String)
-        Dim op1 As New OpenFileDialog
         Dim account1 As String = ""
         Dim baldate1 As String, dtstart1 As String, ofxid1 As String
         Dim ledgerbal1 As Decimal
@@ -129,10 +128,8 @@ Public Class bulkofxall1
             ' IndexOf returns -1.
             pos1 = content.IndexOf("<STMTTRN>", 1)
 
-            Dim rpt1 As String = ""
             Dim amt1 As Decimal
 
-            Dim i1 As Integer = 1
             Dim trnend1 As Integer
             While pos1 > 1
                 trnend1 = content.IndexOf("</STMTTRN>", pos1)
@@ -183,7 +180,6 @@ Public Class bulkofxall1
 
                 ' account1 is the account name here, not the OFX id.
                 insertdata(sql2, payee1, account1, fitid1)
-                rpt1 += sql2 & vbCrLf
                 ' Searching from the closing tag finds the next transaction.
                 pos1 = content.IndexOf("<STMTTRN>", trnend1)
 
@@ -213,7 +209,6 @@ Public Class bulkofxall1
 
             End Try
 
-            Dim sql3 As String = ""
             Try
 
             Catch ex As Exception
