@@ -252,47 +252,47 @@ Public Class bulkofxall1
     ''' Uses its own connection. It returns the last matching name1, or "" when none matches.
     ''' </summary>
     Public Function getaccount(ByVal acctid As String)
-        Dim rv1 As String = ""
-        Using con11 As New SqlCeConnection
-            con11.ConnectionString = My.Settings.Test11ConnectionString()
-            con11.Open()
+        Dim account1 As String = ""
+        Using con1 As New SqlCeConnection
+            con1.ConnectionString = My.Settings.Test11ConnectionString()
+            con1.Open()
 
             Dim cmd1 As New SqlCeCommand
-            cmd1.Connection = con11
+            cmd1.Connection = con1
             cmd1.CommandText = "Select name1 from tbalances1 where acctid=@p0"
             cmd1.Parameters.AddWithValue("@p0", If(acctid, ""))
             Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
 
             While dr1.Read
-                rv1 = dr1.GetString(0)
+                account1 = dr1.GetString(0)
 
             End While
             dr1.Close()
-            con11.Close()
+            con1.Close()
         End Using
-        Return rv1
+        Return account1
     End Function
     Public Function getdate(ByVal acctid As String) As Date
-        Dim rv1 As Date = Convert.ToDateTime("01/01/2000")
-        Using con11 As New SqlCeConnection
-            con11.ConnectionString = My.Settings.Test11ConnectionString()
-            con11.Open()
+        Dim date1 As Date = Convert.ToDateTime("01/01/2000")
+        Using con1 As New SqlCeConnection
+            con1.ConnectionString = My.Settings.Test11ConnectionString()
+            con1.Open()
 
             Dim cmd1 As New SqlCeCommand
-            cmd1.Connection = con11
+            cmd1.Connection = con1
             cmd1.CommandText = "Select date1 from tbalances1 where acctid=@p0"
             cmd1.Parameters.AddWithValue("@p0", If(acctid, ""))
             Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
 
             While dr1.Read
-                rv1 = Convert.ToDateTime(dr1.GetValue(0))
+                date1 = Convert.ToDateTime(dr1.GetValue(0))
 
             End While
             dr1.Close()
-            con11.Close()
+            con1.Close()
         End Using
 
-        Return rv1
+        Return date1
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
