@@ -334,8 +334,8 @@ Public Class bulkofxall1
             _err1 += "Invalid filename for file " & str1 & ". Please try manual import." & vbCrLf
             Exit Sub
         End Try
-        Dim file2 As System.IO.StreamReader
-        file2 = My.Computer.FileSystem.OpenTextFileReader(str1)
+        Dim reader1 As System.IO.StreamReader
+        reader1 = My.Computer.FileSystem.OpenTextFileReader(str1)
 
 
         Dim skipheader1 As Boolean = False
@@ -343,56 +343,56 @@ Public Class bulkofxall1
         Dim payee1 As String = ""
         Dim amount As Double = 0
         ' Staged fitid values are sequence numbers starting one past the highest tr1 id.
-        Dim seq1 As Integer = getidcnt1() + 1
-        Do While file2.Peek <> -1
-            Dim str14 As String = file2.ReadLine
+        Dim fitid1 As Integer = getidcnt1() + 1
+        Do While reader1.Peek <> -1
+            Dim line1 As String = reader1.ReadLine
 
-            If str14.StartsWith("C") Then categ1 = str14.Replace("C", "")
-            If str14.StartsWith("N") Then
-                Dim num1 As String = str14.Replace("N", "")
+            If line1.StartsWith("C") Then categ1 = line1.Replace("C", "")
+            If line1.StartsWith("N") Then
+                Dim num1 As String = line1.Replace("N", "")
             End If
-            If str14.StartsWith("T") Then
-                amount = Convert.ToDouble(str14.Replace("T", "").Replace("$", ""))
+            If line1.StartsWith("T") Then
+                amount = Convert.ToDouble(line1.Replace("T", "").Replace("$", ""))
             End If
-            If str14.StartsWith("P") Then
+            If line1.StartsWith("P") Then
                 ' P and M lines of one record are joined into a single payee.
-                payee1 += Mid(str14, 2)
+                payee1 += Mid(line1, 2)
                 If payee1.Contains("'") Then
                     payee1 = payee1.Replace("'", "")
                 End If
             End If
-            If str14.StartsWith("M") Then
-                payee1 += Mid(str14, 2)
+            If line1.StartsWith("M") Then
+                payee1 += Mid(line1, 2)
                 If payee1.Contains("'") Then
                     payee1 = payee1.Replace("'", "")
                 End If
 
             End If
             Dim d1 As String
-            If str14.StartsWith("D") Then
+            If line1.StartsWith("D") Then
                 ' An apostrophe before the year becomes a slash.
-                d1 = str14.Replace("D", "").Replace("'", "/")
+                d1 = line1.Replace("D", "").Replace("'", "/")
             End If
             ' "^" ends a record. amount and d1 keep their values when a later record omits them.
-            If str14.StartsWith("^") Then
+            If line1.StartsWith("^") Then
                 If bank1 = "India" Then
 
                 End If
                 Dim sql2, delsql As String
                 If amount > 0 Then
                     delsql = "delete from tr1 where payee='" & payee1 & "' and date='" & d1 & "' and amount='0' and credit1='" & amount & "'"
-                    sql2 = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@p0,'" & Convert.ToDateTime(d1) & "','" & "0" & "','" & amount & "',@p1,'" & seq1.ToString & "')"
+                    sql2 = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@p0,'" & Convert.ToDateTime(d1) & "','" & "0" & "','" & amount & "',@p1,'" & fitid1.ToString & "')"
                 Else
                     ' Zero or negative amounts go to the amount column as positive values, e.g.
                     ' T-12.00 becomes amount 12.
                     amount = -amount
                     delsql = "delete from tr1 where payee='" & payee1 & "' and date='" & d1 & "' and amount='" & amount & "' and credit1='0'"
-                    sql2 = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@p0,'" & Convert.ToDateTime(d1) & "','" & amount & "','" & "0" & "',@p1,'" & seq1.ToString & "')"
+                    sql2 = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@p0,'" & Convert.ToDateTime(d1) & "','" & amount & "','" & "0" & "',@p1,'" & fitid1.ToString & "')"
                 End If
                 ' A copy is needed because payee1 is cleared before the insert.
                 Dim payeeval1 As String = payee1
                 Try
-                    seq1 += 1
+                    fitid1 += 1
                     payee1 = ""
                 Catch ex As Exception
 
@@ -403,7 +403,7 @@ Public Class bulkofxall1
 
             End If
         Loop
-        file2.Close()
+        reader1.Close()
     End Sub
 
     ''' <summary>
