@@ -67,12 +67,12 @@ Public Class ofxmall1
         Dim invalid1 As String = "Could not process " & file1 & ". Invalid format."
         ' The account id is found the way loadbal1 finds it.
         Dim content As String = My.Computer.FileSystem.ReadAllText(file1)
-        Dim pt2 As Integer = content.IndexOf("<ACCTID>")
-        If pt2 = -1 Or content.IndexOf("<STMTTRN>") = -1 Then Return invalid1
-        pt2 += 8
-        Dim pt3 As Integer = content.IndexOf("</CCACCTFROM>", pt2)
-        If pt3 = -1 Then pt3 = content.IndexOf("<ACCTTYPE>", pt2)
-        If pt3 = -1 Then Return invalid1
+        Dim idstart1 As Integer = content.IndexOf("<ACCTID>")
+        If idstart1 = -1 Or content.IndexOf("<STMTTRN>") = -1 Then Return invalid1
+        idstart1 += 8
+        Dim idend1 As Integer = content.IndexOf("</CCACCTFROM>", idstart1)
+        If idend1 = -1 Then idend1 = content.IndexOf("<ACCTTYPE>", idstart1)
+        If idend1 = -1 Then Return invalid1
 
         Dim db1 As New database1
         db1.insertdata1("Delete from temptr12")
@@ -83,25 +83,25 @@ Public Class ofxmall1
             cmd1.Connection = con1
             ' Only the chosen account keeps the id (the others get accounts1's 'na'), so getaccount finds it.
             cmd1.CommandText = "update tbalances1 set acctid='na' where acctid=@p0 and name1<>@p1"
-            cmd1.Parameters.AddWithValue("@p0", content.Substring(pt2, pt3 - pt2).Replace(vbCr, "").Replace(vbLf, ""))
+            cmd1.Parameters.AddWithValue("@p0", content.Substring(idstart1, idend1 - idstart1).Replace(vbCr, "").Replace(vbLf, ""))
             cmd1.Parameters.AddWithValue("@p1", account1)
             cmd1.ExecuteNonQuery()
             cmd1.CommandText = "update tbalances1 set acctid=@p0 where name1=@p1"
             cmd1.ExecuteNonQuery()
         End Using
 
-        Dim b1 As New bulkofxall1
+        Dim bulk1 As New bulkofxall1
         Try
-            b1.con11.ConnectionString = My.Settings.Test11ConnectionString
-            b1.con11.Open()
-            b1._err1 = ""
-            b1.loadbal1(file1)
+            bulk1.con11.ConnectionString = My.Settings.Test11ConnectionString
+            bulk1.con11.Open()
+            bulk1._err1 = ""
+            bulk1.loadbal1(file1)
         Catch ex As Exception
             db1.insertdata1("Delete from temptr12")
             Return invalid1
         Finally
-            b1.con11.Close()
-            b1.Dispose()
+            bulk1.con11.Close()
+            bulk1.Dispose()
         End Try
         Return finishimport1(account1)
     End Function
