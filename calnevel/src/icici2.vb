@@ -40,11 +40,11 @@ Public Class icici2
         End Try
     End Sub
     Sub insert2(ByVal str1 As String)
-        Using c As New SqlCeConnection
-            c.ConnectionString = My.Settings.Test11ConnectionString
-            c.Open()
+        Using con1 As New SqlCeConnection
+            con1.ConnectionString = My.Settings.Test11ConnectionString
+            con1.Open()
             Dim cmd As New SqlCeCommand
-            cmd.Connection = c
+            cmd.Connection = con1
             Dim rows(), cols() As String
             Dim balStr As String
             rows = str1.Split(New Char() {"~"c})
@@ -73,15 +73,15 @@ Public Class icici2
                 cmd.Parameters.AddWithValue("@name1", If(accounts, ""))
                 cmd.ExecuteNonQuery()
             Next
-            c.Close()
+            con1.Close()
         End Using
     End Sub
     Sub insert1(ByVal str1 As String)
-        Using c As New SqlCeConnection
-            c.ConnectionString = My.Settings.Test11ConnectionString
-            c.Open()
+        Using con1 As New SqlCeConnection
+            con1.ConnectionString = My.Settings.Test11ConnectionString
+            con1.Open()
             Dim cmd As New SqlCeCommand
-            cmd.Connection = c
+            cmd.Connection = con1
             Dim rows(), cols() As String
             Dim drcr As String
             Dim amount, date1, tr1, payee As String
@@ -148,28 +148,28 @@ Public Class icici2
                 ' importicici1.
                 cmd.ExecuteNonQuery()
             Next
-            c.Close()
+            con1.Close()
         End Using
     End Sub
     Function getidcnt1() As Integer
-        Dim c As New SqlCeConnection
-        c.ConnectionString = My.Settings.Test11ConnectionString
-        c.Open()
+        Dim con1 As New SqlCeConnection
+        con1.ConnectionString = My.Settings.Test11ConnectionString
+        con1.Open()
         Dim cmd As New SqlCeCommand
-        cmd.Connection = c
+        cmd.Connection = con1
         getidcnt1 = 0
         cmd.CommandText = "Select max(id) from tr1"
-        Dim r1 As SqlCeDataReader
-        r1 = cmd.ExecuteReader()
-        While r1.Read()
+        Dim dr1 As SqlCeDataReader
+        dr1 = cmd.ExecuteReader()
+        While dr1.Read()
             Try
-                getidcnt1 = Convert.ToInt32(r1.GetValue(0))
+                getidcnt1 = Convert.ToInt32(dr1.GetValue(0))
             Catch ex As Exception
 
             End Try
         End While
-        r1.Close()
-        c.Close()
+        dr1.Close()
+        con1.Close()
     End Function
     Function parsedate(ByVal date1 As String) As String
         Dim arr() As String
