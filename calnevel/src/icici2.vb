@@ -83,8 +83,7 @@ Public Class icici2
             Dim cmd As New SqlCeCommand
             cmd.Connection = con1
             Dim rows(), cols() As String
-            Dim drcr As String
-            Dim amount, date1, tr1, payee As String
+            Dim amount, date1, drcr1, payee As String
             rows = str1.Split(New Char() {"~"c})
             ' Row 0 is skipped.
             For i = 1 To rows.Length() - 1
@@ -93,14 +92,14 @@ Public Class icici2
                 ' Apostrophes are stripped here, so the delete and the insert use the same payee
                 ' text.
                 payee = cols(2).Replace("&nbsp;", "").Replace("<BR>", "").Replace("'", "")
-                tr1 = cols(3).Replace("&nbsp;", "").Replace("<BR>", "")
+                drcr1 = cols(3).Replace("&nbsp;", "").Replace("<BR>", "")
                 amount = cols(4).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "")
                 Dim id As Integer
                 ' getidcnt1 returns 0 on an empty table, so the first fitid is 1.
                 id = getidcnt1() + 1
                 ' "DR" puts the amount in the amount column with credit1 '0'; anything else puts
                 ' it in credit1 with amount '0'.
-                If tr1.ToUpper.Contains("DR") Then
+                If drcr1.ToUpper.Contains("DR") Then
                     cmd.CommandText = ""
                     ' Deleting the matching row first lets a repeated import replace the earlier
                     ' copy instead of adding a duplicate.
