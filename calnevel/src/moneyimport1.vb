@@ -11,7 +11,6 @@ Public Class moneyimport1
             connection1.Open()
             Dim cmm1 As New SqlCeCommand
             cmm1.Connection = connection1
-            Dim i1 As Integer = 0
             cmm1.CommandText = "Select balance,date1" & " from tbalances1 where name1=@p0"
             addparams1(cmm1, accounts1)
             Dim reader1 As SqlCeDataReader
@@ -41,7 +40,6 @@ Public Class moneyimport1
             connection1.Open()
             Dim cmm1 As New SqlCeCommand
             cmm1.Connection = connection1
-            Dim i1 As Integer = 0
             cmm1.CommandText = "Insert into tbalances1(name1,type1,balance,date1)" & " values(@p0,@p1,@p2,@p3)"
             addparams1(cmm1, accounts1, type1, CStr(balance), CStr(Convert.ToDateTime(date1)))
             Try
@@ -62,7 +60,6 @@ Public Class moneyimport1
             connection1.Open()
             Dim cmm1 As New SqlCeCommand
             cmm1.Connection = connection1
-            Dim i1 As Integer = 0
             cmm1.CommandText = "Select max(id) from tr1"
             cmm1.CommandText = "Insert into category1(category,budget)" & " values(@p0,'1200')"
             addparams1(cmm1, category1)
@@ -108,9 +105,8 @@ Public Class moneyimport1
     ''' N, P payee, M memo, L category, C, and ^ to end a record.
     ''' </summary>
     Public Sub readfile1(ByVal str1 As String, ByVal bank1 As String, ByVal accounts1 As String)
-        Dim lines_end1 As String, accounts11 As String
+        Dim accounts11 As String
         Dim category11 As String
-        lines_end1 = ""
         Dim reader1 As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(str1)
         Dim s As String
         Dim v_end1 As Boolean = False
