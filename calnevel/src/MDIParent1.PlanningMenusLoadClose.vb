@@ -343,11 +343,11 @@ Partial Public Class MDIParent1
             ' user answers No or Cancel.
             sc1.checkshares1()
             sc1.savefamily1()
-            Dim mess5 As DialogResult
+            Dim answer1 As DialogResult
             ' MsgBox returns MsgBoxResult, but the cases below compare against DialogResult. This
             ' works because Yes, No and Cancel have the same numeric values in both enums.
-            mess5 = MsgBox("Press yes to save and exit current session", MsgBoxStyle.YesNoCancel, "Information")
-            Select Case mess5
+            answer1 = MsgBox("Press yes to save and exit current session", MsgBoxStyle.YesNoCancel, "Information")
+            Select Case answer1
                 Case DialogResult.Yes
                     Me.Cursor = Cursors.WaitCursor
 
