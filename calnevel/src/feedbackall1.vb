@@ -10,10 +10,10 @@ Public Class feedbackall1
         If TextBox1.Text.Trim = "" Then
             Return "Please enter your feedback."
         End If
-        Dim s1 As New sendmail1
-        s1.subject1 = "SolteVik feedback"
+        Dim mail1 As New sendmail1
+        mail1.subject1 = "SolteVik feedback"
         Try
-            s1.sendmail11(TextBox1.Text & vbCrLf & vbCrLf & "E-mail: " & TextBox2.Text)
+            mail1.sendmail11(TextBox1.Text & vbCrLf & vbCrLf & "E-mail: " & TextBox2.Text)
         Catch ex As Exception
             Return "Your feedback could not be sent. Please try again later." & vbCrLf & ex.Message
         End Try
