@@ -161,17 +161,17 @@ Public Class lifep1
             MsgBox("Please enter expense or credit. Enter 0 if no expense or credit", MsgBoxStyle.Information, "Information")
 
         Else
-            Dim tempcheck1 As Boolean = True
+            Dim selected1 As Boolean = True
             If ComboBox1.SelectedIndex < 0 Then
-                tempcheck1 = False
+                selected1 = False
             End If
 
             If ComboBox2.SelectedIndex < 0 Then
-                tempcheck1 = False
+                selected1 = False
             End If
 
             ' If either combo has no selection, nothing is inserted and no message is shown.
-            If tempcheck1 = True Then
+            If selected1 = True Then
                 Me.Cursor = Cursors.WaitCursor
                 Try
 
