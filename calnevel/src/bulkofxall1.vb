@@ -80,140 +80,135 @@ Public Class bulkofxall1
     ''' TRNTYPE, DTPOSTED, TRNAMT, FITID, NAME.
     ''' </summary>
     Public Sub loadbal1(ByVal filename1 As String)
-        Dim op1 As New OpenFileDialog
-        Dim acctid1 As String = ""
-        Dim str1 As String, str4 As String, str2 As String
+        Dim account1 As String = ""
+        Dim baldate1 As String, dtstart1 As String, ofxid1 As String
         Dim ledgerbal1 As Decimal
-        Dim pt2 As Integer, pt3 As Integer
+        Dim idstart1 As Integer, idend1 As Integer
 
         Dim content As String = My.Computer.FileSystem.ReadAllText(filename1)
         ' 8 is the length of "<ACCTID>".
-        pt2 = content.IndexOf("<ACCTID>") + 8
-        pt3 = 0
+        idstart1 = content.IndexOf("<ACCTID>") + 8
+        idend1 = 0
         ' The account id ends at </CCACCTFROM> or, failing that, at <ACCTTYPE>;
         ' "<ACCTID>12345<ACCTTYPE>" gives "12345".
-        pt3 = content.IndexOf("</CCACCTFROM>", pt2)
-        If pt3 = -1 Then pt3 = content.IndexOf("<ACCTTYPE>", pt2)
+        idend1 = content.IndexOf("</CCACCTFROM>", idstart1)
+        If idend1 = -1 Then idend1 = content.IndexOf("<ACCTTYPE>", idstart1)
 
-        If pt3 > 0 Then
-            str2 = content.Substring(pt2, pt3 - pt2).Replace(vbCr, "").Replace(vbLf, "")
-            acctid1 = getaccount(str2)
+        If idend1 > 0 Then
+            ofxid1 = content.Substring(idstart1, idend1 - idstart1).Replace(vbCr, "").Replace(vbLf, "")
+            account1 = getaccount(ofxid1)
         Else
-            str2 = ""
+            ofxid1 = ""
         End If
-        If str2 = "" Then
+        If ofxid1 = "" Then
             _err1 += "Account not found for " & filename1 & "." & vbCrLf
             Throw New Exception("Account not found for " & filename1 & ".")
         Else
             ' For an unknown id, name1 and acctid are both set to the id. _currentdt1 is not set
             ' in this branch and keeps the value from the previous file.
-            If acctid1 = "" Then
-                _err1 += "New account created for " & str2 & "." & vbCrLf
+            If account1 = "" Then
+                _err1 += "New account created for " & ofxid1 & "." & vbCrLf
                 Dim sql1 As String
-                acctid1 = str2
+                account1 = ofxid1
                 Dim balance As Double = 1200
                 sql1 = "insert into tbalances1 (name1,acctid,type1,date1,balance) values(@p0,@p1,'" & "Savings" & "','" & Now.Date.AddYears(-10) & "','" & balance & "')"
-                insertdata(sql1, acctid1, str2)
+                insertdata(sql1, account1, ofxid1)
             Else
                 ' getdate returns its fixed default when the account has no row.
-                _currentdt1 = getdate(str2)
+                _currentdt1 = getdate(ofxid1)
             End If
 
             Dim pos1 As Integer = InStr(content, "<DTSTART>")
-            str4 = ""
-            str4 = content.Substring(content.IndexOf("<DTSTART>"), 17).Replace("<DTSTART>", "")
-            Dim str6 As String
-            str6 = content.Substring(content.IndexOf("<DTEND>"), 17).Replace("<DTEND>", "")
-            Dim str7 As String
+            dtstart1 = ""
+            dtstart1 = content.Substring(content.IndexOf("<DTSTART>"), 17).Replace("<DTSTART>", "")
+            Dim dtend1 As String
+            dtend1 = content.Substring(content.IndexOf("<DTEND>"), 17).Replace("<DTEND>", "")
+            Dim dtasof1 As String
             ' The search starts at index 1 and the loop runs while pos1 > 1, so it ends when
             ' IndexOf returns -1.
             pos1 = content.IndexOf("<STMTTRN>", 1)
 
-            Dim rpt1 As String = ""
             Dim amt1 As Decimal
 
-            Dim i1 As Integer = 1
-            Dim id1 As Integer
+            Dim trnend1 As Integer
             While pos1 > 1
-                id1 = content.IndexOf("</STMTTRN>", pos1)
-                ' The + 10 keeps the whole "</STMTTRN>" inside mystr.
-                Dim mystr As String = content.Substring(pos1, id1 - pos1 + 10)
-                Dim id2 As Integer = mystr.IndexOf("<DTPOSTED>")
-                ' 18 is the length of "<STMTTRN>" plus "<TRNTYPE>", so str21 is the TRNTYPE value
+                trnend1 = content.IndexOf("</STMTTRN>", pos1)
+                ' The + 10 keeps the whole "</STMTTRN>" inside trn1.
+                Dim trn1 As String = content.Substring(pos1, trnend1 - pos1 + 10)
+                Dim pos2 As Integer = trn1.IndexOf("<DTPOSTED>")
+                ' 18 is the length of "<STMTTRN>" plus "<TRNTYPE>", so trntype1 is the TRNTYPE value
                 ' when it follows directly.
-                Dim id3 As Integer = 18
-                Dim str21 As String = Trim(mystr.Substring(id3, id2 - id3))
+                Dim pos3 As Integer = 18
+                Dim trntype1 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
 
-                id3 = id2
-                id2 = mystr.IndexOf("<TRNAMT>")
-                id3 = id3 + 10
-                Dim str9 As String = Trim(mystr.Substring(id3, id2 - id3 - 4))
-                id3 = id2
-                id2 = mystr.IndexOf("<FITID>")
-                id3 = id3 + 8
-                Dim str8 As String = Trim(mystr.Substring(id3, id2 - id3))
-                str8 = str8.Replace(vbCr, "")
-                id3 = id2
-                id2 = mystr.IndexOf("<", id3 + 7)
-                id3 = id3 + 7
-                Dim str20 As String = Trim(mystr.Substring(id3, id2 - id3))
-                str20 = str20.Replace(vbCr, "").Replace(vbLf, "")
-                id3 = mystr.IndexOf("<NAME>")
-                id2 = mystr.IndexOf("</STMTTRN>")
+                pos3 = pos2
+                pos2 = trn1.IndexOf("<TRNAMT>")
+                pos3 = pos3 + 10
+                Dim dtposted1 As String = Trim(trn1.Substring(pos3, pos2 - pos3 - 4))
+                pos3 = pos2
+                pos2 = trn1.IndexOf("<FITID>")
+                pos3 = pos3 + 8
+                Dim trnamt1 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
+                trnamt1 = trnamt1.Replace(vbCr, "")
+                pos3 = pos2
+                pos2 = trn1.IndexOf("<", pos3 + 7)
+                pos3 = pos3 + 7
+                Dim fitid1 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
+                fitid1 = fitid1.Replace(vbCr, "").Replace(vbLf, "")
+                pos3 = trn1.IndexOf("<NAME>")
+                pos2 = trn1.IndexOf("</STMTTRN>")
 
-                id3 = id3 + 6
-                Dim payee1 As String = Trim(mystr.Substring(id3, id2 - id3))
+                pos3 = pos3 + 6
+                Dim payee1 As String = Trim(trn1.Substring(pos3, pos2 - pos3))
                 payee1 = payee1.Replace("'", "")
                 payee1 = payee1.Replace(vbCr, "").Replace(vbLf, "")
-                id3 = id2
+                pos3 = pos2
                 ' Only the first eight characters (yyyymmdd) are used; they are rearranged to
                 ' mm/dd/yyyy for Convert.ToDateTime.
-                Dim date2 As String = str9.Substring(4, 2) & "/" & str9.Substring(6, 2) & "/" & str9.Substring(0, 4)
+                Dim date2 As String = dtposted1.Substring(4, 2) & "/" & dtposted1.Substring(6, 2) & "/" & dtposted1.Substring(0, 4)
 
                 Dim date1 As Date = Convert.ToDateTime(date2)
                 Dim sql2 As String
                 ' The sign picks the column: -25.50 is stored as amount 25.50 with credit1 0, and
                 ' 40 is stored as amount 0 with credit1 40.
-                If Convert.ToDouble(str8) < 0 Then
-                    amt1 = Convert.ToDecimal(str8) * -1
+                If Convert.ToDouble(trnamt1) < 0 Then
+                    amt1 = Convert.ToDecimal(trnamt1) * -1
                     sql2 = "Insert into temptr12(date1,payee,amount,credit1,accounts,fitid) values('" & date1 & "',@p0,'" & amt1 & "','" & "0" & "',@p1,@p2)"
                 Else
-                    sql2 = "Insert into temptr12(date1,payee,amount,credit1,accounts,fitid) values('" & date1 & "',@p0,'0','" & Convert.ToDecimal(str8) & "',@p1,@p2)"
+                    sql2 = "Insert into temptr12(date1,payee,amount,credit1,accounts,fitid) values('" & date1 & "',@p0,'0','" & Convert.ToDecimal(trnamt1) & "',@p1,@p2)"
                 End If
 
-                ' acctid1 is the account name here, not the OFX id.
-                insertdata(sql2, payee1, acctid1, str20)
-                rpt1 += sql2 & vbCrLf
+                ' account1 is the account name here, not the OFX id.
+                insertdata(sql2, payee1, account1, fitid1)
                 ' Searching from the closing tag finds the next transaction.
-                pos1 = content.IndexOf("<STMTTRN>", id1)
+                pos1 = content.IndexOf("<STMTTRN>", trnend1)
 
             End While
-            ' LEDGERBAL is looked for after the last transaction. With no transactions, id1 is 0
+            ' LEDGERBAL is looked for after the last transaction. With no transactions, trnend1 is 0
             ' and the search starts at the beginning.
-            pos1 = content.IndexOf("<BALAMT>", id1)
+            pos1 = content.IndexOf("<BALAMT>", trnend1)
             pos1 = pos1 + 8
             Dim pos6 As Integer = content.IndexOf("<DTASOF>", pos1)
             ledgerbal1 = Convert.ToDecimal(content.Substring(pos1, pos6 - pos1))
             pos1 = pos6 + 8
             pos6 = content.IndexOf("</LEDGERBAL>", pos1)
-            str7 = content.Substring(pos1, pos6 - pos1)
-            str1 = Convert.ToDateTime(str7.Substring(4, 2) & "/" & str7.Substring(6, 2) & "/" & str7.Substring(0, 4))
+            dtasof1 = content.Substring(pos1, pos6 - pos1)
+            baldate1 = Convert.ToDateTime(dtasof1.Substring(4, 2) & "/" & dtasof1.Substring(6, 2) & "/" & dtasof1.Substring(0, 4))
             ' The stored balance date never moves before _currentdt1.
-            If CDate(str1) < _currentdt1 Then
-                str1 = _currentdt1
+            If CDate(baldate1) < _currentdt1 Then
+                baldate1 = _currentdt1
             Else
             End If
 
             ' @p0 is the OFX id and @p1 is the account name.
-            Dim sql7 As String = "update tbalances1 set balance='" & ledgerbal1 & "', date1='" & str1 & "', acctid=@p0 where name1=@p1"
+            Dim sql7 As String = "update tbalances1 set balance='" & ledgerbal1 & "', date1='" & baldate1 & "', acctid=@p0 where name1=@p1"
             'update the balance in bal table
             Try
-                insertdata(sql7, str2, acctid1)
+                insertdata(sql7, ofxid1, account1)
             Catch ex As Exception
 
             End Try
 
-            Dim sql3 As String = ""
             Try
 
             Catch ex As Exception
@@ -257,47 +252,47 @@ Public Class bulkofxall1
     ''' Uses its own connection. It returns the last matching name1, or "" when none matches.
     ''' </summary>
     Public Function getaccount(ByVal acctid As String)
-        Dim rv1 As String = ""
-        Using con11 As New SqlCeConnection
-            con11.ConnectionString = My.Settings.Test11ConnectionString()
-            con11.Open()
+        Dim account1 As String = ""
+        Using con1 As New SqlCeConnection
+            con1.ConnectionString = My.Settings.Test11ConnectionString()
+            con1.Open()
 
             Dim cmd1 As New SqlCeCommand
-            cmd1.Connection = con11
+            cmd1.Connection = con1
             cmd1.CommandText = "Select name1 from tbalances1 where acctid=@p0"
             cmd1.Parameters.AddWithValue("@p0", If(acctid, ""))
             Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
 
             While dr1.Read
-                rv1 = dr1.GetString(0)
+                account1 = dr1.GetString(0)
 
             End While
             dr1.Close()
-            con11.Close()
+            con1.Close()
         End Using
-        Return rv1
+        Return account1
     End Function
     Public Function getdate(ByVal acctid As String) As Date
-        Dim rv1 As Date = Convert.ToDateTime("01/01/2000")
-        Using con11 As New SqlCeConnection
-            con11.ConnectionString = My.Settings.Test11ConnectionString()
-            con11.Open()
+        Dim date1 As Date = Convert.ToDateTime("01/01/2000")
+        Using con1 As New SqlCeConnection
+            con1.ConnectionString = My.Settings.Test11ConnectionString()
+            con1.Open()
 
             Dim cmd1 As New SqlCeCommand
-            cmd1.Connection = con11
+            cmd1.Connection = con1
             cmd1.CommandText = "Select date1 from tbalances1 where acctid=@p0"
             cmd1.Parameters.AddWithValue("@p0", If(acctid, ""))
             Dim dr1 As SqlCeDataReader = cmd1.ExecuteReader
 
             While dr1.Read
-                rv1 = Convert.ToDateTime(dr1.GetValue(0))
+                date1 = Convert.ToDateTime(dr1.GetValue(0))
 
             End While
             dr1.Close()
-            con11.Close()
+            con1.Close()
         End Using
 
-        Return rv1
+        Return date1
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -339,65 +334,60 @@ Public Class bulkofxall1
             _err1 += "Invalid filename for file " & str1 & ". Please try manual import." & vbCrLf
             Exit Sub
         End Try
-        Dim file2 As System.IO.StreamReader
-        file2 = My.Computer.FileSystem.OpenTextFileReader(str1)
+        Dim reader1 As System.IO.StreamReader
+        reader1 = My.Computer.FileSystem.OpenTextFileReader(str1)
 
 
         Dim skipheader1 As Boolean = False
-        Dim categ1 As String = ""
         Dim payee1 As String = ""
         Dim amount As Double = 0
         ' Staged fitid values are sequence numbers starting one past the highest tr1 id.
-        Dim seq1 As Integer = getidcnt1() + 1
-        Do While file2.Peek <> -1
-            Dim str14 As String = file2.ReadLine
+        Dim fitid1 As Integer = getidcnt1() + 1
+        Do While reader1.Peek <> -1
+            Dim line1 As String = reader1.ReadLine
 
-            If str14.StartsWith("C") Then categ1 = str14.Replace("C", "")
-            If str14.StartsWith("N") Then
-                Dim num1 As String = str14.Replace("N", "")
+            If line1.StartsWith("T") Then
+                amount = Convert.ToDouble(line1.Replace("T", "").Replace("$", ""))
             End If
-            If str14.StartsWith("T") Then
-                amount = Convert.ToDouble(str14.Replace("T", "").Replace("$", ""))
-            End If
-            If str14.StartsWith("P") Then
+            If line1.StartsWith("P") Then
                 ' P and M lines of one record are joined into a single payee.
-                payee1 += Mid(str14, 2)
+                payee1 += Mid(line1, 2)
                 If payee1.Contains("'") Then
                     payee1 = payee1.Replace("'", "")
                 End If
             End If
-            If str14.StartsWith("M") Then
-                payee1 += Mid(str14, 2)
+            If line1.StartsWith("M") Then
+                payee1 += Mid(line1, 2)
                 If payee1.Contains("'") Then
                     payee1 = payee1.Replace("'", "")
                 End If
 
             End If
             Dim d1 As String
-            If str14.StartsWith("D") Then
+            If line1.StartsWith("D") Then
                 ' An apostrophe before the year becomes a slash.
-                d1 = str14.Replace("D", "").Replace("'", "/")
+                d1 = line1.Replace("D", "").Replace("'", "/")
             End If
             ' "^" ends a record. amount and d1 keep their values when a later record omits them.
-            If str14.StartsWith("^") Then
+            If line1.StartsWith("^") Then
                 If bank1 = "India" Then
 
                 End If
                 Dim sql2, delsql As String
                 If amount > 0 Then
                     delsql = "delete from tr1 where payee='" & payee1 & "' and date='" & d1 & "' and amount='0' and credit1='" & amount & "'"
-                    sql2 = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@p0,'" & Convert.ToDateTime(d1) & "','" & "0" & "','" & amount & "',@p1,'" & seq1.ToString & "')"
+                    sql2 = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@p0,'" & Convert.ToDateTime(d1) & "','" & "0" & "','" & amount & "',@p1,'" & fitid1.ToString & "')"
                 Else
                     ' Zero or negative amounts go to the amount column as positive values, e.g.
                     ' T-12.00 becomes amount 12.
                     amount = -amount
                     delsql = "delete from tr1 where payee='" & payee1 & "' and date='" & d1 & "' and amount='" & amount & "' and credit1='0'"
-                    sql2 = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@p0,'" & Convert.ToDateTime(d1) & "','" & amount & "','" & "0" & "',@p1,'" & seq1.ToString & "')"
+                    sql2 = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@p0,'" & Convert.ToDateTime(d1) & "','" & amount & "','" & "0" & "',@p1,'" & fitid1.ToString & "')"
                 End If
                 ' A copy is needed because payee1 is cleared before the insert.
                 Dim payeeval1 As String = payee1
                 Try
-                    seq1 += 1
+                    fitid1 += 1
                     payee1 = ""
                 Catch ex As Exception
 
@@ -408,7 +398,7 @@ Public Class bulkofxall1
 
             End If
         Loop
-        file2.Close()
+        reader1.Close()
     End Sub
 
     ''' <summary>

@@ -40,11 +40,11 @@ Public Class icici2
         End Try
     End Sub
     Sub insert2(ByVal str1 As String)
-        Using c As New SqlCeConnection
-            c.ConnectionString = My.Settings.Test11ConnectionString
-            c.Open()
+        Using con1 As New SqlCeConnection
+            con1.ConnectionString = My.Settings.Test11ConnectionString
+            con1.Open()
             Dim cmd As New SqlCeCommand
-            cmd.Connection = c
+            cmd.Connection = con1
             Dim rows(), cols() As String
             Dim balStr As String
             rows = str1.Split(New Char() {"~"c})
@@ -73,18 +73,17 @@ Public Class icici2
                 cmd.Parameters.AddWithValue("@name1", If(accounts, ""))
                 cmd.ExecuteNonQuery()
             Next
-            c.Close()
+            con1.Close()
         End Using
     End Sub
     Sub insert1(ByVal str1 As String)
-        Using c As New SqlCeConnection
-            c.ConnectionString = My.Settings.Test11ConnectionString
-            c.Open()
+        Using con1 As New SqlCeConnection
+            con1.ConnectionString = My.Settings.Test11ConnectionString
+            con1.Open()
             Dim cmd As New SqlCeCommand
-            cmd.Connection = c
+            cmd.Connection = con1
             Dim rows(), cols() As String
-            Dim drcr As String
-            Dim amount, date1, tr1, payee As String
+            Dim amount, date1, drcr1, payee As String
             rows = str1.Split(New Char() {"~"c})
             ' Row 0 is skipped.
             For i = 1 To rows.Length() - 1
@@ -93,14 +92,14 @@ Public Class icici2
                 ' Apostrophes are stripped here, so the delete and the insert use the same payee
                 ' text.
                 payee = cols(2).Replace("&nbsp;", "").Replace("<BR>", "").Replace("'", "")
-                tr1 = cols(3).Replace("&nbsp;", "").Replace("<BR>", "")
+                drcr1 = cols(3).Replace("&nbsp;", "").Replace("<BR>", "")
                 amount = cols(4).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "")
                 Dim id As Integer
                 ' getidcnt1 returns 0 on an empty table, so the first fitid is 1.
                 id = getidcnt1() + 1
                 ' "DR" puts the amount in the amount column with credit1 '0'; anything else puts
                 ' it in credit1 with amount '0'.
-                If tr1.ToUpper.Contains("DR") Then
+                If drcr1.ToUpper.Contains("DR") Then
                     cmd.CommandText = ""
                     ' Deleting the matching row first lets a repeated import replace the earlier
                     ' copy instead of adding a duplicate.
@@ -148,28 +147,28 @@ Public Class icici2
                 ' importicici1.
                 cmd.ExecuteNonQuery()
             Next
-            c.Close()
+            con1.Close()
         End Using
     End Sub
     Function getidcnt1() As Integer
-        Dim c As New SqlCeConnection
-        c.ConnectionString = My.Settings.Test11ConnectionString
-        c.Open()
+        Dim con1 As New SqlCeConnection
+        con1.ConnectionString = My.Settings.Test11ConnectionString
+        con1.Open()
         Dim cmd As New SqlCeCommand
-        cmd.Connection = c
+        cmd.Connection = con1
         getidcnt1 = 0
         cmd.CommandText = "Select max(id) from tr1"
-        Dim r1 As SqlCeDataReader
-        r1 = cmd.ExecuteReader()
-        While r1.Read()
+        Dim dr1 As SqlCeDataReader
+        dr1 = cmd.ExecuteReader()
+        While dr1.Read()
             Try
-                getidcnt1 = Convert.ToInt32(r1.GetValue(0))
+                getidcnt1 = Convert.ToInt32(dr1.GetValue(0))
             Catch ex As Exception
 
             End Try
         End While
-        r1.Close()
-        c.Close()
+        dr1.Close()
+        con1.Close()
     End Function
     Function parsedate(ByVal date1 As String) As String
         Dim arr() As String
