@@ -94,8 +94,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into tr1(payee,date,description,category,amount,credit1,essentials1,links,accounts1,date1,fitid) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10)", dr1.GetValue(0).ToString, Convert.ToDateTime(dr1.GetValue(1)), dr1.GetValue(2).ToString, dr1.GetValue(3).ToString, Convert.ToDecimal(dr1.GetValue(4).ToString) * cconv1, Convert.ToDecimal(dr1.GetValue(5)) * cconv1, dr1.GetValue(6).ToString, dr1.GetValue(7).ToString, dr1.GetValue(8).ToString, dr1.GetDateTime(9), dr1.GetValue(10).ToString)
+                str2 = "insert into tr1(payee,date,description,category,amount,credit1,essentials1,links,accounts1,date1,fitid) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10)"
+                insertvalues(str2, dr1.GetValue(0).ToString, Convert.ToDateTime(dr1.GetValue(1)), dr1.GetValue(2).ToString, dr1.GetValue(3).ToString, Convert.ToDecimal(dr1.GetValue(4).ToString) * cconv1, Convert.ToDecimal(dr1.GetValue(5)) * cconv1, dr1.GetValue(6).ToString, dr1.GetValue(7).ToString, dr1.GetValue(8).ToString, dr1.GetDateTime(9), dr1.GetValue(10).ToString)
             End While
             dr1.Close()
             con.Close()
@@ -131,8 +133,10 @@ Public Class mprofilesall1
 
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into tr11(payee,date,description,category,amount,credit1,essentials1,link) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7)", dr1.GetValue(0).ToString, Convert.ToDateTime(dr1.GetValue(1)), dr1.GetValue(2).ToString, dr1.GetValue(3).ToString, Convert.ToDecimal(dr1.GetValue(4).ToString) * cconv1, Convert.ToDecimal(dr1.GetValue(5)) * cconv1, dr1.GetValue(6).ToString, dr1.GetValue(7).ToString)
+                str2 = "insert into tr11(payee,date,description,category,amount,credit1,essentials1,link) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7)"
+                insertvalues(str2, dr1.GetValue(0).ToString, Convert.ToDateTime(dr1.GetValue(1)), dr1.GetValue(2).ToString, dr1.GetValue(3).ToString, Convert.ToDecimal(dr1.GetValue(4).ToString) * cconv1, Convert.ToDecimal(dr1.GetValue(5)) * cconv1, dr1.GetValue(6).ToString, dr1.GetValue(7).ToString)
             End While
             dr1.Close()
             con.Close()
@@ -152,8 +156,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into category1 (category,budget) values(@p0,@p1)", dr1.GetValue(0).ToString, Convert.ToDecimal(dr1.GetValue(1).ToString))
+                str2 = "insert into category1 (category,budget) values(@p0,@p1)"
+                insertvalues(str2, dr1.GetValue(0).ToString, Convert.ToDecimal(dr1.GetValue(1).ToString))
             End While
             dr1.Close()
             con.Close()
@@ -170,8 +176,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into rules1 (payee, category) values(@p0,@p1)", dr1.GetString(0), dr1.GetString(1))
+                str2 = "insert into rules1 (payee, category) values(@p0,@p1)"
+                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
             End While
             dr1.Close()
             con.Close()
@@ -189,8 +197,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into essentials1 (payee, category) values(@p0,@p1)", dr1.GetString(0), dr1.GetString(1))
+                str2 = "insert into essentials1 (payee, category) values(@p0,@p1)"
+                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
             End While
             dr1.Close()
             con.Close()
@@ -210,8 +220,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into tax (taxp1,short1) values(@p0,@p1)", dr1.GetString(0), dr1.GetString(1))
+                str2 = "insert into tax (taxp1,short1) values(@p0,@p1)"
+                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
             End While
             dr1.Close()
             con.Close()
@@ -228,8 +240,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into tax1 (payee,tax) values(@p0,@p1)", dr1.GetString(0), dr1.GetString(1))
+                str2 = "insert into tax1 (payee,tax) values(@p0,@p1)"
+                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
             End While
             dr1.Close()
             con.Close()
@@ -249,8 +263,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into tbalances1 (acctid,balance,date1,name1,type1) values(@p0,@p1,@p2,@p3,@p4)", dr1.GetValue(0).ToString, Convert.ToDecimal(dr1.GetValue(1).ToString) * cconv1, Convert.ToDateTime(dr1.GetValue(2)), dr1.GetValue(4).ToString, dr1.GetValue(3).ToString)
+                str2 = "insert into tbalances1 (acctid,balance,date1,name1,type1) values(@p0,@p1,@p2,@p3,@p4)"
+                insertvalues(str2, dr1.GetValue(0).ToString, Convert.ToDecimal(dr1.GetValue(1).ToString) * cconv1, Convert.ToDateTime(dr1.GetValue(2)), dr1.GetValue(4).ToString, dr1.GetValue(3).ToString)
             End While
             dr1.Close()
             con.Close()
@@ -268,8 +284,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into tblfam1 (name,relationship,bdate1) values(@p0,@p1,@p2)", dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, Convert.ToDateTime(dr1.GetValue(2)))
+                str2 = "insert into tblfam1 (name,relationship,bdate1) values(@p0,@p1,@p2)"
+                insertvalues(str2, dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, Convert.ToDateTime(dr1.GetValue(2)))
             End While
             dr1.Close()
             con.Close()
@@ -309,8 +327,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into tblassets1 (name1,description,type1) values(@p0,@p1,@p2)", dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, dr1.GetValue(2).ToString)
+                str2 = "insert into tblassets1 (name1,description,type1) values(@p0,@p1,@p2)"
+                insertvalues(str2, dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, dr1.GetValue(2).ToString)
             End While
             dr1.Close()
         End Using
@@ -326,8 +346,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into tblassetstr1 (assetname1,payee,date,amount,credit1) values(@p0,@p1,@p2,@p3,@p4)", dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, Convert.ToDateTime(dr1.GetValue(2)), Convert.ToDouble(dr1.GetValue(3)) * cconv1, Convert.ToDouble(dr1.GetValue(4)) * cconv1)
+                str2 = "insert into tblassetstr1 (assetname1,payee,date,amount,credit1) values(@p0,@p1,@p2,@p3,@p4)"
+                insertvalues(str2, dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, Convert.ToDateTime(dr1.GetValue(2)), Convert.ToDouble(dr1.GetValue(3)) * cconv1, Convert.ToDouble(dr1.GetValue(4)) * cconv1)
             End While
             dr1.Close()
         End Using
@@ -346,8 +368,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into billesotf1 (payee, billdate,amount) values(@p0,@p1,@p2)", dr1.GetString(0), Convert.ToDateTime(dr1.GetValue(1)), Convert.ToDouble(dr1.GetValue(2)) * cconv1)
+                str2 = "insert into billesotf1 (payee, billdate,amount) values(@p0,@p1,@p2)"
+                insertvalues(str2, dr1.GetString(0), Convert.ToDateTime(dr1.GetValue(1)), Convert.ToDouble(dr1.GetValue(2)) * cconv1)
             End While
             dr1.Close()
         End Using
@@ -362,8 +386,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into billsr1 (payee, day) values(@p0,@p1)", dr1.GetString(0), Convert.ToInt32(dr1.GetValue(1)))
+                str2 = "insert into billsr1 (payee, day) values(@p0,@p1)"
+                insertvalues(str2, dr1.GetString(0), Convert.ToInt32(dr1.GetValue(1)))
             End While
             dr1.Close()
         End Using
@@ -378,8 +404,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into tblprules1 (payee, renameto) values(@p0,@p1)", dr1.GetString(0), dr1.GetString(1))
+                str2 = "insert into tblprules1 (payee, renameto) values(@p0,@p1)"
+                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
             End While
             dr1.Close()
         End Using
@@ -389,7 +417,7 @@ Public Class mprofilesall1
     Sub loadsh1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
-            Dim str1 As String
+            Dim str1, str2 As String
             str1 = "Delete from securities1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
@@ -414,7 +442,8 @@ Public Class mprofilesall1
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
             While dr1.Read
-                insertvalues("Insert into securities1(sec1,buy1,bcom1,sale1,scom1,buydate1,saledate1,comments,qty) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)", dr1.GetValue(1).ToString, Convert.ToDouble(dr1.GetValue(2)) * cconv1, Convert.ToDouble(dr1.GetValue(3)) * cconv1, Convert.ToDouble(dr1.GetValue(4)) * cconv1, Convert.ToDouble(dr1.GetValue(5)) * cconv1, Convert.ToDateTime(dr1.GetValue(6)), Convert.ToDateTime(dr1.GetValue(7)), dr1.GetValue(8).ToString, Convert.ToInt32(dr1.GetValue(9)))
+                str2 = "Insert into securities1(sec1,buy1,bcom1,sale1,scom1,buydate1,saledate1,comments,qty) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)"
+                insertvalues(str2, dr1.GetValue(1).ToString, Convert.ToDouble(dr1.GetValue(2)) * cconv1, Convert.ToDouble(dr1.GetValue(3)) * cconv1, Convert.ToDouble(dr1.GetValue(4)) * cconv1, Convert.ToDouble(dr1.GetValue(5)) * cconv1, Convert.ToDateTime(dr1.GetValue(6)), Convert.ToDateTime(dr1.GetValue(7)), dr1.GetValue(8).ToString, Convert.ToInt32(dr1.GetValue(9)))
             End While
             dr1.Close()
             str1 = "UPDATE securities1 SET buy1 = NULL WHERE (buy1=0)"
@@ -443,8 +472,10 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
+            Dim str2 As String
             While dr1.Read
-                insertvalues("insert into friendsall1 (name,email) values(@p0,@p1)", Convert.ToString(dr1.GetValue(0)), dr1.GetValue(1).ToString)
+                str2 = "insert into friendsall1 (name,email) values(@p0,@p1)"
+                insertvalues(str2, Convert.ToString(dr1.GetValue(0)), dr1.GetValue(1).ToString)
             End While
             dr1.Close()
         End Using
@@ -453,6 +484,7 @@ Public Class mprofilesall1
     Sub loadfriendstr1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str2 As String
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "UPDATE friendstr1 SET payee = '' WHERE (payee Is NULL)"
@@ -464,7 +496,8 @@ Public Class mprofilesall1
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
             While dr1.Read
-                insertvalues("Insert into friendstr1(payee,date,amount,credit1,description) values(@p0,@p1,@p2,@p3,@p4)", dr1.GetString(0), Convert.ToDateTime(dr1.GetValue(1)), Convert.ToDouble(dr1.GetValue(2)) * cconv1, Convert.ToDouble(dr1.GetValue(3)) * cconv1, dr1.GetValue(4).ToString)
+                str2 = "Insert into friendstr1(payee,date,amount,credit1,description) values(@p0,@p1,@p2,@p3,@p4)"
+                insertvalues(str2, dr1.GetString(0), Convert.ToDateTime(dr1.GetValue(1)), Convert.ToDouble(dr1.GetValue(2)) * cconv1, Convert.ToDouble(dr1.GetValue(3)) * cconv1, dr1.GetValue(4).ToString)
             End While
             dr1.Close()
         End Using
