@@ -62,8 +62,10 @@ Public Class mprofilesall1
     Sub loadtr1(ByVal login1 As String)
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
+            str1 = "Delete from tr1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con
 
@@ -106,8 +108,10 @@ Public Class mprofilesall1
     Sub loadtr11(ByVal login1 As String)
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
+            str1 = "Delete from tr11"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con
 
@@ -146,8 +150,10 @@ Public Class mprofilesall1
     Sub loadcategory1(ByVal login1 As String)
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
+            str1 = "Delete from category1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con
             cmd1.CommandText = "UPDATE category1 SET budget = 0 WHERE (budget Is NULL)"
@@ -168,8 +174,10 @@ Public Class mprofilesall1
     Sub loadrules1(ByVal login1 As String)
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
+            str1 = "Delete from rules1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con
             cmd1.CommandText = "select payee,category from rules1 where profile=@profile"
@@ -189,8 +197,10 @@ Public Class mprofilesall1
     Sub loadessentials1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
+            str1 = "Delete from essentials1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con
             cmd1.CommandText = "select payee,category from essentials1 where profile=@profile"
@@ -210,8 +220,10 @@ Public Class mprofilesall1
     Sub loadtax1(ByVal login1 As String)
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
+            str1 = "Delete from tax"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con
             cmd1.CommandText = "UPDATE tax SET short1 = '' WHERE (short1 Is NULL)"
@@ -232,8 +244,10 @@ Public Class mprofilesall1
     Sub loadtaxr1(ByVal login1 As String)
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
+            str1 = "Delete from tax1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con
             cmd1.CommandText = "select payee,tax from tax1 where profile=@profile"
@@ -255,8 +269,10 @@ Public Class mprofilesall1
     Sub loadbalances1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
+            str1 = "Delete from tbalances1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con
             cmd1.CommandText = "select acctid,balance,date1,type1,name1 from tbalances1 where profile=@profile"
@@ -276,8 +292,10 @@ Public Class mprofilesall1
     Sub loadfam1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
             con.ConnectionString = My.Settings.Test12ConnectionString
             con.Open()
+            str1 = "Delete from tblfam1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con
             cmd1.CommandText = "select name,relationship,bdate1 from tblfam1 where profiles1=@profile"
@@ -320,6 +338,8 @@ Public Class mprofilesall1
     Sub loadassets1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
+            str1 = "Delete from tblassets1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "UPDATE tblassets1 SET description = '' WHERE (budget Is NULL)"
@@ -339,6 +359,8 @@ Public Class mprofilesall1
     Sub loadassetstr1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
+            str1 = "Delete from tblassetstr1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "UPDATE tblassets1 SET description = '' WHERE (budget Is NULL)"
@@ -362,6 +384,8 @@ Public Class mprofilesall1
     Sub loadbillso1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
+            str1 = "Delete from billesotf1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select payee,blldate,amount from billsotf1 where profiles1=@profile"
@@ -380,6 +404,8 @@ Public Class mprofilesall1
     Sub loadbillsr1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
+            str1 = "Delete from billsr1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select payee,day from billsr1 where profiles1=@profile"
@@ -398,6 +424,8 @@ Public Class mprofilesall1
     Sub loadprules1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
+            str1 = "Delete from tblprules1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select payee,renameto from tblprules1 where profile1=@profile"
@@ -464,6 +492,8 @@ Public Class mprofilesall1
     Sub loadfriends1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
+            Dim str1 As String
+            str1 = "Delete from friendsall1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "UPDATE friendsall1 SET name = '' WHERE (name Is NULL)"
@@ -484,7 +514,8 @@ Public Class mprofilesall1
     Sub loadfriendstr1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
-            Dim str2 As String
+            Dim str1, str2 As String
+            str1 = "Delete from friendstr1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "UPDATE friendstr1 SET payee = '' WHERE (payee Is NULL)"
