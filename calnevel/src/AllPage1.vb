@@ -405,8 +405,7 @@ Public Class AllPage1
 
 
         Dim strIndex As Integer = 0 'Loops through the input string
-        Dim strName As String = "" 'Will contain the one full row of data from HTML table
-        Dim intRowValue As Integer = 0
+        Dim row1 As String = "" 'Will contain the one full row of data from HTML table
         Dim startTR As Integer = 0
         ' Rows are found by case-sensitive "<TR"/"<TD" search on innerHTML. Rows are joined by "~"
         ' and cells by "^". On any exception the rows parsed so far are returned.
@@ -419,17 +418,16 @@ Public Class AllPage1
                 startTR = strIndex
 
                 strIndex = l_text1.IndexOf("</TR>", strIndex + 1) + 5
-                strName = l_text1.Substring(startTR, strIndex - startTR)
+                row1 = l_text1.Substring(startTR, strIndex - startTR)
 
                 'We have one row from HTML table where we need to parse column data from
 
-                If strName.IndexOf("<TD", strName.IndexOf("<TD") + 1) > 0 Then
-                    l_html += getvalue1(strName) + "~"
+                If row1.IndexOf("<TD", row1.IndexOf("<TD") + 1) > 0 Then
+                    l_html += getvalue1(row1) + "~"
                 End If
                 startTR = strIndex
 
                 strIndex += 1
-                intRowValue += 1
 
                 If strIndex = -1 Or strIndex = 0 Then Exit While
 
@@ -487,7 +485,6 @@ Public Class AllPage1
         Dim strIndex As Integer = 0
         Dim cells1 As String = ""
 
-        Dim intRowValue As Integer = 0
         Dim startTR As Integer = 0
 
         strIndex = str1.LastIndexOf("<TR") 'Get the index of the last <TR in str1
@@ -505,7 +502,6 @@ Public Class AllPage1
         startTR = strIndex
 
 
-        intRowValue += 1
 
         Return cells1
     End Function
@@ -515,10 +511,8 @@ Public Class AllPage1
         While (isworking())
             Application.DoEvents()
         End While
-        Dim l_element As HtmlElement
 
         For index As Integer = 0 To Webbrowser1.Document.Links.Count - 1
-            l_element = Webbrowser1.Document.Links(index)
 
             If (Webbrowser1.Document.Links(index).InnerHtml.Contains(innerhtml1)) Then
                 Webbrowser1.Document.Links(index).InvokeMember("click")
@@ -530,7 +524,6 @@ Public Class AllPage1
         While (isworking())
             Application.DoEvents()
         End While
-        Dim l_text1 = ""
 
         Dim l_element As HtmlElement
 
@@ -565,7 +558,6 @@ Public Class AllPage1
         While (isworking())
             Application.DoEvents()
         End While
-        Dim l_text1 = ""
 
         Dim l_element As HtmlElement
 
@@ -642,11 +634,9 @@ Public Class AllPage1
             Application.DoEvents()
         End While
 
-        Dim l_element As HtmlElement
 
         For index As Integer = 0 To Webbrowser1.Document.Links.Count - 1
 
-            l_element = Webbrowser1.Document.Links(index)
 
             If (Webbrowser1.Document.Links(index).InnerHtml.Contains(acctid)) Then
                 For pindex As Integer = index To index + limit1
