@@ -277,7 +277,6 @@ Public Class AllPageFunctions
         str = Webbrowser1.Document.GetElementsByTagName("Table").Item(index1).InnerHtml
         indexofTR = 0
         Dim substring1 As String = ""
-        Dim count As Integer = 0
         Dim previndex As Integer = 0
         ' Each segment runs from one "<TR" up to the next, or to the end for the last row, so it
         ' holds one row. Rows are appended as cell text joined by "^", each row followed by "~".
@@ -293,7 +292,6 @@ Public Class AllPageFunctions
                 End If
                 previndex = indexofTR
                 indexofTR = indexofTR + 1
-                count = count + 1
                 If indexofTR = -1 Or indexofTR = 0 Then
                     Exit Do
                 End If
@@ -337,10 +335,8 @@ Public Class AllPageFunctions
             Application.DoEvents()
             GoTo goto1
         End If
-        Dim el1 As HtmlElement
         ' Clicks every link whose inner HTML contains the text, not just the first.
         For a1 As Integer = 0 To Webbrowser1.Document.Links.Count - 1
-            el1 = Webbrowser1.Document.Links(a1)
             If Webbrowser1.Document.Links(a1).InnerHtml.Contains(innerhtml1) Then
                 Webbrowser1.Document.Links(a1).InvokeMember("click")
             End If
