@@ -28,9 +28,8 @@ Public Class ball1
     End Sub
 
     Public Sub checkbanks()
-        Dim c, r As Integer
-        r = 0
-        For c = r To DataGridView1.Rows.Count - 2
+        Dim c As Integer
+        For c = 0 To DataGridView1.Rows.Count - 2
             ' An unbound or DBNull value gives "" from ToString, so an empty type or bank becomes
             ' "Other". This happens before check1 and the required-field scan.
             If DataGridView1.Rows(c).Cells(2).Value.ToString = "" Then
@@ -51,11 +50,10 @@ Public Class ball1
         message = ""
         'check all fields are not empty
         Try
-            Dim j, i As Integer
-            i = 0
+            Dim j As Integer
             ' This loop goes up to Count - 1 and so reaches the placeholder row. Any exception
             ' here is discarded by the Catch, and the required-field check below still runs.
-            For j = i To DataGridView1.Rows.Count - 1
+            For j = 0 To DataGridView1.Rows.Count - 1
                 If DataGridView1.Rows(j).Cells(3).Value.ToString = "" Then DataGridView1.Rows(j).Cells(3).Value = "0"
                 If DataGridView1.Rows(j).Cells(4).Value.ToString = "" Then DataGridView1.Rows(j).Cells(4).Value = DateTime.Now.Date
                 ' UserID and password default to "na", so accounts not using automatic import pass
@@ -169,8 +167,8 @@ Public Class ball1
             ' The save, loadaccounts and refill run in this order, and Import is enabled only if
             ' all three succeed. Any failure shows the database message instead.
             Tbalances1TableAdapter.Update(Me.DataSet1.tbalances1)
-            Dim b As New classacc1
-            b.loadaccounts()
+            Dim acc1 As New classacc1
+            acc1.loadaccounts()
             Tbalances1TableAdapter.Fill(Me.DataSet1.tbalances1)
             Button3.Enabled = True
         Catch ex As Exception
@@ -325,10 +323,10 @@ Public Class ball1
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Dim cht1 As New contexthelp1
-        Dim hall1 As New helpall1
-        cht1.RichTextBox1.Text = hall1.editaccounts()
-        cht1.ShowDialog()
+        Dim helpform1 As New contexthelp1
+        Dim helptexts1 As New helpall1
+        helpform1.RichTextBox1.Text = helptexts1.editaccounts()
+        helpform1.ShowDialog()
     End Sub
 
     Private Sub DataGridView1_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
@@ -459,9 +457,9 @@ Public Class ball1
     End Sub
 
     Private Sub cell_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        Dim ia2 As Int16
-        ia2 = Asc(e.KeyChar)
-        If ia2 = 0 Then
+        Dim code1 As Int16
+        code1 = Asc(e.KeyChar)
+        If code1 = 0 Then
             e.Handled = True
         End If
     End Sub
