@@ -6,14 +6,14 @@ Public Class billsr1
 
     End Sub
     Sub deletecol1(ByVal id As Integer)
-        Using c1 As SqlCeConnection = New SqlCeConnection()
-            c1.ConnectionString = My.Settings.Test11ConnectionString
-            c1.Open()
-            Dim c2 As New SqlCeCommand
-            c2.Connection = c1
-            c2.CommandText = "delete from billsr1 where id=" & id
-            c2.ExecuteNonQuery()
-            c1.Close()
+        Using con1 As SqlCeConnection = New SqlCeConnection()
+            con1.ConnectionString = My.Settings.Test11ConnectionString
+            con1.Open()
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = con1
+            cmd1.CommandText = "delete from billsr1 where id=" & id
+            cmd1.ExecuteNonQuery()
+            con1.Close()
         End Using
     End Sub
 
