@@ -77,104 +77,103 @@ Public Class boa1
 
     End Sub
     Sub updatebalance1(ByVal balance1 As String)
-        Using c1 As SqlCeConnection = New SqlCeConnection()
-            c1.ConnectionString = My.Settings.Test11ConnectionString
-            c1.Open()
-            Dim c2 As New SqlCeCommand
-            c2.Connection = c1
+        Using con1 As SqlCeConnection = New SqlCeConnection()
+            con1.ConnectionString = My.Settings.Test11ConnectionString
+            con1.Open()
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = con1
             If Me.accountType.Contains("Credit") Then
                 ' Credit account balances are stored negated, e.g. "500.00" becomes -500.
                 balance1 = balance1 * -1
             End If
             ' Only updates an existing row named by accounts; none is created.
-            c2.CommandText = "Update tbalances1 set balance='" & Convert.ToDouble(balance1) & "',date1='" & DateTime.Now() & "' where name1=@name1"
-            c2.Parameters.AddWithValue("@name1", If(accounts, ""))
+            cmd1.CommandText = "Update tbalances1 set balance='" & Convert.ToDouble(balance1) & "',date1='" & DateTime.Now() & "' where name1=@name1"
+            cmd1.Parameters.AddWithValue("@name1", If(accounts, ""))
             Try
-                c2.ExecuteNonQuery()
+                cmd1.ExecuteNonQuery()
             Catch ex As Exception
 
             End Try
-            c1.Close()
+            con1.Close()
         End Using
     End Sub
     Sub insert1(ByVal str1 As String)
-        Using c1 As SqlCeConnection = New SqlCeConnection()
-            c1.ConnectionString = My.Settings.Test11ConnectionString
-            c1.Open()
-            Dim c2 As New SqlCeCommand
-            c2.Connection = c1
-            Dim strarr() As String = str1.Split(CChar("~"))
+        Using con1 As SqlCeConnection = New SqlCeConnection()
+            con1.ConnectionString = My.Settings.Test11ConnectionString
+            con1.Open()
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = con1
+            Dim rows1() As String = str1.Split(CChar("~"))
             ' Segment 0 is skipped because rows follow each "~", and so is the empty piece after the
             ' last "~". Fields split on "^": 0 holds the date after "</A>", 1 the payee link, 3 the
             ' amount (thousands separators removed).
-            For i As Integer = 1 To strarr.Length - 2
-                Dim strarr1() As String = strarr(i).Split("^")
-                Dim date1 As String = strarr1(0).Substring(strarr1(0).IndexOf("</A>") + 4)
-                Dim payee1 As String = strarr1(1)
+            For i As Integer = 1 To rows1.Length - 2
+                Dim fields1() As String = rows1(i).Split("^")
+                Dim date1 As String = fields1(0).Substring(fields1(0).IndexOf("</A>") + 4)
+                Dim payee1 As String = fields1(1)
                 Try
 
 
-                    payee1 = strarr1(1).Substring(strarr1(1).IndexOf(">") + 1, strarr1(1).IndexOf("</A>") - (strarr1(1).IndexOf(">") + 1)).Replace("&nbsp;", "").Replace("<BR>", "").Replace("'", "")
+                    payee1 = fields1(1).Substring(fields1(1).IndexOf(">") + 1, fields1(1).IndexOf("</A>") - (fields1(1).IndexOf(">") + 1)).Replace("&nbsp;", "").Replace("<BR>", "").Replace("'", "")
                 Catch ex As Exception
 
                 End Try
-                Dim cat1 As String = ""
-                Dim amount As String = strarr1(3).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "").Replace("$", "").Replace(",", "")
+                Dim amount As String = fields1(3).Replace("&nbsp;", "").Replace("<BR>", "").Replace("INR", "").Replace("$", "").Replace(",", "")
                 Dim id2 As Integer = Me.getidcnt1() + 1
                 ' Positive amounts go to amount with credit1 '0'; zero or negative go to credit1
                 ' with the sign flipped, e.g. "-20.00" stores 20.
                 If amount > 0 Then
                     'credit
                     'insert transaction into temp table
-                    c2.CommandText = ""
-                    c2.CommandText = "Delete from tr1 where accounts1=@accounts and payee=@payee and date=@date1 and amount=@amount and credit1='0'"
+                    cmd1.CommandText = ""
+                    cmd1.CommandText = "Delete from tr1 where accounts1=@accounts and payee=@payee and date=@date1 and amount=@amount and credit1='0'"
                     Try
 
                     Catch ex As Exception
 
 
                     End Try
-                    c2.CommandText = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@payee,@date1,@amount,'0',@accounts,'" & id1.ToString() & "')"
+                    cmd1.CommandText = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@payee,@date1,@amount,'0',@accounts,'" & id1.ToString() & "')"
                 Else
                     amount = amount * -1
-                    c2.CommandText = "Delete from tr1 where accounts1=@accounts and payee=@payee and date=@date1 and amount='0' and credit1=@amount"
+                    cmd1.CommandText = "Delete from tr1 where accounts1=@accounts and payee=@payee and date=@date1 and amount='0' and credit1=@amount"
                     Try
 
                     Catch ex As Exception
 
                     End Try
 
-                    c2.CommandText = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@payee,@date1,'0',@amount,@accounts,'" & id1.ToString() & "')"
+                    cmd1.CommandText = "insert into temptr12 (payee,date1,amount,credit1,accounts,fitid) values(@payee,@date1,'0',@amount,@accounts,'" & id1.ToString() & "')"
                 End If
                 ' The command is reused for every row, so earlier parameters must go.
-                c2.Parameters.Clear()
-                c2.Parameters.AddWithValue("@payee", payee1)
-                c2.Parameters.AddWithValue("@accounts", If(accounts, ""))
+                cmd1.Parameters.Clear()
+                cmd1.Parameters.AddWithValue("@payee", payee1)
+                cmd1.Parameters.AddWithValue("@accounts", If(accounts, ""))
                 ' An unparsable date throws out of insert1; rows already inserted stay.
-                c2.Parameters.AddWithValue("@date1", Convert.ToDateTime(date1))
-                c2.Parameters.AddWithValue("@amount", If(amount, ""))
-                c2.ExecuteNonQuery()
+                cmd1.Parameters.AddWithValue("@date1", Convert.ToDateTime(date1))
+                cmd1.Parameters.AddWithValue("@amount", If(amount, ""))
+                cmd1.ExecuteNonQuery()
                 Me.id1 += 1
             Next
 
-            c1.Close()
+            con1.Close()
         End Using
     End Sub
     ''' <summary>
     ''' Returns 0 when tr1 is empty, since the NULL max fails conversion.
     ''' </summary>
     Function getidcnt1() As Integer
-        Dim c2 As SqlCeCommand
-        Dim c1 As SqlCeConnection = New SqlCeConnection()
-        c1.ConnectionString = My.Settings.Test11ConnectionString
-        c1.Open()
+        Dim cmd1 As SqlCeCommand
+        Dim con1 As SqlCeConnection = New SqlCeConnection()
+        con1.ConnectionString = My.Settings.Test11ConnectionString
+        con1.Open()
 
-        c2 = New SqlCeCommand
-        c2.Connection = c1
+        cmd1 = New SqlCeCommand
+        cmd1.Connection = con1
         Dim idcnt As Integer = 0
-        c2.CommandText = "Select max(id) from tr1"
+        cmd1.CommandText = "Select max(id) from tr1"
 
-        Dim myreader1 As SqlCeDataReader = c2.ExecuteReader()
+        Dim myreader1 As SqlCeDataReader = cmd1.ExecuteReader()
         While myreader1.Read()
             Try
                 idcnt = Convert.ToInt32(myreader1.GetValue(0))
@@ -183,7 +182,7 @@ Public Class boa1
             End Try
         End While
         myreader1.Close()
-        c1.Close()
+        con1.Close()
         Return idcnt
 
     End Function
