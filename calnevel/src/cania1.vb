@@ -18,19 +18,19 @@ Public Class cania1
             MsgBox("Please choose dates at least one month apart.", MsgBoxStyle.Information, "Information")
             Exit Sub
         End If
-        Dim w As New wcia1
-        w.srate1 = CDbl(TextBox5.Text) / 100
+        Dim afford1 As New wcia1
+        afford1.srate1 = CDbl(TextBox5.Text) / 100
         If RadioButton1.Checked Then
             If CheckBox1.Checked Then
-                w.onetimef1(CDbl(TextBox1.Text), Label6, CDbl(TextBox4.Text), DateTimePicker1.Value.Date, DateTimePicker2.Value.Date)
+                afford1.onetimef1(CDbl(TextBox1.Text), Label6, CDbl(TextBox4.Text), DateTimePicker1.Value.Date, DateTimePicker2.Value.Date)
             Else
-                w.onetimef(CDbl(TextBox1.Text), Label6, CDbl(TextBox4.Text))
+                afford1.onetimef(CDbl(TextBox1.Text), Label6, CDbl(TextBox4.Text))
             End If
         Else
             If CheckBox1.Checked Then
-                w.recurringf1(CDbl(TextBox2.Text), CDbl(TextBox1.Text), CDbl(TextBox4.Text), CDbl(TextBox3.Text), Label6, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date)
+                afford1.recurringf1(CDbl(TextBox2.Text), CDbl(TextBox1.Text), CDbl(TextBox4.Text), CDbl(TextBox3.Text), Label6, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date)
             Else
-                w.recurringf(CDbl(TextBox2.Text), CDbl(TextBox1.Text), CDbl(TextBox4.Text), CDbl(TextBox3.Text), Label6)
+                afford1.recurringf(CDbl(TextBox2.Text), CDbl(TextBox1.Text), CDbl(TextBox4.Text), CDbl(TextBox3.Text), Label6)
             End If
         End If
     End Sub
@@ -40,8 +40,8 @@ Public Class cania1
     End Sub
 
     Private Sub cania1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim w As New wcia1
-        w.getbalance1(TextBox4)
+        Dim afford1 As New wcia1
+        afford1.getbalance1(TextBox4)
         DateTimePicker1.Value = Date.Now.Date.AddYears(-1)
         DateTimePicker2.Value = Date.Now.Date
     End Sub
