@@ -64,15 +64,15 @@ Public Class expense1
 
     End Sub
     Sub deletecol1(ByVal id As Integer)
-        Using cn As New SqlCeConnection
-            cn.ConnectionString = My.Settings.Test11ConnectionString
-            cn.Open()
+        Using con1 As New SqlCeConnection
+            con1.ConnectionString = My.Settings.Test11ConnectionString
+            con1.Open()
 
-            Dim cm As New SqlCeCommand
-            cm.Connection = cn
-            cm.CommandText = "Delete from tbletr1 where id=" & id
-            cm.ExecuteNonQuery()
-            cn.Close()
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = con1
+            cmd1.CommandText = "Delete from tbletr1 where id=" & id
+            cmd1.ExecuteNonQuery()
+            con1.Close()
         End Using
     End Sub
 
