@@ -31,8 +31,7 @@ Public Class financial1
     Public Function insert1() As Integer
         Dim last1 As Date = DateTimePicker1.Value.Date
         If CheckBox1.Checked = True Then last1 = DateTimePicker2.Value.Date
-        Dim rs As New reportsql1
-        Return rs.insertplan1(TextBox1.Text.Trim, ComboBox1.Text, "", Convert.ToDecimal(TextBox2.Text), Convert.ToDecimal(TextBox3.Text), "", DateTimePicker1.Value.Date, last1)
+        Return New reportsql1().insertplan1(TextBox1.Text.Trim, ComboBox1.Text, "", Convert.ToDecimal(TextBox2.Text), Convert.ToDecimal(TextBox3.Text), "", DateTimePicker1.Value.Date, last1)
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -61,9 +60,9 @@ Public Class financial1
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        Dim cht1 As New contexthelp1
-        Dim hall1 As New helpall1
-        cht1.RichTextBox1.Text = hall1.goalsall1()
-        cht1.ShowDialog()
+        Dim helpform1 As New contexthelp1
+        Dim helptexts1 As New helpall1
+        helpform1.RichTextBox1.Text = helptexts1.goalsall1()
+        helpform1.ShowDialog()
     End Sub
 End Class
