@@ -92,15 +92,15 @@ Public Class icici1
 
                 values1 = values(j).Split(New Char() {"^"c})
                 cell1 = values1(1).Replace("&nbsp;", "").Replace("<BR>", "")
-                Dim cntr1, cntr2, cntr3 As Integer
+                Dim pos1, start1 As Integer
                 ' The balance is the text between "INR" and the next "<". For example, "INR
                 ' 1,234.50<" yields " 1,234.50", which is then parsed with the current culture.
-                cntr1 = cell1.IndexOf("INR")
-                cntr2 = cntr1 + 3
-                cntr1 = cell1.IndexOf("<", cntr2 + 1)
+                pos1 = cell1.IndexOf("INR")
+                start1 = pos1 + 3
+                pos1 = cell1.IndexOf("<", start1 + 1)
 
                 cmd1.Parameters.Clear()
-                cmd1.Parameters.AddWithValue("@balance", CStr(System.Convert.ToDouble(cell1.Substring(cntr2, cntr1 - cntr2))))
+                cmd1.Parameters.AddWithValue("@balance", CStr(System.Convert.ToDouble(cell1.Substring(start1, pos1 - start1))))
                 cmd1.Parameters.AddWithValue("@date1", CStr(System.DateTime.Now))
                 cmd1.Parameters.AddWithValue("@name1", If(accounts, ""))
                 ' Every row updates the same row, matched by account name, so the last row parsed
