@@ -1,16 +1,16 @@
 Imports System.Data.SqlServerCe
 Public Class onetimebills1
     Sub deletecol1(ByVal id As Integer)
-        Using con2 As New SqlCeConnection
-            con2.ConnectionString = My.Settings.Test11ConnectionString
-            con2.Open()
-            Dim cmd4 As New SqlCeCommand
-            cmd4.Connection = con2
+        Using con1 As New SqlCeConnection
+            con1.ConnectionString = My.Settings.Test11ConnectionString
+            con1.Open()
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = con1
             ' Deletes straight from the database, bypassing DataSet1, so the grid must be reloaded
             ' afterwards.
-            cmd4.CommandText = "delete from billesotf1 where id=" & id
-            cmd4.ExecuteNonQuery()
-            con2.Close()
+            cmd1.CommandText = "delete from billesotf1 where id=" & id
+            cmd1.ExecuteNonQuery()
+            con1.Close()
         End Using
     End Sub
     Private Sub onetimebills1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
