@@ -22,7 +22,7 @@ Public Class potentials1
     ''' </summary>
     Public Sub load1(ByVal dt1 As Date, ByVal dt2 As Date)
         Dim rs As New reportsql1
-        Dim t As DataTable = rs.gettable1("SELECT payee, SUM(amount) AS expense1, COUNT(*) AS count1 FROM tr1 WHERE date >= @p0 AND date < @p1 AND (essentials1 = @p2 OR payee IN (SELECT payee FROM essentials1 WHERE category = @p2)) GROUP BY payee ORDER BY SUM(amount) DESC", dt1.Date, dt2.Date.AddDays(1), "Non Essential")
+        Dim payees1 As DataTable = rs.gettable1("SELECT payee, SUM(amount) AS expense1, COUNT(*) AS count1 FROM tr1 WHERE date >= @p0 AND date < @p1 AND (essentials1 = @p2 OR payee IN (SELECT payee FROM essentials1 WHERE category = @p2)) GROUP BY payee ORDER BY SUM(amount) DESC", dt1.Date, dt2.Date.AddDays(1), "Non Essential")
         Dim all1 As DataTable = rs.gettable1("SELECT SUM(amount) AS expense1 FROM tr1 WHERE date >= @p0 AND date < @p1", dt1.Date, dt2.Date.AddDays(1))
         texpense1 = rs.num1(all1.Rows(0)("expense1"))
         tnonessential1 = 0
@@ -30,7 +30,7 @@ Public Class potentials1
         g.Columns.Add("Vendor", GetType(String))
         g.Columns.Add("Non Essential Expense", GetType(Double))
         g.Columns.Add("Transactions", GetType(Integer))
-        For Each r As DataRow In t.Rows
+        For Each r As DataRow In payees1.Rows
             g.Rows.Add(r("payee").ToString, Math.Round(rs.num1(r("expense1")), 2), CInt(r("count1")))
             tnonessential1 = tnonessential1 + rs.num1(r("expense1"))
         Next
@@ -41,8 +41,7 @@ Public Class potentials1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim rs As New reportsql1
-        Dim msg1 As String = rs.checkperiod1(DateTimePicker1.Value, DateTimePicker2.Value)
+        Dim msg1 As String = New reportsql1().checkperiod1(DateTimePicker1.Value, DateTimePicker2.Value)
         If msg1 <> "" Then
             MsgBox(msg1, MsgBoxStyle.Information, "Information")
             Exit Sub
