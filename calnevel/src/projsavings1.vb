@@ -26,8 +26,8 @@ Public Class projsavings1
     Public Function net1(ByVal tbl1 As String, ByVal dt1 As Date, ByVal dt2 As Date) As Double
         If dt2.Date < dt1.Date Then Return 0
         Dim rs As New reportsql1
-        Dim t As DataTable = rs.gettable1("SELECT SUM(credit1) AS credit1, SUM(amount) AS expense1 FROM " & tbl1 & " WHERE date >= @p0 AND date < @p1", dt1.Date, dt2.Date.AddDays(1))
-        Return rs.num1(t.Rows(0)("credit1")) - rs.num1(t.Rows(0)("expense1"))
+        Dim totals1 As DataTable = rs.gettable1("SELECT SUM(credit1) AS credit1, SUM(amount) AS expense1 FROM " & tbl1 & " WHERE date >= @p0 AND date < @p1", dt1.Date, dt2.Date.AddDays(1))
+        Return rs.num1(totals1.Rows(0)("credit1")) - rs.num1(totals1.Rows(0)("expense1"))
     End Function
 
     ''' <summary>
@@ -62,8 +62,7 @@ Public Class projsavings1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim rs As New reportsql1
-        Dim msg1 As String = rs.checkperiod1(DateTimePicker1.Value, DateTimePicker2.Value)
+        Dim msg1 As String = New reportsql1().checkperiod1(DateTimePicker1.Value, DateTimePicker2.Value)
         If msg1 <> "" Then
             MsgBox(msg1, MsgBoxStyle.Information, "Information")
             Exit Sub
