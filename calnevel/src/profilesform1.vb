@@ -19,16 +19,16 @@ Public Class profilesform1
             Return "Please enter the username."
         End If
         Dim last1 As String = My.Settings.profile
-        Dim pa As New profilesall11
+        Dim prof1 As New profilesall11
         Try
-            If pa.checkprofile(name1, password1) = False Then
+            If prof1.checkprofile(name1, password1) = False Then
                 ' checkprofile stores the name even when the password is wrong.
                 My.Settings.profile = last1
                 Return "Invalid username or password."
             End If
-            loadall1(pa)
+            loadall1(prof1)
         Finally
-            pa.closecon1()
+            prof1.closecon1()
         End Try
         My.Settings.Save()
         Return ""
@@ -42,15 +42,15 @@ Public Class profilesform1
         If name1.Trim = "" Then
             Return "Please enter the username."
         End If
-        Dim pa As New profilesall11
+        Dim prof1 As New profilesall11
         Try
-            If pa.insertdata1(name1, password1) = False Then
+            If prof1.insertdata1(name1, password1) = False Then
                 Return "This profile already exists. Please choose another username."
             End If
-            pa.checkprofile(name1, password1)
-            loadall1(pa)
+            prof1.checkprofile(name1, password1)
+            loadall1(prof1)
         Finally
-            pa.closecon1()
+            prof1.closecon1()
         End Try
         Dim cd1 As New categorydefaults1
         cd1.adddefaultcategories()
@@ -58,14 +58,14 @@ Public Class profilesform1
         Return ""
     End Function
 
-    Private Sub loadall1(ByVal pa As profilesall11)
-        pa.loadtr1("")
-        pa.loadtr11("")
-        pa.loadcategory1("")
-        pa.loadrules1("")
-        pa.loadtax1("")
-        pa.loadtaxr1("")
-        pa.loadbalances1()
+    Private Sub loadall1(ByVal prof1 As profilesall11)
+        prof1.loadtr1("")
+        prof1.loadtr11("")
+        prof1.loadcategory1("")
+        prof1.loadrules1("")
+        prof1.loadtax1("")
+        prof1.loadtaxr1("")
+        prof1.loadbalances1()
     End Sub
 
     Private Sub done1(ByVal mess1 As String)
@@ -114,9 +114,9 @@ Public Class profilesform1
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Dim cht1 As New contexthelp1
-        Dim hall1 As New helpall1
-        cht1.RichTextBox1.Text = hall1.getprofile1()
-        cht1.ShowDialog()
+        Dim helpform1 As New contexthelp1
+        Dim helptexts1 As New helpall1
+        helpform1.RichTextBox1.Text = helptexts1.getprofile1()
+        helpform1.ShowDialog()
     End Sub
 End Class
