@@ -30,12 +30,10 @@ Public Class prules1
         ' Column 3 is the Delete button column, row -1 is the header and the new-row line has no id.
         ' No confirmation is asked.
         If e.ColumnIndex = 3 AndAlso e.RowIndex >= 0 AndAlso Me.DataGridView1.Rows(e.RowIndex).Cells(0).Value IsNot Nothing Then
-            Dim sql As String
             Dim db1 As New database1
             ' Cells(0) is the hidden id column. The delete goes straight to the database and
             ' bypasses the dataset.
-            sql = "Delete from tblprules1 where id=" & Convert.ToInt32(Me.DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString)
-            db1.insertdata1(sql)
+            db1.insertdata1("Delete from tblprules1 where id=" & Convert.ToInt32(Me.DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString))
             ' Refill so the deleted row leaves the grid. ClearBeforeFill also drops unsaved edits
             ' in other rows.
             Me.Tblprules1TableAdapter.Fill(Me.DataSet1.tblprules1)
