@@ -94,9 +94,8 @@ Public Class temptr1
         If e.ColumnIndex = 6 AndAlso e.RowIndex >= 0 Then
 
             If datetime1.ShowDialog() <> DialogResult.OK Then Exit Sub
-            Dim d As Date = datetime1.DateTimePicker1.Value
             ' A future date is reset to today and the row gets today's date instead.
-            If d.Date > Now.Date Then
+            If datetime1.DateTimePicker1.Value.Date > Now.Date Then
                 MsgBox("Only Past transactions can be entered into transaction register.", MsgBoxStyle.Information, "Information")
                 datetime1.DateTimePicker1.Value = Now.Date
 
