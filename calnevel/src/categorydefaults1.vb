@@ -24,12 +24,10 @@ Partial Public Class categorydefaults1
         Using connf As New SqlCeConnection()
             connf.ConnectionString = My.Settings.Test11ConnectionString
             connf.Open()
-            Dim total As Double
             ' One command is reused for every insert: each CommandText must be set before its
             ' ExecuteNonQuery, or the previous insert runs again.
             Dim commf As New SqlCeCommand()
             commf.Connection = connf
-            total = 1200.0
             commf.CommandText = ("insert into category1(category,budget) values('Dining Out','1200')")
             ' No transaction wraps these inserts, so if one throws, the rows already inserted
             ' stay, the remaining categories are skipped, and Using still closes the connection.
