@@ -1,5 +1,5 @@
 ''' <summary>
-''' The default categories. importrules1 only constructs it; setupf1 resets category1 through it.
+''' The default categories. setupf1 resets category1 through it.
 ''' </summary>
 Public Class defaultcategories1
 

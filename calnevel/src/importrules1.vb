@@ -1,15 +1,14 @@
 Public Class importrules1
     Sub updateall()
 
-        Dim dc1 As New defaultcategories1
         ' Contains-matches from trules1 run first, so the exact payee matches below overwrite
         ' them.
         updatetempall1()
         Dim con As New SqlServerCe.SqlCeConnection
         con.ConnectionString = My.Settings.Test11ConnectionString
         con.Open()
-        Dim cmdl As New SqlServerCe.SqlCeCommand
-        cmdl.Connection = con
+        Dim cmd As New SqlServerCe.SqlCeCommand
+        cmd.Connection = con
         ' The updates run on a second connection while the reader stays open on the first.
         Dim con1 As New SqlServerCe.SqlCeConnection
         con1.ConnectionString = My.Settings.Test11ConnectionString
@@ -21,51 +20,51 @@ Public Class importrules1
         cmdup.CommandText = "update tr1 set tax1=''"
         cmdup.CommandText = "update tr1 set essentials1=''"
 
-        cmdl.CommandText = "Select payee,category from rules1"
+        cmd.CommandText = "Select payee,category from rules1"
 
 
-        Dim ddr As SqlServerCe.SqlCeDataReader = cmdl.ExecuteReader
+        Dim dr1 As SqlServerCe.SqlCeDataReader = cmd.ExecuteReader
 
 
-        While ddr.Read = True
+        While dr1.Read = True
 
             ' This has no category='' condition, so an exact rules1 payee replaces any category
             ' set by updatetempall1.
             cmdup.CommandText = "update temptr12 set category=@category where payee=@payee"
             cmdup.Parameters.Clear()
-            cmdup.Parameters.AddWithValue("@category", ddr.GetString(1))
-            cmdup.Parameters.AddWithValue("@payee", ddr.GetString(0))
+            cmdup.Parameters.AddWithValue("@category", dr1.GetString(1))
+            cmdup.Parameters.AddWithValue("@payee", dr1.GetString(0))
 
             cmdup.ExecuteNonQuery()
 
         End While
-        ddr.Close()
-        cmdl.CommandText = "Select payee,tax from tax1"
+        dr1.Close()
+        cmd.CommandText = "Select payee,tax from tax1"
 
 
-        ddr = cmdl.ExecuteReader
+        dr1 = cmd.ExecuteReader
 
 
-        While ddr.Read = True
+        While dr1.Read = True
 
             cmdup.CommandText = "update temptr12 set tax1=@tax where payee=@payee"
             cmdup.Parameters.Clear()
             ' Payee and tax are trimmed here but not in the category loop, so a rule with padded
             ' spaces matches only here.
-            cmdup.Parameters.AddWithValue("@tax", Trim(ddr.GetString(1)))
-            cmdup.Parameters.AddWithValue("@payee", Trim(ddr.GetString(0)))
+            cmdup.Parameters.AddWithValue("@tax", Trim(dr1.GetString(1)))
+            cmdup.Parameters.AddWithValue("@payee", Trim(dr1.GetString(0)))
 
 
 
             cmdup.ExecuteNonQuery()
 
         End While
-        ddr.Close()
+        dr1.Close()
 
         ' This runs after both loops, so only rows no rule matched become Misc.
-        cmdl.CommandText = "update temptr12 set category='Misc' where category=''"
+        cmd.CommandText = "update temptr12 set category='Misc' where category=''"
 
-        cmdl.ExecuteNonQuery()
+        cmd.ExecuteNonQuery()
 
         con.Close()
         con1.Close()
@@ -78,27 +77,27 @@ Public Class importrules1
         con1.ConnectionString = My.Settings.Test11ConnectionString
         con.Open()
         con1.Open()
-        Dim cmdl As New SqlServerCe.SqlCeCommand
-        cmdl.Connection = con
+        Dim cmd As New SqlServerCe.SqlCeCommand
+        cmd.Connection = con
         Dim cmd1 As New SqlServerCe.SqlCeCommand
         cmd1.Connection = con1
         Dim cmd2 As New SqlServerCe.SqlCeCommand
         cmd2.Connection = con1
 
-        cmdl.CommandText = "Select payee,date1,amount,credit1,accounts,category,tax1,fitid from temptr12"
+        cmd.CommandText = "Select payee,date1,amount,credit1,accounts,category,tax1,fitid from temptr12"
 
 
-        Dim ddr As SqlServerCe.SqlCeDataReader = cmdl.ExecuteReader
-        While ddr.Read = True
+        Dim dr1 As SqlServerCe.SqlCeDataReader = cmd.ExecuteReader
+        While dr1.Read = True
 
             ' This deletes an existing tr1 entry with the same payee, date, amount and credit1, so
             ' the insert below replaces it rather than duplicating it.
             cmd2.CommandText = "Delete from tr1 where payee=@payee and date=@date and amount=@amount and credit1=@credit1"
             cmd2.Parameters.Clear()
-            cmd2.Parameters.AddWithValue("@payee", ddr.GetString(0))
-            cmd2.Parameters.AddWithValue("@date", Convert.ToDateTime(ddr.GetValue(1)))
-            cmd2.Parameters.AddWithValue("@amount", Convert.ToDouble(ddr.GetValue(2)))
-            cmd2.Parameters.AddWithValue("@credit1", Convert.ToDouble(ddr.GetValue(3)))
+            cmd2.Parameters.AddWithValue("@payee", dr1.GetString(0))
+            cmd2.Parameters.AddWithValue("@date", Convert.ToDateTime(dr1.GetValue(1)))
+            cmd2.Parameters.AddWithValue("@amount", Convert.ToDouble(dr1.GetValue(2)))
+            cmd2.Parameters.AddWithValue("@credit1", Convert.ToDouble(dr1.GetValue(3)))
 
             Try
 
@@ -107,14 +106,14 @@ Public Class importrules1
                 ' tax1 into an empty string.
                 cmd1.CommandText = "Insert into tr1 (payee,date,amount,credit1,accounts1,category,description,fitid) values(@payee,@date,@amount,@credit1,@accounts,@category,@description,@fitid)"
                 cmd1.Parameters.Clear()
-                cmd1.Parameters.AddWithValue("@payee", ddr.GetString(0))
-                cmd1.Parameters.AddWithValue("@date", Convert.ToDateTime(ddr.GetValue(1)))
-                cmd1.Parameters.AddWithValue("@amount", Convert.ToDouble(ddr.GetValue(2)))
-                cmd1.Parameters.AddWithValue("@credit1", Convert.ToDouble(ddr.GetValue(3)))
-                cmd1.Parameters.AddWithValue("@accounts", ddr.GetString(4))
-                cmd1.Parameters.AddWithValue("@category", ddr.GetString(5))
-                cmd1.Parameters.AddWithValue("@description", Convert.ToString(ddr.GetValue(6)))
-                cmd1.Parameters.AddWithValue("@fitid", ddr.GetString(7))
+                cmd1.Parameters.AddWithValue("@payee", dr1.GetString(0))
+                cmd1.Parameters.AddWithValue("@date", Convert.ToDateTime(dr1.GetValue(1)))
+                cmd1.Parameters.AddWithValue("@amount", Convert.ToDouble(dr1.GetValue(2)))
+                cmd1.Parameters.AddWithValue("@credit1", Convert.ToDouble(dr1.GetValue(3)))
+                cmd1.Parameters.AddWithValue("@accounts", dr1.GetString(4))
+                cmd1.Parameters.AddWithValue("@category", dr1.GetString(5))
+                cmd1.Parameters.AddWithValue("@description", Convert.ToString(dr1.GetValue(6)))
+                cmd1.Parameters.AddWithValue("@fitid", dr1.GetString(7))
 
                 ' The delete runs only after the row's values are read, so a row that cannot be read
                 ' leaves the existing entry in place.
@@ -124,7 +123,7 @@ Public Class importrules1
                 MsgBox(cmd1.CommandText & vbCrLf & ex.Message)
             End Try
         End While
-        ddr.Close()
+        dr1.Close()
         con.Close()
         con1.Close()
     End Sub
@@ -134,8 +133,8 @@ Public Class importrules1
         Dim con As New SqlServerCe.SqlCeConnection
         con.ConnectionString = My.Settings.Test11ConnectionString
         con.Open()
-        Dim cmdl As New SqlServerCe.SqlCeCommand
-        cmdl.Connection = con
+        Dim cmd As New SqlServerCe.SqlCeCommand
+        cmd.Connection = con
         Dim con1 As New SqlServerCe.SqlCeConnection
         con1.ConnectionString = My.Settings.Test11ConnectionString
         con1.Open()
@@ -152,20 +151,20 @@ Public Class importrules1
         cmdup.CommandText = "update temptr12 set description=''"
         cmdup.CommandText = "update tr1 set essentials1=''"
 
-        cmdl.CommandText = "Select payee,category from trules1"
+        cmd.CommandText = "Select payee,category from trules1"
         ' Rules apply in id order, and each only fills a category that is still empty, so the
         ' lowest-id match wins. For example, "AMAZON" (id 1) beats "AMAZON PRIME" (id 2) for the
         ' payee "AMAZON PRIME 42".
-        cmdl.CommandText = "Select payee,category from trules1 order by id"
+        cmd.CommandText = "Select payee,category from trules1 order by id"
 
-        Dim ddr As SqlServerCe.SqlCeDataReader = cmdl.ExecuteReader
+        Dim dr1 As SqlServerCe.SqlCeDataReader = cmd.ExecuteReader
 
-        While ddr.Read = True
+        While dr1.Read = True
 
             cmdup.CommandText = "update temptr12 set category=@category where payee like '%' + @payee + '%' and category = ''"
             cmdup.Parameters.Clear()
-            cmdup.Parameters.AddWithValue("@category", ddr.GetString(1))
-            cmdup.Parameters.AddWithValue("@payee", ddr.GetString(0))
+            cmdup.Parameters.AddWithValue("@category", dr1.GetString(1))
+            cmdup.Parameters.AddWithValue("@payee", dr1.GetString(0))
 
             Try
 
@@ -175,7 +174,7 @@ Public Class importrules1
             End Try
 
         End While
-        ddr.Close()
+        dr1.Close()
         con.Close()
         con1.Close()
 
