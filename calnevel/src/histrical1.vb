@@ -1,16 +1,6 @@
 Imports System.Data.SqlServerCe
 Public Class histrical1
     Public Sub load1()
-        Dim str11, accountview1, month1, str1, week1 As String
-        Dim date1 As Date
-        date1 = System.DateTime.Now
-        Dim date2, date3, date4, date5, date6, date7 As Date
-        date2 = date1.AddDays(30)
-        date3 = date1.AddDays(-date1.Day)
-        date4 = date3.AddDays(-date3.Day)
-        date5 = date4.AddDays(-date4.Day)
-        date6 = date5.AddDays(-date5.Day)
-        date7 = date6.AddDays(-date6.Day)
 
     End Sub
 
