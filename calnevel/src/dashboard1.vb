@@ -14,15 +14,15 @@ Public Class dashboard1
     Public Sub loadbalances1(ByVal label5 As Label, ByVal label7 As Label, ByVal label9 As Label)
         ' Labels start at 0, so a query that returns no row still leaves a value.
         label5.Text = 0 : label7.Text = 0 : label9.Text = 0
-        Dim co As New SqlCeConnection
-        co.ConnectionString = My.Settings.Test11ConnectionString
-        co.Open()
-        Dim com As New SqlCeCommand, dr1 As SqlCeDataReader
-        com.Connection = co
+        Dim con1 As New SqlCeConnection
+        con1.ConnectionString = My.Settings.Test11ConnectionString
+        con1.Open()
+        Dim cmd1 As New SqlCeCommand, dr1 As SqlCeDataReader
+        cmd1.Connection = con1
         ' Zero balances match neither this query nor the next one, but they are counted in the
         ' overall total.
-        com.CommandText = "Select round(sum(balance),2) as balance1 from tbalances1 where balance < 0"
-        dr1 = com.ExecuteReader
+        cmd1.CommandText = "Select round(sum(balance),2) as balance1 from tbalances1 where balance < 0"
+        dr1 = cmd1.ExecuteReader
         ' The aggregate returns one row. If several were read, the last one would win.
         While dr1.Read
             Try
@@ -33,8 +33,8 @@ Public Class dashboard1
         End While
         ' The reader is closed before the same command runs a new query.
         dr1.Close()
-        com.CommandText = "Select round(sum(balance),2) as balance1 from tbalances1 where balance > 0"
-        dr1 = com.ExecuteReader
+        cmd1.CommandText = "Select round(sum(balance),2) as balance1 from tbalances1 where balance > 0"
+        dr1 = cmd1.ExecuteReader
         While dr1.Read
             Try
                 If Not dr1.IsDBNull(0) Then label5.Text = dr1.GetValue(0).ToString
@@ -43,8 +43,8 @@ Public Class dashboard1
             End Try
         End While
         dr1.Close()
-        com.CommandText = "Select round(sum(balance),2) as balanceall1 from tbalances1"
-        dr1 = com.ExecuteReader
+        cmd1.CommandText = "Select round(sum(balance),2) as balanceall1 from tbalances1"
+        dr1 = cmd1.ExecuteReader
         While dr1.Read
             Try
                 If Not dr1.IsDBNull(0) Then label9.Text = dr1.GetValue(0).ToString
@@ -53,7 +53,7 @@ Public Class dashboard1
             End Try
         End While
         dr1.Close()
-        co.Close()
+        con1.Close()
     End Sub
     Public Sub drawec1(ByVal PictureBox1 As PictureBox)
         Dim g1 As Graphics
@@ -230,17 +230,17 @@ Public Class dashboard1
     ''' adjacent ranges is counted in both.
     ''' </summary>
     Public Sub calc1(ByVal dt1 As DateTime, ByVal dt2 As DateTime)
-        Dim co As New SqlCeConnection, com As SqlCeCommand, dr As SqlCeDataReader
+        Dim con1 As New SqlCeConnection, cmd1 As SqlCeCommand, dr As SqlCeDataReader
         texpense1 = 0.1 : tcredit1 = 0.1
-        co.ConnectionString = My.Settings.Test11ConnectionString
-        co.Open()
-        com = New SqlCeCommand
-        com.Connection = co
-        com.CommandText = "Select round(sum(credit1),2) as credit FROM TR1 WHERE DATE BETWEEN @dt1 and @dt2"
+        con1.ConnectionString = My.Settings.Test11ConnectionString
+        con1.Open()
+        cmd1 = New SqlCeCommand
+        cmd1.Connection = con1
+        cmd1.CommandText = "Select round(sum(credit1),2) as credit FROM TR1 WHERE DATE BETWEEN @dt1 and @dt2"
         ' These parameters stay on the command and are reused by the second query.
-        com.Parameters.AddWithValue("@dt1", dt1)
-        com.Parameters.AddWithValue("@dt2", dt2)
-        dr = com.ExecuteReader
+        cmd1.Parameters.AddWithValue("@dt1", dt1)
+        cmd1.Parameters.AddWithValue("@dt2", dt2)
+        dr = cmd1.ExecuteReader
         While dr.Read
             Try
                 tcredit1 = Convert.ToDouble(dr.GetValue(0).ToString)
@@ -250,8 +250,8 @@ Public Class dashboard1
         End While
         dr.Close()
         ' The amount column is the expense total.
-        com.CommandText = "Select round(sum(amount),2) as amount FROM TR1 WHERE DATE BETWEEN @dt1 and @dt2"
-        dr = com.ExecuteReader
+        cmd1.CommandText = "Select round(sum(amount),2) as amount FROM TR1 WHERE DATE BETWEEN @dt1 and @dt2"
+        dr = cmd1.ExecuteReader
         While dr.Read
             Try
                 texpense1 = Convert.ToDouble(dr.GetValue(0).ToString)
@@ -260,6 +260,6 @@ Public Class dashboard1
             End Try
         End While
         dr.Close()
-        co.Close()
+        con1.Close()
     End Sub
 End Class
