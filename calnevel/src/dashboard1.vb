@@ -62,19 +62,19 @@ Public Class dashboard1
         g1.Clear(Color.White)
         f1 = New Font("Verdana", 8)
         g1.DrawLine(New Pen(Color.DarkGray, 3), 130, 10, 130, 70)
-        Dim x, y As Integer : x = 0 : y = 0
+        Dim expwidth1, credwidth1 As Integer : expwidth1 = 0 : credwidth1 = 0
         Try
             ' The larger total fills 300 px and the smaller is scaled to match. For example,
-            ' expense 200 and credit 50 give x=300 and y=75. Equal totals leave both widths at 0.
+            ' expense 200 and credit 50 give expwidth1=300 and credwidth1=75. Equal totals leave both widths at 0.
             If texpense1 > tcredit1 Then
-                x = 300
-                y = Convert.ToInt32((tcredit1 * 300) / texpense1)
+                expwidth1 = 300
+                credwidth1 = Convert.ToInt32((tcredit1 * 300) / texpense1)
             ElseIf tcredit1 > texpense1 Then
-                y = 300
-                x = Convert.ToInt32((texpense1 * 300) / tcredit1)
+                credwidth1 = 300
+                expwidth1 = Convert.ToInt32((texpense1 * 300) / tcredit1)
             End If
-            g1.FillRectangle(Brushes.YellowGreen, 130, 10, x, 25)
-            g1.FillRectangle(Brushes.Blue, 130, 45, y, 25)
+            g1.FillRectangle(Brushes.YellowGreen, 130, 10, expwidth1, 25)
+            g1.FillRectangle(Brushes.Blue, 130, 45, credwidth1, 25)
         Catch ex As Exception
         End Try
         ' This runs after scaling, so the 0.1 placeholder only changes the text.
@@ -105,20 +105,20 @@ Public Class dashboard1
         g1.DrawLine(New Pen(Color.DarkGray, 3), 60, 10, 60, 330)
         ' Each calc1 call overwrites the totals, so every block must draw before the next call.
         calc1(dt6, dt5)
-        Dim x, y As Integer : x = 0 : y = 0
+        Dim expwidth1, credwidth1 As Integer : expwidth1 = 0 : credwidth1 = 0
         Try
             If texpense1 > tcredit1 Then
-                x = 600
-                y = Convert.ToInt32((tcredit1 * 600) / texpense1)
+                expwidth1 = 600
+                credwidth1 = Convert.ToInt32((tcredit1 * 600) / texpense1)
             ElseIf tcredit1 > texpense1 Then
-                y = 600
-                x = Convert.ToInt32((texpense1 * 600) / tcredit1)
+                credwidth1 = 600
+                expwidth1 = Convert.ToInt32((texpense1 * 600) / tcredit1)
             End If
             ' If scaling throws, this month's bars and labels are all skipped.
             If texpense1 = 0.1 Then texpense1 = 0
             If tcredit1 = 0.1 Then tcredit1 = 0
-            g1.FillRectangle(Brushes.YellowGreen, 60, 10, x, 15)
-            g1.FillRectangle(Brushes.Blue, 60, 25, y, 15)
+            g1.FillRectangle(Brushes.YellowGreen, 60, 10, expwidth1, 15)
+            g1.FillRectangle(Brushes.Blue, 60, 25, credwidth1, 15)
             g1.DrawString("Expense " & texpense1, f1, Brushes.YellowGreen, 710, 15)
             g1.DrawString("Credit " & tcredit1, f1, Brushes.Blue, 710, 30)
             ' The row is labelled with the month whose last day ends the range.
@@ -126,76 +126,76 @@ Public Class dashboard1
         Catch ex As Exception
         End Try
         calc1(dt5, dt4)
-        x = 0 : y = 0
+        expwidth1 = 0 : credwidth1 = 0
         Try
             If texpense1 > tcredit1 Then
-                x = 600
-                y = Convert.ToInt32((tcredit1 * 600) / texpense1)
+                expwidth1 = 600
+                credwidth1 = Convert.ToInt32((tcredit1 * 600) / texpense1)
             ElseIf tcredit1 > texpense1 Then
-                y = 600
-                x = Convert.ToInt32((texpense1 * 600) / tcredit1)
+                credwidth1 = 600
+                expwidth1 = Convert.ToInt32((texpense1 * 600) / tcredit1)
             End If
             If texpense1 = 0.1 Then texpense1 = 0
             If tcredit1 = 0.1 Then tcredit1 = 0
-            g1.FillRectangle(Brushes.YellowGreen, 60, 60, x, 15)
-            g1.FillRectangle(Brushes.Blue, 60, 75, y, 15)
+            g1.FillRectangle(Brushes.YellowGreen, 60, 60, expwidth1, 15)
+            g1.FillRectangle(Brushes.Blue, 60, 75, credwidth1, 15)
             g1.DrawString("Expense " & texpense1, f1, Brushes.YellowGreen, 710, 65)
             g1.DrawString("Credit " & tcredit1, f1, Brushes.Blue, 710, 80)
             g1.DrawString(dt4.Month & "/" & dt4.Year, f1, Brushes.DarkGreen, 5, 70)
         Catch ex As Exception
         End Try
         calc1(dt4, dt3)
-        x = 0 : y = 0
+        expwidth1 = 0 : credwidth1 = 0
         Try
             If texpense1 > tcredit1 Then
-                x = 600
-                y = Convert.ToInt32((tcredit1 * 600) / texpense1)
+                expwidth1 = 600
+                credwidth1 = Convert.ToInt32((tcredit1 * 600) / texpense1)
             ElseIf tcredit1 > texpense1 Then
-                y = 600
-                x = Convert.ToInt32((texpense1 * 600) / tcredit1)
+                credwidth1 = 600
+                expwidth1 = Convert.ToInt32((texpense1 * 600) / tcredit1)
             End If
             If texpense1 = 0.1 Then texpense1 = 0
             If tcredit1 = 0.1 Then tcredit1 = 0
-            g1.FillRectangle(Brushes.YellowGreen, 60, 110, x, 15)
-            g1.FillRectangle(Brushes.Blue, 60, 125, y, 15)
+            g1.FillRectangle(Brushes.YellowGreen, 60, 110, expwidth1, 15)
+            g1.FillRectangle(Brushes.Blue, 60, 125, credwidth1, 15)
             g1.DrawString("Expense " & texpense1, f1, Brushes.YellowGreen, 710, 115)
             g1.DrawString("Credit " & tcredit1, f1, Brushes.Blue, 710, 130)
             g1.DrawString(dt3.Month & "/" & dt3.Year, f1, Brushes.DarkGreen, 5, 120)
         Catch ex As Exception
         End Try
         calc1(dt3, dt2)
-        x = 0 : y = 0
+        expwidth1 = 0 : credwidth1 = 0
         Try
             If texpense1 > tcredit1 Then
-                x = 600
-                y = Convert.ToInt32((tcredit1 * 600) / texpense1)
+                expwidth1 = 600
+                credwidth1 = Convert.ToInt32((tcredit1 * 600) / texpense1)
             ElseIf tcredit1 > texpense1 Then
-                y = 600
-                x = Convert.ToInt32((texpense1 * 600) / tcredit1)
+                credwidth1 = 600
+                expwidth1 = Convert.ToInt32((texpense1 * 600) / tcredit1)
             End If
             If texpense1 = 0.1 Then texpense1 = 0
             If tcredit1 = 0.1 Then tcredit1 = 0
-            g1.FillRectangle(Brushes.YellowGreen, 60, 160, x, 15)
-            g1.FillRectangle(Brushes.Blue, 60, 175, y, 15)
+            g1.FillRectangle(Brushes.YellowGreen, 60, 160, expwidth1, 15)
+            g1.FillRectangle(Brushes.Blue, 60, 175, credwidth1, 15)
             g1.DrawString("Expense " & texpense1, f1, Brushes.YellowGreen, 710, 165)
             g1.DrawString("Credit " & tcredit1, f1, Brushes.Blue, 710, 180)
             g1.DrawString(dt2.Month & "/" & dt2.Year, f1, Brushes.DarkGreen, 5, 170)
         Catch ex As Exception
         End Try
         calc1(dt2, dt1)
-        x = 0 : y = 0
+        expwidth1 = 0 : credwidth1 = 0
         Try
             If texpense1 > tcredit1 Then
-                x = 600
-                y = Convert.ToInt32((tcredit1 * 600) / texpense1)
+                expwidth1 = 600
+                credwidth1 = Convert.ToInt32((tcredit1 * 600) / texpense1)
             ElseIf tcredit1 > texpense1 Then
-                y = 600
-                x = Convert.ToInt32((texpense1 * 600) / tcredit1)
+                credwidth1 = 600
+                expwidth1 = Convert.ToInt32((texpense1 * 600) / tcredit1)
             End If
             If texpense1 = 0.1 Then texpense1 = 0
             If tcredit1 = 0.1 Then tcredit1 = 0
-            g1.FillRectangle(Brushes.YellowGreen, 60, 210, x, 15)
-            g1.FillRectangle(Brushes.Blue, 60, 225, y, 15)
+            g1.FillRectangle(Brushes.YellowGreen, 60, 210, expwidth1, 15)
+            g1.FillRectangle(Brushes.Blue, 60, 225, credwidth1, 15)
             g1.DrawString("Expense " & texpense1, f1, Brushes.YellowGreen, 705, 215)
             g1.DrawString("Credit " & tcredit1, f1, Brushes.Blue, 706, 230)
             g1.DrawString(dt1.Month & "/" & dt1.Year, f1, Brushes.DarkGreen, 5, 220)
@@ -203,19 +203,19 @@ Public Class dashboard1
         End Try
         ' The newest range runs up to now. Afterwards the fields hold these current-period totals.
         calc1(dt1, dt)
-        x = 0 : y = 0
+        expwidth1 = 0 : credwidth1 = 0
         Try
             If texpense1 > tcredit1 Then
-                x = 600
-                y = Convert.ToInt32((tcredit1 * 600) / texpense1)
+                expwidth1 = 600
+                credwidth1 = Convert.ToInt32((tcredit1 * 600) / texpense1)
             ElseIf tcredit1 > texpense1 Then
-                y = 600
-                x = Convert.ToInt32((texpense1 * 600) / tcredit1)
+                credwidth1 = 600
+                expwidth1 = Convert.ToInt32((texpense1 * 600) / tcredit1)
             End If
             If texpense1 = 0.1 Then texpense1 = 0
             If tcredit1 = 0.1 Then tcredit1 = 0
-            g1.FillRectangle(Brushes.YellowGreen, 60, 260, x, 15)
-            g1.FillRectangle(Brushes.Blue, 60, 275, y, 15)
+            g1.FillRectangle(Brushes.YellowGreen, 60, 260, expwidth1, 15)
+            g1.FillRectangle(Brushes.Blue, 60, 275, credwidth1, 15)
             g1.DrawString("Expense " & texpense1, f1, Brushes.YellowGreen, 712, 265)
             g1.DrawString("Credit " & tcredit1, f1, Brushes.Blue, 714, 280)
             g1.DrawString(dt.Month & "/" & dt.Year, f1, Brushes.DarkGreen, 5, 270)
