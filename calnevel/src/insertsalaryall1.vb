@@ -29,8 +29,7 @@ Public Class insertsalaryall1
     ''' Salary, so lifep1 can delete these rows with the other plans of that member.
     ''' </summary>
     Public Function insert1() As Integer
-        Dim rs As New reportsql1
-        Return rs.insertplan1(TextBox1.Text.Trim, "Income", "Salary", 0, Convert.ToDecimal(TextBox2.Text), ComboBox1.SelectedValue.ToString & "-Salary", DateTimePicker1.Value.Date, DateTimePicker2.Value.Date)
+        Return New reportsql1().insertplan1(TextBox1.Text.Trim, "Income", "Salary", 0, Convert.ToDecimal(TextBox2.Text), ComboBox1.SelectedValue.ToString & "-Salary", DateTimePicker1.Value.Date, DateTimePicker2.Value.Date)
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
