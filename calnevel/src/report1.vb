@@ -47,8 +47,7 @@ Public Class report1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim rs As New reportsql1
-        Dim msg1 As String = rs.checkperiod1(DateTimePicker1.Value, DateTimePicker2.Value)
+        Dim msg1 As String = New reportsql1().checkperiod1(DateTimePicker1.Value, DateTimePicker2.Value)
         If msg1 <> "" Then
             MsgBox(msg1, MsgBoxStyle.Information, "Information")
             Exit Sub
