@@ -21,10 +21,10 @@ Public Class report1
             title1 = "Vendor"
         End If
         Dim rs As New reportsql1
-        Dim t As DataTable = rs.gettable1("SELECT COALESCE(" & col1 & ",'') AS name1, SUM(amount) AS expense1, SUM(credit1) AS credit1, COUNT(*) AS count1 FROM tr1 WHERE date >= @p0 AND date < @p1 GROUP BY COALESCE(" & col1 & ",'') ORDER BY SUM(amount) DESC", dt1.Date, dt2.Date.AddDays(1))
+        Dim tbl1 As DataTable = rs.gettable1("SELECT COALESCE(" & col1 & ",'') AS name1, SUM(amount) AS expense1, SUM(credit1) AS credit1, COUNT(*) AS count1 FROM tr1 WHERE date >= @p0 AND date < @p1 GROUP BY COALESCE(" & col1 & ",'') ORDER BY SUM(amount) DESC", dt1.Date, dt2.Date.AddDays(1))
         texpense1 = 0
         tcredit1 = 0
-        For Each r As DataRow In t.Rows
+        For Each r As DataRow In tbl1.Rows
             texpense1 = texpense1 + rs.num1(r("expense1"))
             tcredit1 = tcredit1 + rs.num1(r("credit1"))
         Next
@@ -35,7 +35,7 @@ Public Class report1
         g.Columns.Add("Credit", GetType(Double))
         g.Columns.Add("% Expense", GetType(Double))
         g.Columns.Add("Transactions", GetType(Integer))
-        For Each r As DataRow In t.Rows
+        For Each r As DataRow In tbl1.Rows
             Dim name1 As String = r("name1").ToString
             If name1 = "" Then name1 = "unassigned"
             Dim share1 As Double = 0
