@@ -23,20 +23,20 @@ Public Class reportsql1
     ''' time of day a transaction carries.
     ''' </summary>
     Public Function gettable1(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
-        Dim t As DataTable
+        Dim tbl1 As DataTable
         Using con As New SqlCeConnection
             con.ConnectionString = My.Settings.Test11ConnectionString
             con.Open()
-            Dim com As New SqlCeCommand
-            com.Connection = con
-            com.CommandText = sql
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = con
+            cmd1.CommandText = sql
             For i As Integer = 0 To values.Length - 1
-                com.Parameters.AddWithValue("@p" & i, values(i))
+                cmd1.Parameters.AddWithValue("@p" & i, values(i))
             Next
-            t = database1.readtable1(com)
+            tbl1 = database1.readtable1(cmd1)
             con.Close()
         End Using
-        Return t
+        Return tbl1
     End Function
 
     ''' <summary>
@@ -45,31 +45,31 @@ Public Class reportsql1
     ''' With dt2 = dt1 it is added once. Returns the number of rows added.
     ''' </summary>
     Public Function insertplan1(ByVal payee1 As String, ByVal category1 As String, ByVal description1 As String, ByVal amount1 As Decimal, ByVal credit1 As Decimal, ByVal link1 As String, ByVal dt1 As Date, ByVal dt2 As Date) As Integer
-        Dim n As Integer = 0
+        Dim count1 As Integer = 0
         Using con As New SqlCeConnection
             con.ConnectionString = My.Settings.Test11ConnectionString
             con.Open()
-            Dim com As New SqlCeCommand
-            com.Connection = con
-            com.CommandText = "insert into tr11 (payee, date, amount, credit1, category, description, link) values (@payee,@date,@amount,@credit1,@category,@description,@link)"
+            Dim cmd1 As New SqlCeCommand
+            cmd1.Connection = con
+            cmd1.CommandText = "insert into tr11 (payee, date, amount, credit1, category, description, link) values (@payee,@date,@amount,@credit1,@category,@description,@link)"
             For i As Integer = 0 To CInt(DateDiff(DateInterval.Month, dt1.Date, dt2.Date))
                 Dim duedate As Date = dt1.Date.AddMonths(i)
                 If duedate <= dt2.Date Then
-                    com.Parameters.Clear()
-                    com.Parameters.AddWithValue("@payee", payee1)
-                    com.Parameters.AddWithValue("@date", duedate)
-                    com.Parameters.AddWithValue("@amount", amount1)
-                    com.Parameters.AddWithValue("@credit1", credit1)
-                    com.Parameters.AddWithValue("@category", category1)
-                    com.Parameters.AddWithValue("@description", description1)
-                    com.Parameters.AddWithValue("@link", link1)
-                    com.ExecuteNonQuery()
-                    n = n + 1
+                    cmd1.Parameters.Clear()
+                    cmd1.Parameters.AddWithValue("@payee", payee1)
+                    cmd1.Parameters.AddWithValue("@date", duedate)
+                    cmd1.Parameters.AddWithValue("@amount", amount1)
+                    cmd1.Parameters.AddWithValue("@credit1", credit1)
+                    cmd1.Parameters.AddWithValue("@category", category1)
+                    cmd1.Parameters.AddWithValue("@description", description1)
+                    cmd1.Parameters.AddWithValue("@link", link1)
+                    cmd1.ExecuteNonQuery()
+                    count1 = count1 + 1
                 End If
             Next
             con.Close()
         End Using
-        Return n
+        Return count1
     End Function
 
     ''' <summary>
