@@ -18,18 +18,18 @@ Public Class qifmall1
 
         Dim db1 As New database1
         db1.insertdata1("Delete from temptr12")
-        Dim b1 As New bulkofxall1
+        Dim bulk1 As New bulkofxall1
         Try
-            b1.con11.ConnectionString = My.Settings.Test11ConnectionString
-            b1.con11.Open()
-            b1._err1 = ""
-            b1.readfile1(file1, "US", account1)
+            bulk1.con11.ConnectionString = My.Settings.Test11ConnectionString
+            bulk1.con11.Open()
+            bulk1._err1 = ""
+            bulk1.readfile1(file1, "US", account1)
         Catch ex As Exception
             db1.insertdata1("Delete from temptr12")
             Return invalid1
         Finally
-            b1.con11.Close()
-            b1.Dispose()
+            bulk1.con11.Close()
+            bulk1.Dispose()
         End Try
         ' readfile1 takes the account from the file name (the automated import's naming rule); a
         ' manual import goes into the account the user chose.
