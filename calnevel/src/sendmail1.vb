@@ -9,9 +9,9 @@ Public Class sendmail1
     Public subject1 As String = "SolteVik report"
 
     Public Sub sendmail11(ByVal body As String)
-        Using m1 As New MailMessage(My.Settings.mailto1, My.Settings.mailto1, subject1, body)
-            Dim s1 As New SmtpClient(My.Settings.smtpserver1, My.Settings.smtpport1)
-            s1.Send(m1)
+        Using mail1 As New MailMessage(My.Settings.mailto1, My.Settings.mailto1, subject1, body)
+            Dim smtp1 As New SmtpClient(My.Settings.smtpserver1, My.Settings.smtpport1)
+            smtp1.Send(mail1)
         End Using
     End Sub
 End Class
