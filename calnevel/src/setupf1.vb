@@ -4,8 +4,8 @@ Public Class setupf1
     ''' Restores the default categories and the default categorization rules.
     ''' </summary>
     Sub reset1()
-        Dim d1 As New defaultcategories1
-        d1.resetcategories1()
+        Dim defcats1 As New defaultcategories1
+        defcats1.resetcategories1()
         Dim defrules1 As New defaultrules1
         defrules1.install1()
     End Sub
