@@ -8,8 +8,8 @@ Public Class defaultcategories1
     ''' first 20 rows that categoryb1 locks.
     ''' </summary>
     Public Sub resetcategories1()
-        Dim c1 As New categorydefaults1
-        c1.adddefault1()
-        c1.adddefaultcategories()
+        Dim catdefaults1 As New categorydefaults1
+        catdefaults1.adddefault1()
+        catdefaults1.adddefaultcategories()
     End Sub
 End Class
