@@ -12,8 +12,7 @@ Public Class shares1
     Sub calcallt1()
 
         Dim i As Integer
-        Dim j As Integer = DataGridView1.RowCount - 1
-        For i = 0 To j
+        For i = 0 To DataGridView1.RowCount - 1
             Try
                 ' Total buy is (buy price + buy commission per share) * quantity, e.g. (100 + 0.5)
                 ' * 10 = 1005. Total sell uses columns 4 and 5 the same way. A row with any blank
@@ -29,8 +28,8 @@ Public Class shares1
         ' The exchange list is filled first so the Exchange combo column has its items before the
         ' security rows bind to it.
         Me.Exchange1TableAdapter.Fill(Me.DataSet1.exchange1)
-        Dim sv1 As New sharesclass1
-        sv1.loadsec1()
+        Dim sc1 As New sharesclass1
+        sc1.loadsec1()
         Me.Securities1TableAdapter.Fill(Me.DataSet1.securities1)
         calcallt1()
         updated1 = True
@@ -40,14 +39,13 @@ Public Class shares1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         '*** first check everything
         Dim i As Integer
-        Dim j As Integer = DataGridView1.RowCount - 1
-        For i = 0 To j
-            Dim ch1 As String
+        For i = 0 To DataGridView1.RowCount - 1
+            Dim security1 As String
             Try
                 ' A blank Security is stored as "Other", so the check below never sees an empty
                 ' string. A cell with no value throws and is passed over.
-                ch1 = DataGridView1.Rows(i).Cells(1).Value.ToString()
-                If ch1 = "" Then
+                security1 = DataGridView1.Rows(i).Cells(1).Value.ToString()
+                If security1 = "" Then
                     DataGridView1.Rows(i).Cells(1).Value = "Other"
                 End If
             Catch ex As Exception
@@ -66,8 +64,7 @@ Public Class shares1
         '***checking date and quantities
         Try
             Dim k As Integer
-            Dim i1 As Integer = DataGridView1.RowCount - 1
-            For k = 0 To i1
+            For k = 0 To DataGridView1.RowCount - 1
                 ' One Try covers the whole loop. A cell with no value (such as the blank new row)
                 ' throws, which ends the checks, and the save below still runs.
                 If IsDate(DataGridView1.Rows(k).Cells(7).Value.ToString()) = True Then
@@ -160,20 +157,15 @@ Public Class shares1
             MsgBox("Split quantity should be less than original quantity.", MsgBoxStyle.Information, "Information")
             Exit Sub
         End If
-        Dim sqt As String
-
         Dim qty13 As Integer
         qty13 = qty11 - qty12
-        sqt = "Update securities1 set qty=" & qty13 & " where id=" & sid
         ' The update and the insert run on separate connections. If the insert fails, the reduced
         ' quantity stays saved.
-        insertdata(sqt)
+        insertdata("Update securities1 set qty=" & qty13 & " where id=" & sid)
 
 
         '** insert the new row with new split quantity.
-        Dim strsql As String
-        strsql = "Insert into securities1(sec1,buy1,bcom1,buydate1,qty,comments) values(@p0,@p1,@p2,@p3,@p4,@p5)"
-        insertdata(strsql, sec11, CStr(buy11), CStr(bcom11), CStr(buydate11), CStr(qty12), comments11)
+        insertdata("Insert into securities1(sec1,buy1,bcom1,buydate1,qty,comments) values(@p0,@p1,@p2,@p3,@p4,@p5)", sec11, CStr(buy11), CStr(bcom11), CStr(buydate11), CStr(qty12), comments11)
 
     End Sub
     Sub insertdata(ByVal str1 As String)
@@ -219,8 +211,8 @@ Public Class shares1
         Try
             If e.ColumnIndex = 10 AndAlso e.RowIndex >= 0 Then
                 If updated1 Then
-                    Dim sv1 As New spv1
-                    sv1.deletecol1(CInt(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString()))
+                    Dim sp1 As New spv1
+                    sp1.deletecol1(CInt(DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString()))
                     Me.Securities1TableAdapter.Fill(Me.DataSet1.securities1)
                     calcallt1()
                 Else
