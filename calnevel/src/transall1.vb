@@ -7,9 +7,9 @@ Public Class transall1
             Tr1TableAdapter.Update(DataSet1.tr1)
 
             ' Runs only after the Update above, so pending grid edits are written first.
-            Dim m As New changetax1
-            m.loadtrrules1()
-            m.loadtrtax1()
+            Dim ctax1 As New changetax1
+            ctax1.loadtrrules1()
+            ctax1.loadtrtax1()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -78,15 +78,14 @@ Public Class transall1
             If e.ColumnIndex = 5 Then
 
 
-                Dim ff As New frmmessage1
-                ff.title1 = "Attachment Link Options"
-                ff.b1 = "View"
-                ff.b2 = "Attach"
-                ff.l1 = "Select View to view existing file or Attach to attach a new file."
-                ff.settext1()
-                Dim dr As DialogResult = ff.ShowDialog
+                Dim msgform1 As New frmmessage1
+                msgform1.title1 = "Attachment Link Options"
+                msgform1.b1 = "View"
+                msgform1.b2 = "Attach"
+                msgform1.l1 = "Select View to view existing file or Attach to attach a new file."
+                msgform1.settext1()
 
-                Select Case dr
+                Select Case msgform1.ShowDialog
                     Case DialogResult.Yes
 
                         Try
@@ -120,10 +119,10 @@ Public Class transall1
 
 
             If e.ColumnIndex = 3 Then
-                Dim ff As New addcategory1
-                ff.payee1 = Me.DataGridView1.Rows(e.RowIndex).Cells(1).Value.ToString
-                ff.accounts1 = Me.DataGridView1.Rows(e.RowIndex).Cells(2).Value.ToString
-                ff.category1 = Me.DataGridView1.Rows(e.RowIndex).Cells(3).Value.ToString
+                Dim addcat1 As New addcategory1
+                addcat1.payee1 = Me.DataGridView1.Rows(e.RowIndex).Cells(1).Value.ToString
+                addcat1.accounts1 = Me.DataGridView1.Rows(e.RowIndex).Cells(2).Value.ToString
+                addcat1.category1 = Me.DataGridView1.Rows(e.RowIndex).Cells(3).Value.ToString
                 ' Values pass to and from addcategory1 through My.Settings. They are read back
                 ' after the dialog, then cleared.
                 My.Settings.category1 = CStr(DataGridView1.Rows(e.RowIndex).Cells(3).Value)
@@ -131,8 +130,8 @@ Public Class transall1
                 My.Settings.Save()
 
                 ' A DBNull payee gives an empty string, so such rows open no dialog.
-                If ff.payee1.Length > 0 Then
-                    ff.ShowDialog()
+                If addcat1.payee1.Length > 0 Then
+                    addcat1.ShowDialog()
                     Me.DataGridView1.Rows(e.RowIndex).Cells(3).Value = My.Settings.category1
                     DataGridView1.Rows(e.RowIndex).Cells(2).Value = My.Settings.account1
                     My.Settings.account1 = ""
@@ -143,13 +142,13 @@ Public Class transall1
 
             End If
             If e.ColumnIndex = 2 Then
-                Dim ff As New addcategory1
-                ff.payee1 = Me.DataGridView1.Rows(e.RowIndex).Cells(1).Value.ToString
-                ff.id = Convert.ToInt32(Me.DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString)
-                ff.Button1.Enabled = False
-                ff.ComboBox1.Enabled = False
-                If ff.payee1.Length > 0 Then
-                    ff.ShowDialog()
+                Dim addcat1 As New addcategory1
+                addcat1.payee1 = Me.DataGridView1.Rows(e.RowIndex).Cells(1).Value.ToString
+                addcat1.id = Convert.ToInt32(Me.DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString)
+                addcat1.Button1.Enabled = False
+                addcat1.ComboBox1.Enabled = False
+                If addcat1.payee1.Length > 0 Then
+                    addcat1.ShowDialog()
                     DataGridView1.Rows(e.RowIndex).Cells(2).Value = My.Settings.account1
                     My.Settings.account1 = ""
                     My.Settings.Save()
@@ -239,7 +238,5 @@ Public Class transall1
     ''' value is missing from a combo column's list.
     ''' </summary>
     Private Sub DataGridView1_DataError(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DataGridView1.DataError
-        Dim i As Integer
-        i = 0
     End Sub
 End Class
