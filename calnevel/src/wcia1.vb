@@ -114,7 +114,7 @@ Public Class wcia1
     Public Sub onetimef(ByVal pprice1 As Double, ByVal label1 As Label, ByVal curbal1 As Double)
 
         Dim currdate1 As Date
-        Dim landdd1 As Date
+        Dim enddate1 As Date
         Dim elapseddate1 As Date
         Dim flag1 As Boolean = True
 
@@ -129,11 +129,11 @@ Public Class wcia1
         ' counted back from 24, and a failure at 24 months leaves flag1 False.
         For tm1 As Integer = 0 To 24
 
-            landdd1 = currdate1.AddMonths(24 - tm1)
-            calc1(currdate1, landdd1)
+            enddate1 = currdate1.AddMonths(24 - tm1)
+            calc1(currdate1, enddate1)
 
             ' Each pass overwrites tcredit1 and texpense1 through calc1, so the check uses records
-            ' dated from today to landdd1. srate1 must be set beforehand; at 0 every positive
+            ' dated from today to enddate1. srate1 must be set beforehand; at 0 every positive
             ' price fails. Example: srate1 0.5, curbal1 1000, net 3000 gives 2000, so a price of
             ' 1500 passes.
             If pprice1 > srate1 * (curbal1 + tcredit1 - texpense1) Then
@@ -142,7 +142,7 @@ Public Class wcia1
 
             Else
 
-                elapseddate1 = landdd1
+                elapseddate1 = enddate1
                 flag1 = True
 
             End If
@@ -173,11 +173,10 @@ Public Class wcia1
     Public Sub recurringf(ByVal emi1 As Double, ByVal downp1 As Double, ByVal curbal1 As Double, ByVal months As Double, ByVal label1 As Label)
 
         Dim currdate1 As Date
-        Dim landdd1 As Date
+        Dim enddate1 As Date
         Dim elapseddate1 As Date
         Dim flag1 As Boolean = True
         Dim flag2 As Boolean = True
-        Dim balatdown1 As Double
         Dim s1 As Integer
 
         currdate1 = Date.Now.Date
@@ -190,8 +189,8 @@ Public Class wcia1
 
         For tm1 As Integer = 0 To 24
 
-            landdd1 = currdate1.AddMonths(24 - tm1)
-            calc1(currdate1, landdd1)
+            enddate1 = currdate1.AddMonths(24 - tm1)
+            calc1(currdate1, enddate1)
 
             If downp1 > srate1 * (curbal1 + tcredit1 - texpense1) Then
 
@@ -199,7 +198,7 @@ Public Class wcia1
 
             Else
 
-                elapseddate1 = landdd1
+                elapseddate1 = enddate1
                 flag1 = True
                 ' s1 is the month offset of the earliest passing down payment, or stays 24 when
                 ' none passes.
@@ -208,7 +207,6 @@ Public Class wcia1
             End If
         Next tm1
 
-        balatdown1 = curbal1 - downp1
         Dim bal1 As Double
 
         ' Seven instalment months are checked from s1 onward. bal1 subtracts the (tm1 - s1)
@@ -216,8 +214,8 @@ Public Class wcia1
         ' bal1 counts as failing.
         For tm1 As Integer = s1 To s1 + 6
 
-            landdd1 = currdate1.AddMonths(tm1)
-            calc1(currdate1, landdd1)
+            enddate1 = currdate1.AddMonths(tm1)
+            calc1(currdate1, enddate1)
 
             bal1 = curbal1 - downp1 + tcredit1 - texpense1 - ((tm1 - s1) * emi1)
 
@@ -301,12 +299,11 @@ Public Class wcia1
     Public Sub recurringf1(ByVal emi1 As Double, ByVal downp1 As Double, ByVal curbal1 As Double, ByVal months As Double, ByVal label1 As Label, ByVal startdt1 As Date, ByVal enddt2 As Date)
 
         Dim currdate1 As Date
-        Dim landdd1 As Date
+        Dim enddate1 As Date
         Dim elapseddate1 As Date
         Dim flag1 As Boolean = True
         Dim flag2 As Boolean = True
         Dim tmon1 As Integer
-        Dim balatdown1 As Double
         Dim s1 As Integer
         Dim avg1 As Double
 
@@ -329,7 +326,7 @@ Public Class wcia1
 
         For tm1 As Integer = 0 To 24
 
-            landdd1 = currdate1.AddMonths(24 - tm1)
+            enddate1 = currdate1.AddMonths(24 - tm1)
 
             If downp1 > srate1 * (curbal1 + avg1 * (24 - tm1)) Then
 
@@ -337,19 +334,18 @@ Public Class wcia1
 
             Else
 
-                elapseddate1 = landdd1
+                elapseddate1 = enddate1
                 flag1 = True
                 s1 = 24 - tm1
 
             End If
         Next tm1
 
-        balatdown1 = curbal1 - downp1
         Dim bal1 As Double
 
         For tm1 As Integer = s1 To s1 + 6
 
-            landdd1 = currdate1.AddMonths(tm1)
+            enddate1 = currdate1.AddMonths(tm1)
 
             bal1 = curbal1 - downp1 + avg1*tm1 - ((tm1 - s1) * emi1)
 
@@ -391,7 +387,7 @@ Public Class wcia1
     Public Sub onetimef1(ByVal pprice1 As Double, ByVal label1 As Label, ByVal curbal1 As Double, ByVal startdt1 As Date, ByVal enddt2 As Date)
 
         Dim currdate1 As Date
-        Dim landdd1 As Date
+        Dim enddate1 As Date
         Dim elapseddate1 As Date
         Dim flag1 As Boolean = True
         Dim diff1 As Integer
@@ -421,17 +417,17 @@ Public Class wcia1
         ' month 4 gives 2200, so month 4 is chosen. If no month passes, flag1 stays False.
         For tm1 As Integer = 0 To 36
 
-                landdd1 = currdate1.AddMonths(tm1)
+                enddate1 = currdate1.AddMonths(tm1)
 
             If pprice1 < (curbal1 + avg1 * (tm1)) Then
 
-                elapseddate1 = landdd1
+                elapseddate1 = enddate1
                 flag1 = True
                 Exit For
 
             Else
 
-                elapseddate1 = landdd1
+                elapseddate1 = enddate1
 
 
             End If
