@@ -12,7 +12,7 @@ Public Class profilesall11
 
     End Sub
     Public Function checkprofile(ByVal login1 As String, ByVal password1 As String) As Boolean
-        Dim c As Boolean = False
+        Dim valid1 As Boolean = False
         Dim checkcon11 As New SqlCeConnection
         Dim checkcmd11 As SqlCeCommand
         Dim checkreader11 As SqlCeDataReader
@@ -26,7 +26,7 @@ Public Class profilesall11
             checkreader11 = checkcmd11.ExecuteReader()
             While checkreader11.Read
                 If hashpassword1(password1, Convert.ToString(checkreader11.GetValue(1))) = Convert.ToString(checkreader11.GetValue(1)) Then
-                    c = True
+                    valid1 = True
                 End If
             End While
             checkreader11.Close()
@@ -37,10 +37,10 @@ Public Class profilesall11
                 CType(checkcon11, IDisposable).Dispose()
             End If
         End Try
-        Return c
+        Return valid1
     End Function
     Public Function insertdata1(ByVal login1 As String, ByVal password1 As String) As Boolean
-        Dim b As Boolean = True
+        Dim free1 As Boolean = True
         Dim con1 As New SqlCeConnection
         Dim cmd1 As SqlCeCommand
         Dim reader1 As SqlCeDataReader
@@ -54,11 +54,11 @@ Public Class profilesall11
             reader1 = cmd1.ExecuteReader()
             While reader1.Read
                 If reader1.GetString(0) = login1 Then
-                    b = False
+                    free1 = False
                 End If
             End While
             reader1.Close()
-            If b = True Then
+            If free1 = True Then
                 cmd1.CommandText = "insert into tblprofilesall1 (profiles1,password) values(@login,@password)"
                 cmd1.Parameters.AddWithValue("@password", hashpassword1(password1))
                 cmd1.ExecuteNonQuery()
@@ -69,7 +69,7 @@ Public Class profilesall11
                 CType(con1, IDisposable).Dispose()
             End If
         End Try
-        Return b
+        Return free1
     End Function
 
     ''' <summary>
@@ -646,24 +646,24 @@ Public Class profilesall11
 
     End Sub
     Public Sub insertdata(ByVal str1 As String)
-        Dim ucmd11 As New SqlCeCommand
-        ucmd11.Connection = Me.con12
-        ucmd11.CommandText = str1
+        Dim cmd1 As New SqlCeCommand
+        cmd1.Connection = Me.con12
+        cmd1.CommandText = str1
         Try
-            ucmd11.ExecuteNonQuery()
+            cmd1.ExecuteNonQuery()
         Catch ex As Exception
         End Try
 
     End Sub
     Private Sub insertvalues(ByVal str1 As String, ByVal ParamArray values() As Object)
-        Dim ucmd11 As New SqlCeCommand
-        ucmd11.Connection = Me.con12
-        ucmd11.CommandText = str1
+        Dim cmd1 As New SqlCeCommand
+        cmd1.Connection = Me.con12
+        cmd1.CommandText = str1
         For i As Integer = 0 To values.Length - 1
-            ucmd11.Parameters.AddWithValue("@p" & i.ToString(), values(i))
+            cmd1.Parameters.AddWithValue("@p" & i.ToString(), values(i))
         Next
         Try
-            ucmd11.ExecuteNonQuery()
+            cmd1.ExecuteNonQuery()
         Catch ex As Exception
             Throw
         End Try
