@@ -98,12 +98,9 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from tr1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from tr1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "UPDATE tr1 SET description = '' WHERE (description Is NULL)"
@@ -124,8 +121,7 @@ Public Class profilesall11
             cmd1.Parameters.AddWithValue("@profile", My.Settings.profile)
             reader1 = cmd1.ExecuteReader
             While reader1.Read
-                str12 = "insert into tr1(payee,date,description,category,amount,credit1,essentials1,links,accounts1,date1,fitid) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10)"
-                Me.insertvalues(str12, reader1.GetValue(0).ToString, Convert.ToDateTime(reader1.GetValue(1)), reader1.GetValue(2).ToString, reader1.GetValue(3).ToString, Convert.ToDecimal(reader1.GetValue(4).ToString), Convert.ToDecimal(reader1.GetValue(5)), reader1.GetValue(6).ToString, reader1.GetValue(7).ToString, reader1.GetValue(8).ToString, reader1.GetDateTime(9), reader1.GetValue(10).ToString)
+                Me.insertvalues("insert into tr1(payee,date,description,category,amount,credit1,essentials1,links,accounts1,date1,fitid) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10)", reader1.GetValue(0).ToString, Convert.ToDateTime(reader1.GetValue(1)), reader1.GetValue(2).ToString, reader1.GetValue(3).ToString, Convert.ToDecimal(reader1.GetValue(4).ToString), Convert.ToDecimal(reader1.GetValue(5)), reader1.GetValue(6).ToString, reader1.GetValue(7).ToString, reader1.GetValue(8).ToString, reader1.GetDateTime(9), reader1.GetValue(10).ToString)
             End While
             reader1.Close()
         Finally
@@ -138,12 +134,9 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from tr11"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from tr11")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "UPDATE tr11 SET description = '' WHERE (description Is NULL)"
@@ -164,8 +157,7 @@ Public Class profilesall11
             cmd1.Parameters.AddWithValue("@profile", My.Settings.profile)
             reader1 = cmd1.ExecuteReader
             While reader1.Read
-                str12 = "insert into tr11(payee,date,description,category,amount,credit1,essentials1,link) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7)"
-                Me.insertvalues(str12, reader1.GetValue(0).ToString, Convert.ToDateTime(reader1.GetValue(1)), reader1.GetValue(2).ToString, reader1.GetValue(3).ToString, Convert.ToDecimal(reader1.GetValue(4).ToString), Convert.ToDecimal(reader1.GetValue(5)), reader1.GetValue(6).ToString, reader1.GetValue(7).ToString)
+                Me.insertvalues("insert into tr11(payee,date,description,category,amount,credit1,essentials1,link) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7)", reader1.GetValue(0).ToString, Convert.ToDateTime(reader1.GetValue(1)), reader1.GetValue(2).ToString, reader1.GetValue(3).ToString, Convert.ToDecimal(reader1.GetValue(4).ToString), Convert.ToDecimal(reader1.GetValue(5)), reader1.GetValue(6).ToString, reader1.GetValue(7).ToString)
             End While
             reader1.Close()
         Finally
@@ -178,12 +170,9 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from category1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from category1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "UPDATE category1 SET budget = 0 WHERE (budget Is NULL)"
@@ -194,8 +183,7 @@ Public Class profilesall11
 
             While reader1.Read
 
-                str12 = "insert into category1 (category,budget) values(@p0,@p1)"
-                Me.insertvalues(str12, reader1.GetValue(0).ToString, Convert.ToDecimal(reader1.GetValue(1).ToString))
+                Me.insertvalues("insert into category1 (category,budget) values(@p0,@p1)", reader1.GetValue(0).ToString, Convert.ToDecimal(reader1.GetValue(1).ToString))
             End While
             reader1.Close()
         Finally
@@ -208,20 +196,16 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from rules1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from rules1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select payee,category from rules1 where profile=@profile"
             cmd1.Parameters.AddWithValue("@profile", My.Settings.profile)
             reader1 = cmd1.ExecuteReader
             While reader1.Read
-                str12 = "insert into rules1 (payee, category) values(@p0,@p1)"
-                Me.insertvalues(str12, reader1.GetString(0), reader1.GetString(1))
+                Me.insertvalues("insert into rules1 (payee, category) values(@p0,@p1)", reader1.GetString(0), reader1.GetString(1))
             End While
             reader1.Close()
         Finally
@@ -240,12 +224,9 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from billesotf1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from billesotf1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select payee,blldate,amount from billsotf1 where profiles1=@profile"
@@ -254,8 +235,7 @@ Public Class profilesall11
 
             While reader1.Read
 
-                str12 = "insert into billesotf1 (payee, billdate,amount) values(@p0,@p1,@p2)"
-                Me.insertvalues(str12, reader1.GetString(0), Convert.ToDateTime(reader1.GetValue(1)), Convert.ToDouble(reader1.GetValue(2)))
+                Me.insertvalues("insert into billesotf1 (payee, billdate,amount) values(@p0,@p1,@p2)", reader1.GetString(0), Convert.ToDateTime(reader1.GetValue(1)), Convert.ToDouble(reader1.GetValue(2)))
             End While
             reader1.Close()
 
@@ -269,12 +249,9 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from billsr1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from billsr1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select payee,day from billsr1 where profiles1=@profile"
@@ -283,8 +260,7 @@ Public Class profilesall11
 
             While reader1.Read
 
-                str12 = "insert into billsr1 (payee, day) values(@p0,@p1)"
-                Me.insertvalues(str12, reader1.GetString(0), Convert.ToInt32(reader1.GetValue(1)))
+                Me.insertvalues("insert into billsr1 (payee, day) values(@p0,@p1)", reader1.GetString(0), Convert.ToInt32(reader1.GetValue(1)))
             End While
             reader1.Close()
 
@@ -298,20 +274,16 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from tblprules1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from tblprules1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select payee,renameto from tblprules1 where profile1=@profile"
             cmd1.Parameters.AddWithValue("@profile", My.Settings.profile)
             reader1 = cmd1.ExecuteReader
             While reader1.Read
-                str12 = "insert into tblprules1 (payee, renameto) values(@p0,@p1)"
-                Me.insertvalues(str12, reader1.GetString(0), reader1.GetString(1))
+                Me.insertvalues("insert into tblprules1 (payee, renameto) values(@p0,@p1)", reader1.GetString(0), reader1.GetString(1))
             End While
             reader1.Close()
 
@@ -326,20 +298,16 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from essentials1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from essentials1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select payee,category from essentials1 where profile=@profile"
             cmd1.Parameters.AddWithValue("@profile", My.Settings.profile)
             reader1 = cmd1.ExecuteReader
             While reader1.Read
-                str12 = "insert into essentials1 (payee, category) values(@p0,@p1)"
-                Me.insertvalues(str12, reader1.GetString(0), reader1.GetString(1))
+                Me.insertvalues("insert into essentials1 (payee, category) values(@p0,@p1)", reader1.GetString(0), reader1.GetString(1))
             End While
             reader1.Close()
 
@@ -355,12 +323,9 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from tax"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from tax")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "UPDATE tax SET short1 = '' WHERE (short1 Is NULL)"
@@ -369,8 +334,7 @@ Public Class profilesall11
             cmd1.Parameters.AddWithValue("@profile", My.Settings.profile)
             reader1 = cmd1.ExecuteReader
             While reader1.Read
-                str12 = "insert into tax (taxp1,short1) values(@p0,@p1)"
-                Me.insertvalues(str12, reader1.GetString(0), reader1.GetString(1))
+                Me.insertvalues("insert into tax (taxp1,short1) values(@p0,@p1)", reader1.GetString(0), reader1.GetString(1))
             End While
             reader1.Close()
 
@@ -386,20 +350,16 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from tax1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from tax1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select payee,tax from tax1 where profile=@profile"
             cmd1.Parameters.AddWithValue("@profile", My.Settings.profile)
             reader1 = cmd1.ExecuteReader
             While reader1.Read
-                str12 = "insert into tax1 (payee,tax) values(@p0,@p1)"
-                Me.insertvalues(str12, reader1.GetString(0), reader1.GetString(1))
+                Me.insertvalues("insert into tax1 (payee,tax) values(@p0,@p1)", reader1.GetString(0), reader1.GetString(1))
             End While
             reader1.Close()
 
@@ -415,20 +375,16 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from tbalances1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from tbalances1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select acctid,balance,date1,type1,name1,userid,password,bank1,state1,supported1 from tbalances1 where profile=@profile"
             cmd1.Parameters.AddWithValue("@profile", My.Settings.profile)
             reader1 = cmd1.ExecuteReader
             While reader1.Read
-                str12 = "insert into tbalances1 (acctid,balance,date1,name1,type1,userid,password,bank1,state1,supported1) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9)"
-                Me.insertvalues(str12, reader1.GetValue(0).ToString, Convert.ToDecimal(reader1.GetValue(1).ToString), Convert.ToDateTime(reader1.GetValue(2)), reader1.GetValue(4).ToString, reader1.GetValue(3).ToString, reader1.GetValue(5).ToString, reader1.GetValue(6).ToString, reader1.GetValue(7).ToString, reader1.GetValue(8).ToString, reader1.GetValue(9).ToString)
+                Me.insertvalues("insert into tbalances1 (acctid,balance,date1,name1,type1,userid,password,bank1,state1,supported1) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9)", reader1.GetValue(0).ToString, Convert.ToDecimal(reader1.GetValue(1).ToString), Convert.ToDateTime(reader1.GetValue(2)), reader1.GetValue(4).ToString, reader1.GetValue(3).ToString, reader1.GetValue(5).ToString, reader1.GetValue(6).ToString, reader1.GetValue(7).ToString, reader1.GetValue(8).ToString, reader1.GetValue(9).ToString)
             End While
             reader1.Close()
 
@@ -442,12 +398,9 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from tblfam1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from tblfam1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select name,relationship,bdate1 from tblfam1 where profiles1=@profile"
@@ -456,8 +409,7 @@ Public Class profilesall11
 
             While reader1.Read
 
-                str12 = "insert into tblfam1 (name,relationship,bdate1) values(@p0,@p1,@p2)"
-                Me.insertvalues(str12, reader1.GetValue(0).ToString, reader1.GetValue(1).ToString, Convert.ToDateTime(reader1.GetValue(2)))
+                Me.insertvalues("insert into tblfam1 (name,relationship,bdate1) values(@p0,@p1,@p2)", reader1.GetValue(0).ToString, reader1.GetValue(1).ToString, Convert.ToDateTime(reader1.GetValue(2)))
             End While
             reader1.Close()
 
@@ -474,13 +426,9 @@ Public Class profilesall11
 
         Dim con1 As New SqlCeConnection
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
-        Dim a As String
         Try
-            str1 = "Delete from securities1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from securities1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "UPDATE securities1 SET comments = '' WHERE (comments Is NULL)"
@@ -501,22 +449,15 @@ Public Class profilesall11
             cmd1.Parameters.AddWithValue("@profile", My.Settings.profile)
             reader1 = cmd1.ExecuteReader
             While reader1.Read
-                str12 = "Insert into securities1(sec1,buy1,bcom1,sale1,scom1,buydate1,saledate1,comments,qty) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)"
-                Me.insertvalues(str12, reader1.GetValue(1).ToString, Convert.ToDouble(reader1.GetValue(2)), Convert.ToDouble(reader1.GetValue(3)), Convert.ToDouble(reader1.GetValue(4)), Convert.ToDouble(reader1.GetValue(5)), Convert.ToDateTime(reader1.GetValue(6)), Convert.ToDateTime(reader1.GetValue(7)), reader1.GetValue(8).ToString, Convert.ToInt32(reader1.GetValue(9)))
+                Me.insertvalues("Insert into securities1(sec1,buy1,bcom1,sale1,scom1,buydate1,saledate1,comments,qty) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)", reader1.GetValue(1).ToString, Convert.ToDouble(reader1.GetValue(2)), Convert.ToDouble(reader1.GetValue(3)), Convert.ToDouble(reader1.GetValue(4)), Convert.ToDouble(reader1.GetValue(5)), Convert.ToDateTime(reader1.GetValue(6)), Convert.ToDateTime(reader1.GetValue(7)), reader1.GetValue(8).ToString, Convert.ToInt32(reader1.GetValue(9)))
             End While
             reader1.Close()
-            a = "UPDATE securities1 SET buy1 = NULL WHERE (buy1=0)"
-            Me.insertdata(a)
-            a = "UPDATE securities1 SET sale1 = NULL WHERE (sale1=0)"
-            Me.insertdata(a)
-            a = "UPDATE securities1 SET bcom1 = NULL WHERE (bcom1=0)"
-            Me.insertdata(a)
-            a = "UPDATE securities1 SET scom1 = NULL WHERE (scom1=0)"
-            Me.insertdata(a)
-            a = "UPDATE securities1 SET buydate1 = NULL WHERE (buydate1='')"
-            Me.insertdata(a)
-            a = "UPDATE securities1 SET saledate1 = NULL WHERE (saledate1='')"
-            Me.insertdata(a)
+            Me.insertdata("UPDATE securities1 SET buy1 = NULL WHERE (buy1=0)")
+            Me.insertdata("UPDATE securities1 SET sale1 = NULL WHERE (sale1=0)")
+            Me.insertdata("UPDATE securities1 SET bcom1 = NULL WHERE (bcom1=0)")
+            Me.insertdata("UPDATE securities1 SET scom1 = NULL WHERE (scom1=0)")
+            Me.insertdata("UPDATE securities1 SET buydate1 = NULL WHERE (buydate1='')")
+            Me.insertdata("UPDATE securities1 SET saledate1 = NULL WHERE (saledate1='')")
         Finally
             If Not (con1 Is Nothing) Then
                 CType(con1, IDisposable).Dispose()
@@ -530,12 +471,9 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from friendsall1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from friendsall1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select name,email from friendsall1 where profiles1=@profile"
@@ -544,8 +482,7 @@ Public Class profilesall11
 
             While reader1.Read
 
-                str12 = "insert into friendsall1 (name,email) values(@p0,@p1)"
-                Me.insertvalues(str12, Convert.ToString(reader1.GetValue(0)), reader1.GetValue(1).ToString)
+                Me.insertvalues("insert into friendsall1 (name,email) values(@p0,@p1)", Convert.ToString(reader1.GetValue(0)), reader1.GetValue(1).ToString)
             End While
             reader1.Close()
         Finally
@@ -557,12 +494,9 @@ Public Class profilesall11
     Public Sub loadfriendstr1()
         Dim con1 As New SqlCeConnection
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from friendstr1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from friendstr1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select payee,date,amount,credit1,description from friendstr1 where profiles1=@profile"
@@ -571,8 +505,7 @@ Public Class profilesall11
 
             While reader1.Read
 
-                str12 = "Insert into friendstr1(payee,date,amount,credit1,description) values(@p0,@p1,@p2,@p3,@p4)"
-                Me.insertvalues(str12, reader1.GetString(0), Convert.ToDateTime(reader1.GetValue(1)), Convert.ToDouble(reader1.GetValue(2)), Convert.ToDouble(reader1.GetValue(3)), reader1.GetValue(4).ToString)
+                Me.insertvalues("Insert into friendstr1(payee,date,amount,credit1,description) values(@p0,@p1,@p2,@p3,@p4)", reader1.GetString(0), Convert.ToDateTime(reader1.GetValue(1)), Convert.ToDouble(reader1.GetValue(2)), Convert.ToDouble(reader1.GetValue(3)), reader1.GetValue(4).ToString)
             End While
             reader1.Close()
         Finally
@@ -587,12 +520,9 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from tblassets1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from tblassets1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select name1,description,type1 from tblassets1 where profiles1=@profile"
@@ -602,8 +532,7 @@ Public Class profilesall11
 
             While reader1.Read
 
-                str12 = "insert into tblassets1 (name1,description,type1) values(@p0,@p1,@p2)"
-                Me.insertvalues(str12, reader1.GetValue(0).ToString, reader1.GetValue(1).ToString, reader1.GetValue(2).ToString)
+                Me.insertvalues("insert into tblassets1 (name1,description,type1) values(@p0,@p1,@p2)", reader1.GetValue(0).ToString, reader1.GetValue(1).ToString, reader1.GetValue(2).ToString)
             End While
             reader1.Close()
 
@@ -621,20 +550,16 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from tblassetstr1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from tblassetstr1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select assetname1,payee,date,amount,credit1 from tblassetstr1 where profiles1=@profile"
             cmd1.Parameters.AddWithValue("@profile", My.Settings.profile)
             reader1 = cmd1.ExecuteReader
             While reader1.Read
-                str12 = "insert into tblassetstr1 (assetname1,payee,date,amount,credit1) values(@p0,@p1,@p2,@p3,@p4)"
-                Me.insertvalues(str12, reader1.GetValue(0).ToString, reader1.GetValue(1).ToString, Convert.ToDateTime(reader1.GetValue(2)), Convert.ToDouble(reader1.GetValue(3)), Convert.ToDouble(reader1.GetValue(4)))
+                Me.insertvalues("insert into tblassetstr1 (assetname1,payee,date,amount,credit1) values(@p0,@p1,@p2,@p3,@p4)", reader1.GetValue(0).ToString, reader1.GetValue(1).ToString, Convert.ToDateTime(reader1.GetValue(2)), Convert.ToDouble(reader1.GetValue(3)), Convert.ToDouble(reader1.GetValue(4)))
             End While
             reader1.Close()
 
@@ -678,12 +603,9 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from tbletr1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from tbletr1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select name1,description,date,date1 from tbletr1 where profiles1=@profile"
@@ -693,8 +615,7 @@ Public Class profilesall11
 
             While reader1.Read
 
-                str12 = "insert into tbletr1(name1,description,date) values(@p0,@p1,@p2)"
-                Me.insertvalues(str12, reader1.GetValue(0).ToString, reader1.GetValue(1).ToString, Convert.ToDateTime(reader1.GetValue(2)))
+                Me.insertvalues("insert into tbletr1(name1,description,date) values(@p0,@p1,@p2)", reader1.GetValue(0).ToString, reader1.GetValue(1).ToString, Convert.ToDateTime(reader1.GetValue(2)))
             End While
             reader1.Close()
 
@@ -712,12 +633,9 @@ Public Class profilesall11
         Dim con1 As New SqlCeConnection
 
         Dim cmd1 As SqlCeCommand
-        Dim str1 As String
         Dim reader1 As SqlCeDataReader
-        Dim str12 As String
         Try
-            str1 = "Delete from tblexrep1"
-            Me.insertdata(str1)
+            Me.insertdata("Delete from tblexrep1")
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
             cmd1.CommandText = "select etr1,trid1 from tblexrep1 where profiles1=@profile"
@@ -727,8 +645,7 @@ Public Class profilesall11
 
             While reader1.Read
 
-                str12 = "insert into tblexrep1(etr1,trid1) values(@p0,@p1)"
-                Me.insertvalues(str12, reader1.GetValue(0).ToString, Convert.ToInt32(reader1.GetValue(1)))
+                Me.insertvalues("insert into tblexrep1(etr1,trid1) values(@p0,@p1)", reader1.GetValue(0).ToString, Convert.ToInt32(reader1.GetValue(1)))
             End While
             reader1.Close()
 
