@@ -5,14 +5,14 @@ Public Class histrical1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim d1 As New dashboard1
-        d1.draw1(PictureBox1)
+        Dim dash1 As New dashboard1
+        dash1.draw1(PictureBox1)
     End Sub
 
     Private Sub histrical1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim d1 As New dashboard1
-        d1.draw1(PictureBox1)
+        Dim dash1 As New dashboard1
+        dash1.draw1(PictureBox1)
         ' This title replaces the one set in the designer.
         Me.Text = "Historical Expense and Credit for last 6 months"
 
@@ -23,7 +23,7 @@ Public Class histrical1
     ''' dashboard1 is created to draw into PictureBox1.
     ''' </summary>
     Private Sub histrical1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim d1 As New dashboard1
-        d1.draw1(PictureBox1)
+        Dim dash1 As New dashboard1
+        dash1.draw1(PictureBox1)
     End Sub
 End Class
