@@ -277,17 +277,17 @@ Public Class wcia1
         sqlcecommand1.Connection = sqlceconnection1
         sqlcecommand1.CommandText = "Select round(sum(balance),2) as balance1 from tbalances1"
 
-        Dim dr6 As SqlCeDataReader = sqlcecommand1.ExecuteReader
+        Dim dr1 As SqlCeDataReader = sqlcecommand1.ExecuteReader
 
-        While dr6.Read
+        While dr1.Read
             Try
                 ' An empty tbalances1 gives a NULL sum, which shows as an empty text box.
-                textbox1.Text = (dr6.GetValue(0)).ToString()
+                textbox1.Text = (dr1.GetValue(0)).ToString()
             Catch ex As Exception
                 textbox1.Text = ""
             End Try
         End While
-        dr6.Close()
+        dr1.Close()
 
         sqlceconnection1.Close()
 
