@@ -105,11 +105,13 @@ Public Class moneyimport1
     ''' N, P payee, M memo, L category, C, and ^ to end a record.
     ''' </summary>
     Public Sub readfile1(ByVal str1 As String, ByVal bank1 As String, ByVal accounts1 As String)
+        Dim accounts11 As String
         Dim category11 As String
         Dim reader1 As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(str1)
         Dim s As String
         Dim v_end1 As Boolean = False
         Dim type1 As String
+        Dim payee1 As String
         Dim amount1 As Double
         Dim accounts1_end1 As String
         Dim payee11 As String
@@ -118,6 +120,7 @@ Public Class moneyimport1
         Dim ignorestr1 As String
         Dim insparams1() As Object
         Dim ignoreparams1() As Object
+        accounts11 = ""
         payee11 = ""
         amount1 = 0
         Dim id1 As Integer
@@ -126,8 +129,14 @@ Public Class moneyimport1
         id1 = getidcnt1() + 1
         Do While reader1.Peek <> -1
             s = reader1.ReadLine
+            If s.StartsWith("C") Then
+                accounts11 = s.Replace("C", "")
+            End If
             If s.StartsWith("!") Then
                 type1 = s.Replace("!Type:", "")
+            End If
+            If s.StartsWith("N") Then
+                payee1 = s.Replace("N", "")
             End If
             If s.StartsWith("L") Then
                 category11 = Mid(s, 2)
