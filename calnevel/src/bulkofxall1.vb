@@ -339,6 +339,7 @@ Public Class bulkofxall1
 
 
         Dim skipheader1 As Boolean = False
+        Dim categ1 As String = ""
         Dim payee1 As String = ""
         Dim amount As Double = 0
         ' Staged fitid values are sequence numbers starting one past the highest tr1 id.
@@ -346,6 +347,10 @@ Public Class bulkofxall1
         Do While reader1.Peek <> -1
             Dim line1 As String = reader1.ReadLine
 
+            If line1.StartsWith("C") Then categ1 = line1.Replace("C", "")
+            If line1.StartsWith("N") Then
+                Dim num1 As String = line1.Replace("N", "")
+            End If
             If line1.StartsWith("T") Then
                 amount = Convert.ToDouble(line1.Replace("T", "").Replace("$", ""))
             End If
