@@ -439,10 +439,10 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub JustMimicToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JustMimicToolStripMenuItem.Click
-        Dim frm As New contexthelp1
+        Dim help1 As New contexthelp1
 
-        frm.RichTextBox1.Text = New helpall1().getjustmimic1()
-        frm.ShowDialog()
+        help1.RichTextBox1.Text = New helpall1().getjustmimic1()
+        help1.ShowDialog()
     End Sub
 
     Private Sub ToolStripMenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem16.Click

@@ -323,10 +323,9 @@ Public Class ball1
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Dim helpform1 As New contexthelp1
-        Dim helptexts1 As New helpall1
-        helpform1.RichTextBox1.Text = helptexts1.editaccounts()
-        helpform1.ShowDialog()
+        Dim help1 As New contexthelp1
+        help1.RichTextBox1.Text = New helpall1().editaccounts()
+        help1.ShowDialog()
     End Sub
 
     Private Sub DataGridView1_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick

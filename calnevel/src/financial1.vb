@@ -60,9 +60,8 @@ Public Class financial1
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        Dim helpform1 As New contexthelp1
-        Dim helptexts1 As New helpall1
-        helpform1.RichTextBox1.Text = helptexts1.goalsall1()
-        helpform1.ShowDialog()
+        Dim help1 As New contexthelp1
+        help1.RichTextBox1.Text = New helpall1().goalsall1()
+        help1.ShowDialog()
     End Sub
 End Class

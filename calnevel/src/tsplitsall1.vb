@@ -155,10 +155,9 @@ Public Class tsplitsall1
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Dim helpform1 As New contexthelp1
-        Dim helptexts1 As New helpall1
-        helpform1.RichTextBox1.Text = helptexts1.mergesplittransall1()
-        helpform1.ShowDialog()
+        Dim help1 As New contexthelp1
+        help1.RichTextBox1.Text = New helpall1().mergesplittransall1()
+        help1.ShowDialog()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
