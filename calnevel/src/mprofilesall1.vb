@@ -96,10 +96,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into tr1(payee,date,description,category,amount,credit1,essentials1,links,accounts1,date1,fitid) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10)"
-                insertvalues(str2, dr1.GetValue(0).ToString, Convert.ToDateTime(dr1.GetValue(1)), dr1.GetValue(2).ToString, dr1.GetValue(3).ToString, Convert.ToDecimal(dr1.GetValue(4).ToString) * cconv1, Convert.ToDecimal(dr1.GetValue(5)) * cconv1, dr1.GetValue(6).ToString, dr1.GetValue(7).ToString, dr1.GetValue(8).ToString, dr1.GetDateTime(9), dr1.GetValue(10).ToString)
+                insertvalues("insert into tr1(payee,date,description,category,amount,credit1,essentials1,links,accounts1,date1,fitid) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10)", dr1.GetValue(0).ToString, Convert.ToDateTime(dr1.GetValue(1)), dr1.GetValue(2).ToString, dr1.GetValue(3).ToString, Convert.ToDecimal(dr1.GetValue(4).ToString) * cconv1, Convert.ToDecimal(dr1.GetValue(5)) * cconv1, dr1.GetValue(6).ToString, dr1.GetValue(7).ToString, dr1.GetValue(8).ToString, dr1.GetDateTime(9), dr1.GetValue(10).ToString)
             End While
             dr1.Close()
             con.Close()
@@ -137,10 +135,8 @@ Public Class mprofilesall1
 
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into tr11(payee,date,description,category,amount,credit1,essentials1,link) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7)"
-                insertvalues(str2, dr1.GetValue(0).ToString, Convert.ToDateTime(dr1.GetValue(1)), dr1.GetValue(2).ToString, dr1.GetValue(3).ToString, Convert.ToDecimal(dr1.GetValue(4).ToString) * cconv1, Convert.ToDecimal(dr1.GetValue(5)) * cconv1, dr1.GetValue(6).ToString, dr1.GetValue(7).ToString)
+                insertvalues("insert into tr11(payee,date,description,category,amount,credit1,essentials1,link) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7)", dr1.GetValue(0).ToString, Convert.ToDateTime(dr1.GetValue(1)), dr1.GetValue(2).ToString, dr1.GetValue(3).ToString, Convert.ToDecimal(dr1.GetValue(4).ToString) * cconv1, Convert.ToDecimal(dr1.GetValue(5)) * cconv1, dr1.GetValue(6).ToString, dr1.GetValue(7).ToString)
             End While
             dr1.Close()
             con.Close()
@@ -162,10 +158,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into category1 (category,budget) values(@p0,@p1)"
-                insertvalues(str2, dr1.GetValue(0).ToString, Convert.ToDecimal(dr1.GetValue(1).ToString))
+                insertvalues("insert into category1 (category,budget) values(@p0,@p1)", dr1.GetValue(0).ToString, Convert.ToDecimal(dr1.GetValue(1).ToString))
             End While
             dr1.Close()
             con.Close()
@@ -184,10 +178,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into rules1 (payee, category) values(@p0,@p1)"
-                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
+                insertvalues("insert into rules1 (payee, category) values(@p0,@p1)", dr1.GetString(0), dr1.GetString(1))
             End While
             dr1.Close()
             con.Close()
@@ -207,10 +199,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into essentials1 (payee, category) values(@p0,@p1)"
-                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
+                insertvalues("insert into essentials1 (payee, category) values(@p0,@p1)", dr1.GetString(0), dr1.GetString(1))
             End While
             dr1.Close()
             con.Close()
@@ -232,10 +222,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into tax (taxp1,short1) values(@p0,@p1)"
-                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
+                insertvalues("insert into tax (taxp1,short1) values(@p0,@p1)", dr1.GetString(0), dr1.GetString(1))
             End While
             dr1.Close()
             con.Close()
@@ -254,10 +242,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into tax1 (payee,tax) values(@p0,@p1)"
-                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
+                insertvalues("insert into tax1 (payee,tax) values(@p0,@p1)", dr1.GetString(0), dr1.GetString(1))
             End While
             dr1.Close()
             con.Close()
@@ -279,10 +265,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into tbalances1 (acctid,balance,date1,name1,type1) values(@p0,@p1,@p2,@p3,@p4)"
-                insertvalues(str2, dr1.GetValue(0).ToString, Convert.ToDecimal(dr1.GetValue(1).ToString) * cconv1, Convert.ToDateTime(dr1.GetValue(2)), dr1.GetValue(4).ToString, dr1.GetValue(3).ToString)
+                insertvalues("insert into tbalances1 (acctid,balance,date1,name1,type1) values(@p0,@p1,@p2,@p3,@p4)", dr1.GetValue(0).ToString, Convert.ToDecimal(dr1.GetValue(1).ToString) * cconv1, Convert.ToDateTime(dr1.GetValue(2)), dr1.GetValue(4).ToString, dr1.GetValue(3).ToString)
             End While
             dr1.Close()
             con.Close()
@@ -302,10 +286,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into tblfam1 (name,relationship,bdate1) values(@p0,@p1,@p2)"
-                insertvalues(str2, dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, Convert.ToDateTime(dr1.GetValue(2)))
+                insertvalues("insert into tblfam1 (name,relationship,bdate1) values(@p0,@p1,@p2)", dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, Convert.ToDateTime(dr1.GetValue(2)))
             End While
             dr1.Close()
             con.Close()
@@ -347,10 +329,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into tblassets1 (name1,description,type1) values(@p0,@p1,@p2)"
-                insertvalues(str2, dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, dr1.GetValue(2).ToString)
+                insertvalues("insert into tblassets1 (name1,description,type1) values(@p0,@p1,@p2)", dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, dr1.GetValue(2).ToString)
             End While
             dr1.Close()
         End Using
@@ -368,10 +348,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into tblassetstr1 (assetname1,payee,date,amount,credit1) values(@p0,@p1,@p2,@p3,@p4)"
-                insertvalues(str2, dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, Convert.ToDateTime(dr1.GetValue(2)), Convert.ToDouble(dr1.GetValue(3)) * cconv1, Convert.ToDouble(dr1.GetValue(4)) * cconv1)
+                insertvalues("insert into tblassetstr1 (assetname1,payee,date,amount,credit1) values(@p0,@p1,@p2,@p3,@p4)", dr1.GetValue(0).ToString, dr1.GetValue(1).ToString, Convert.ToDateTime(dr1.GetValue(2)), Convert.ToDouble(dr1.GetValue(3)) * cconv1, Convert.ToDouble(dr1.GetValue(4)) * cconv1)
             End While
             dr1.Close()
         End Using
@@ -392,10 +370,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into billesotf1 (payee, billdate,amount) values(@p0,@p1,@p2)"
-                insertvalues(str2, dr1.GetString(0), Convert.ToDateTime(dr1.GetValue(1)), Convert.ToDouble(dr1.GetValue(2)) * cconv1)
+                insertvalues("insert into billesotf1 (payee, billdate,amount) values(@p0,@p1,@p2)", dr1.GetString(0), Convert.ToDateTime(dr1.GetValue(1)), Convert.ToDouble(dr1.GetValue(2)) * cconv1)
             End While
             dr1.Close()
         End Using
@@ -412,10 +388,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into billsr1 (payee, day) values(@p0,@p1)"
-                insertvalues(str2, dr1.GetString(0), Convert.ToInt32(dr1.GetValue(1)))
+                insertvalues("insert into billsr1 (payee, day) values(@p0,@p1)", dr1.GetString(0), Convert.ToInt32(dr1.GetValue(1)))
             End While
             dr1.Close()
         End Using
@@ -432,10 +406,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into tblprules1 (payee, renameto) values(@p0,@p1)"
-                insertvalues(str2, dr1.GetString(0), dr1.GetString(1))
+                insertvalues("insert into tblprules1 (payee, renameto) values(@p0,@p1)", dr1.GetString(0), dr1.GetString(1))
             End While
             dr1.Close()
         End Using
@@ -445,7 +417,7 @@ Public Class mprofilesall1
     Sub loadsh1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
-            Dim str1, str2 As String
+            Dim str1 As String
             str1 = "Delete from securities1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
@@ -470,8 +442,7 @@ Public Class mprofilesall1
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
             While dr1.Read
-                str2 = "Insert into securities1(sec1,buy1,bcom1,sale1,scom1,buydate1,saledate1,comments,qty) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)"
-                insertvalues(str2, dr1.GetValue(1).ToString, Convert.ToDouble(dr1.GetValue(2)) * cconv1, Convert.ToDouble(dr1.GetValue(3)) * cconv1, Convert.ToDouble(dr1.GetValue(4)) * cconv1, Convert.ToDouble(dr1.GetValue(5)) * cconv1, Convert.ToDateTime(dr1.GetValue(6)), Convert.ToDateTime(dr1.GetValue(7)), dr1.GetValue(8).ToString, Convert.ToInt32(dr1.GetValue(9)))
+                insertvalues("Insert into securities1(sec1,buy1,bcom1,sale1,scom1,buydate1,saledate1,comments,qty) values(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)", dr1.GetValue(1).ToString, Convert.ToDouble(dr1.GetValue(2)) * cconv1, Convert.ToDouble(dr1.GetValue(3)) * cconv1, Convert.ToDouble(dr1.GetValue(4)) * cconv1, Convert.ToDouble(dr1.GetValue(5)) * cconv1, Convert.ToDateTime(dr1.GetValue(6)), Convert.ToDateTime(dr1.GetValue(7)), dr1.GetValue(8).ToString, Convert.ToInt32(dr1.GetValue(9)))
             End While
             dr1.Close()
             str1 = "UPDATE securities1 SET buy1 = NULL WHERE (buy1=0)"
@@ -502,10 +473,8 @@ Public Class mprofilesall1
             cmd1.Parameters.AddWithValue("@profile", If(My.Settings.profile, ""))
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
-            Dim str2 As String
             While dr1.Read
-                str2 = "insert into friendsall1 (name,email) values(@p0,@p1)"
-                insertvalues(str2, Convert.ToString(dr1.GetValue(0)), dr1.GetValue(1).ToString)
+                insertvalues("insert into friendsall1 (name,email) values(@p0,@p1)", Convert.ToString(dr1.GetValue(0)), dr1.GetValue(1).ToString)
             End While
             dr1.Close()
         End Using
@@ -514,7 +483,7 @@ Public Class mprofilesall1
     Sub loadfriendstr1()
         Using con As New SqlCeConnection
             Dim cmd1 As SqlCeCommand
-            Dim str1, str2 As String
+            Dim str1 As String
             str1 = "Delete from friendstr1"
             cmd1 = New SqlCeCommand
             cmd1.Connection = con121
@@ -527,8 +496,7 @@ Public Class mprofilesall1
             Dim dr1 As SqlCeDataReader
             dr1 = cmd1.ExecuteReader
             While dr1.Read
-                str2 = "Insert into friendstr1(payee,date,amount,credit1,description) values(@p0,@p1,@p2,@p3,@p4)"
-                insertvalues(str2, dr1.GetString(0), Convert.ToDateTime(dr1.GetValue(1)), Convert.ToDouble(dr1.GetValue(2)) * cconv1, Convert.ToDouble(dr1.GetValue(3)) * cconv1, dr1.GetValue(4).ToString)
+                insertvalues("Insert into friendstr1(payee,date,amount,credit1,description) values(@p0,@p1,@p2,@p3,@p4)", dr1.GetString(0), Convert.ToDateTime(dr1.GetValue(1)), Convert.ToDouble(dr1.GetValue(2)) * cconv1, Convert.ToDouble(dr1.GetValue(3)) * cconv1, dr1.GetValue(4).ToString)
             End While
             dr1.Close()
         End Using
